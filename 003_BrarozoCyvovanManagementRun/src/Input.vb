@@ -1,0 +1,3 @@
+Public Class Input
+
+End Class

@@ -1,0 +1,66 @@
+Partial Class frmClientData
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents labelFax As System.Windows.Forms.Label
+    Friend WithEvents txtFax As Brarozo.Cyvovan.Controls.Extended.TelephoneBox
+    Friend WithEvents labelTelephone As System.Windows.Forms.Label
+    Friend WithEvents labelAddress As System.Windows.Forms.Label
+    Friend WithEvents labelPostcode As System.Windows.Forms.Label
+    Friend WithEvents txtTelephone As Brarozo.Cyvovan.Controls.Extended.TelephoneBox
+    Friend WithEvents labelMemo As System.Windows.Forms.Label
+    Friend WithEvents labelClientID As System.Windows.Forms.Label
+    Friend WithEvents labelTitle As System.Windows.Forms.Label
+    Friend WithEvents labelSurname As System.Windows.Forms.Label
+    Friend WithEvents labelForename As System.Windows.Forms.Label
+    Friend WithEvents txtClientID As System.Windows.Forms.TextBox
+    Friend WithEvents txtSurname As System.Windows.Forms.TextBox
+    Friend WithEvents txtTitle As System.Windows.Forms.TextBox
+    Friend WithEvents txtForename As System.Windows.Forms.TextBox
+    Friend WithEvents txtMemo As System.Windows.Forms.TextBox
+    Friend WithEvents tabBusiness As System.Windows.Forms.TabPage
+    Friend WithEvents tabProducts As System.Windows.Forms.TabPage
+    Friend WithEvents labelBusinessName As System.Windows.Forms.Label
+    Friend WithEvents labelBusType As System.Windows.Forms.Label
+    Friend WithEvents labelProducts As System.Windows.Forms.Label
+    Friend WithEvents labelInitial As System.Windows.Forms.Label
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents lvProducts As System.Windows.Forms.ListView
+    Friend WithEvents daProducts As System.Data.OleDb.OleDbDataAdapter
+    Friend WithEvents daClientRegistration As System.Data.OleDb.OleDbDataAdapter
+    Friend WithEvents daClientData As System.Data.OleDb.OleDbDataAdapter
+    Friend WithEvents DsClientData1 As dsClientData
+    Friend WithEvents labelContact As System.Windows.Forms.Label
+    Friend WithEvents txtContact As System.Windows.Forms.TextBox
+    Friend WithEvents checkboxCustomer As System.Windows.Forms.CheckBox
+    Friend WithEvents checkboxSupplier As System.Windows.Forms.CheckBox
+    Friend WithEvents panelClients As System.Windows.Forms.Panel
+    Friend WithEvents tvClient As Brarozo.Cyvovan.ClientTreeView.ClientTreeView
+    Friend WithEvents comboClientSelect As System.Windows.Forms.ComboBox
+    Friend WithEvents OleDbSelectProduct As System.Data.OleDb.OleDbCommand
+    Friend WithEvents OleDbUpdateProduct As System.Data.OleDb.OleDbCommand
+    Friend WithEvents OleDbSelectregistration As System.Data.OleDb.OleDbCommand
+    Friend WithEvents OleDbUpdateRegistration As System.Data.OleDb.OleDbCommand
+    Friend WithEvents OleDbDeleteClient As System.Data.OleDb.OleDbCommand
+    Friend WithEvents OleDbInsertClient As System.Data.OleDb.OleDbCommand
+    Friend WithEvents OleDbSelectClient As System.Data.OleDb.OleDbCommand
+    Friend WithEvents OleDbUpdateClient As System.Data.OleDb.OleDbCommand
+    Friend WithEvents txtEmployerID As System.Windows.Forms.TextBox
+    Friend WithEvents panelBtns As System.Windows.Forms.Panel
+    Friend WithEvents tabDepartments As System.Windows.Forms.TabPage
+    Friend WithEvents labelDepartments As System.Windows.Forms.Label
+    Friend WithEvents lvDepartments As System.Windows.Forms.ListView
+    Friend WithEvents daDepartments As System.Data.OleDb.OleDbDataAdapter
+    Friend WithEvents daClientDepartments As System.Data.OleDb.OleDbDataAdapter
+    Friend WithEvents OleDbSelectCommand2 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents OleDbInsertCommand1 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents OleDbUpdateCommand1 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents OleDbDeleteCommand1 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents btnDepartmentAdd As System.Windows.Forms.Button
+    Friend WithEvents btnDepartmentRemove As System.Windows.Forms.Button
+    Friend WithEvents daDepartmentsDepartments As System.Data.OleDb.OleDbDataAdapter
+    Friend WithEvents OleDbSelectCommand3 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents OleDbInsertCommand3 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents OleDbUpdateCommand2 As System.Data.OleDb.OleDbCommand
+
+End Class
