@@ -1293,7 +1293,12 @@ namespace Brarozo.Cyvovan.Controls.Extended
             dtpDayShortName,
             dtpShortDateAMPM,
             dtpShortDateMorningAfternoon,
-            dtpCustom
+            dtpCustom,
+            dtpISO8601 = dtpCustom,
+            CustomFormat = dtpCustom,
+            CustomVariance = dtpCustom,
+            RunDate = dtpShort,
+            dtpCustomExtensions = dtpShort
         }
 
         /// <summary>

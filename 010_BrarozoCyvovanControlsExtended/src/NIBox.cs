@@ -1,9 +1,6 @@
 using System;
 using System.ComponentModel;
 using System.Windows.Forms;
-using Brarozo.Cyvovan.Code;
-using Brarozo.Cyvovan.StringValidation;
-using Brarozo.Cyvovan.Controls.Base;
 
 namespace Brarozo.Cyvovan.Controls.Extended
 {
@@ -75,7 +72,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 				// Null and empty both clear the box and leave any shown error icon as it is.
 				if (value != "" && value != null)
 				{
-					StringValidation.StringValidation Validation = new StringValidation.StringValidation(this);
+					StringValidation Validation = new StringValidation(this);
 					if (Validation.IsNINumber(value))
 					{
 						base.Text = value;
@@ -140,7 +137,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 			}
 			else
 			{
-				StringValidation.StringValidation Validation = new StringValidation.StringValidation(this);
+				StringValidation Validation = new StringValidation(this);
 				// The position comes from the current length, so typing is assumed to be at the
 				// end: indices 0-1 and 8 take only letters, indices 2-7 take anything but a
 				// letter.
@@ -178,7 +175,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 		{
 			if (this.Text != "")
 			{
-				StringValidation.StringValidation Validation = new StringValidation.StringValidation(this);
+				StringValidation Validation = new StringValidation(this);
 				// On an invalid number, focus is pulled back and Leave is not raised; an empty box
 				// also skips Leave.
 				if (!Validation.IsNINumber(this.Text))

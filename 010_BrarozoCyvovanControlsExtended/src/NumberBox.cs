@@ -1,8 +1,6 @@
 using System;
 using System.ComponentModel;
 using System.Windows.Forms;
-using Brarozo.Cyvovan.Code;
-using Brarozo.Cyvovan.StringValidation;
 
 namespace Brarozo.Cyvovan.Controls.Extended
 {
@@ -83,7 +81,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 				{
 					if (value != "")
 					{
-						StringValidation.StringValidation Validation = new StringValidation.StringValidation(this);
+						StringValidation Validation = new StringValidation(this);
 
 						if (Validation.IsNumeric(value))
 						{
@@ -212,7 +210,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 		protected override void OnLeave(System.EventArgs e)
 		{
 			// Format to correct format
-			StringValidation.StringValidation Validation = new StringValidation.StringValidation(this);			
+			StringValidation Validation = new StringValidation(this);			
 			// Writing base.Text skips the overriding setter, so the typed text is formatted
 			// without the IsNumeric check or the NullText fallback.
 			base.Text = Validation.FormatAsNumber(this.Text, 0, this.nLeadingZeros, 0);

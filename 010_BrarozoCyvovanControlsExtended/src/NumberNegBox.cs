@@ -1,8 +1,6 @@
 using System;
 using System.ComponentModel;
 using System.Windows.Forms;
-using Brarozo.Cyvovan.Code;
-using Brarozo.Cyvovan.StringValidation;
 
 namespace Brarozo.Cyvovan.Controls.Extended
 {
@@ -82,7 +80,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 				// leaves NullText showing.
 				if (value != null && value != "")
 				{
-					StringValidation.StringValidation Validation = new StringValidation.StringValidation(this);
+					StringValidation Validation = new StringValidation(this);
 
 					if (Validation.IsNumeric(value))
 					{
@@ -221,7 +219,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 		protected override void OnLeave(System.EventArgs e)
 		{
 			// Format to correct format
-			StringValidation.StringValidation Validation = new StringValidation.StringValidation(this);				
+			StringValidation Validation = new StringValidation(this);				
 			// Writing base.Text skips the overriding setter, so whatever was typed is formatted
 			// without an IsNumeric check, and the icon is always cleared, so leaving is never
 			// blocked.

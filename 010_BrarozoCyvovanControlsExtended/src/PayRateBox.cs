@@ -1,8 +1,6 @@
 using System;
 using System.ComponentModel;
 using System.Windows.Forms;
-using Brarozo.Cyvovan.StringValidation;
-using Brarozo.Cyvovan.Controls.Base;
 
 namespace Brarozo.Cyvovan.Controls.Extended
 {
@@ -97,7 +95,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 					// values become "0.000".
 					if (value != "")
 					{
-						StringValidation.StringValidation Validation = new StringValidation.StringValidation(this);
+						StringValidation Validation = new StringValidation(this);
 						if (Validation.IsDecimal(value)) 
 						{
 							base.Text = Validation.FormatAsNumber(value, this.nDecimalPlaces, 0, 0);
@@ -176,7 +174,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 		protected override void OnLeave(System.EventArgs e)
 		{
 			// Format to correct format
-			StringValidation.StringValidation Validation = new StringValidation.StringValidation(this);
+			StringValidation Validation = new StringValidation(this);
 			// Assigning through the overriding setter re-checks the formatted text with IsDecimal
 			// and falls back to "0.000" if it fails.
 			this.Text = Validation.FormatAsNumber(this.Text, this.nDecimalPlaces, 0, 0);

@@ -1,7 +1,6 @@
 using System;
 using System.ComponentModel;
 using System.Windows.Forms;
-using Brarozo.Cyvovan.StringValidation;
 
 namespace Brarozo.Cyvovan.Controls.Extended
 {
@@ -52,7 +51,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 			{
 				if (value != "" && value != null)
 				{
-					StringValidation.StringValidation Validation = new StringValidation.StringValidation(this);
+					StringValidation Validation = new StringValidation(this);
 					// Validation and storage use the trimmed value; an invalid value is kept
 					// untrimmed, with the icon showing.
 					if (Validation.IsPostCode(value.Trim()))
@@ -143,7 +142,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 			// Do the basic validation checking			
 			if (this.Text != "")
 			{
-				StringValidation.StringValidation Validation = new StringValidation.StringValidation(this);				
+				StringValidation Validation = new StringValidation(this);				
 				// An invalid postcode shows the icon but does not pull focus back; Leave is raised
 				// only for a valid, non-empty value.
 				if (!Validation.IsPostCode(this.Text))

@@ -1,8 +1,6 @@
 using System;
 using System.ComponentModel;
 using System.Windows.Forms;
-using Brarozo.Cyvovan.Code;
-using Brarozo.Cyvovan.StringValidation;
 
 namespace Brarozo.Cyvovan.Controls.Extended
 {
@@ -94,7 +92,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 			{
 				if (value != "" && value != null)
 				{
-					StringValidation.StringValidation Validation = new StringValidation.StringValidation(this);
+					StringValidation Validation = new StringValidation(this);
 					if (Validation.IsSortCode(value.Trim()))
 					{
 						// Only a valid, trimmed value is formatted; the output of FormatSortCode
@@ -174,7 +172,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 			// Do the basic validation
 			if (this.Text != "")
 			{
-				StringValidation.StringValidation Validation = new StringValidation.StringValidation(this);
+				StringValidation Validation = new StringValidation(this);
 				// Unlike in the setter, the text is checked here without trimming.
 				if (!Validation.IsSortCode(this.Text))
 				{
