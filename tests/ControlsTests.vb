@@ -1,0 +1,31 @@
+Imports Brarozo.Cyvovan.Controls.Extended
+
+Public Class ControlsTests
+
+    Private Shared Function ErrorOf(box As Control) As String
+        Dim provider = CType(box.GetType().GetField("ErrorMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box), ErrorProvider)
+        Return provider.GetError(box)
+    End Function
+
+    <Fact>
+    Public Sub NIBoxMarksABadNumberAndClearsTheMarkForAGoodOne()
+        Using form As New Form(), box As New NIBox()
+            form.Controls.Add(box)
+            box.Text = "QQ12"
+            Assert.NotEqual("", ErrorOf(box))
+            box.Text = "AB123456C"
+            Assert.Equal("", ErrorOf(box))
+            Assert.Equal("AB123456C", box.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PasswordBoxMasksWhatIsTyped()
+        Using box As New PasswordBox()
+            box.Text = "secret"
+            Assert.Equal("*"c, box.PasswordChar)
+            Assert.Equal("secret", box.Text)
+        End Using
+    End Sub
+
+End Class
