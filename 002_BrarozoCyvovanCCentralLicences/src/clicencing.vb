@@ -129,7 +129,7 @@ Public Class CLicencing
 
         Get
             Dim dbconstr As String
-            Dim sDataPath As String = Common.Globals.DataPath()
+            Dim sDataPath As String = Common.Globals.DataPath
             sDataPath = sDataPath
             dbconstr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & sDataPath & "CentralDb.mdb;"
             Return dbconstr
