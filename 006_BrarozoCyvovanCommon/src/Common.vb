@@ -24,6 +24,10 @@ Public Class Common
         IPP   'Idea Paper Publisher
         IPB   'Idea Paper Builder
         IBP   'Idea Builder Pro
+        PayPac = IPP
+        BrarozoPayroll = IPB
+        BrarozoBureauPayroll = IBP
+        EmployeeSelfService
     End Enum
 
     Public Function GetStream(ByVal ResourceName As String) As IO.Stream

@@ -3,7 +3,7 @@ Partial Class frmProgress
 
     Friend WithEvents progEmployees As System.Windows.Forms.ProgressBar
     Friend WithEvents labelEmployee As System.Windows.Forms.Label
-    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Public WithEvents btnCancel As System.Windows.Forms.Button
 
     'Form overrides dispose to clean up the component list.
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)

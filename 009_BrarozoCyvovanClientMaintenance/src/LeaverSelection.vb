@@ -54,9 +54,9 @@ Public Class LeaverSelection
     End Property
 
     Private Sub LeaverSelection_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        ' NotSet tells callers no choice was made.
+        ' None tells callers no choice was made.
         If Me.DialogResult = DialogResult.Cancel Then
-            lSelectionMade = Common.Common.EmployeeStatus.NotSet
+            lSelectionMade = Common.Common.EmployeeStatus.None
         End If
 
     End Sub

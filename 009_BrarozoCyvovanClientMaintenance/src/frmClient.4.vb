@@ -5,7 +5,7 @@ Imports System.Data
 Imports System.Data.OleDb
 Imports Brarozo.Cyvovan.CCentralLicences
 Imports Brarozo.Cyvovan.Common
-Imports Brarozo.Cyvovan.Common.ClientTree
+Imports Brarozo.Cyvovan.ClientTreeView
 
 Partial Public Class frmClient
     Inherits System.Windows.Forms.Form
@@ -689,7 +689,7 @@ Partial Public Class frmClient
         For Each cClientType In cClientTypes
             lvItem = New ListViewItem()
             lvItem.Text = cClientType.ClientTypeId
-            lvItem.SubItems.Add(cClientType.ClientTypeName)
+            lvItem.SubItems.Add(cClientType.ClientType)
             frmClientType.lvClientType.Items.Add(lvItem)
         Next
 

@@ -433,6 +433,14 @@ Partial Public Class frmClient
         End If
     End Sub
 
+    ''' <summary>
+    ''' A blank number passes (it may be unknown, see CanMove); otherwise it must be a valid NI
+    ''' number, so temporary TN numbers fail whatever the gender.
+    ''' </summary>
+    Private Function ValidateNINumber(ByVal sNINO As String, ByVal sGender As String) As Boolean
+        Return sNINO.Trim.Length = 0 OrElse New Controls.Extended.StringValidation(txtNINO).IsNINumber(sNINO)
+    End Function
+
     Private Sub txtNINo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNINO.Leave
         Dim sValue As String
         Dim sNINO As String

@@ -12,8 +12,6 @@ Partial Public Class frmClientData
 #End Region 'Property Declarations
 
 
-    Private Const BRAROZO_SALES_BUSINESS As String = "01632 960000"
-    Private Const BRAROZO_SALES_ACCOUNTANT = "01632 960001"
 
 #Region "Client Add Delete"
     Private Sub NewClient(ByVal iClientType As Integer)
@@ -22,11 +20,11 @@ Partial Public Class frmClientData
         Dim clsLicence As New CLicencing(3)
 
         'a default Client to their Employer will be added to the database as soon as the Employer is added.
-        If (iClientType = eClientMode.Employer) Or (iClientType = eClientMode.Employee And m_EmployerID <> 0) Then
+        If (iClientType = ClientType.BUSINESS_TYPE) Or (iClientType = ClientType.EMPLOYEE_TYPE And m_EmployerID <> 0) Then
 
             ' Only employers use a licence, so only they are checked against the limit. For
             ' example, a limit of 5 with 5 used gives 0, and the business is refused.
-            If iClientType = eClientMode.Employer AndAlso clsLicence.PackageLimit1 - clsLicence.Used <= 0 Then
+            If iClientType = ClientType.BUSINESS_TYPE AndAlso clsLicence.PackageLimit1 - clsLicence.Used <= 0 Then
                 MessageBox.Show("Unable to register business for P11D, you have reached your package limit." & Environment.NewLine & Environment.NewLine & _
                                 "To add further businesses please contact BRAROZO Sales:" & Environment.NewLine & Environment.NewLine & _
                                 "Businesses" & Environment.NewLine & BRAROZO_SALES_BUSINESS & Environment.NewLine & Environment.NewLine & _

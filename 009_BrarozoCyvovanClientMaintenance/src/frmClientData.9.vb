@@ -5,8 +5,6 @@ Partial Public Class frmClientData
 
 #Region "Local Fields"
 
-    Const BRAROZO_SALES_BUSINESS As String = "0800 000 0001"
-    Const BRAROZO_SALES_ACCOUNTANT As String = "0800 000 0002"
 #End Region
 
 #Region "Importing PAYE business"
