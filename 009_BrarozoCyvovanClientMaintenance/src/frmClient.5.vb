@@ -480,4 +480,39 @@ Partial Public Class frmClient
 
 #End Region
 
+#Region " Status bar "
+    Private Sub UpdateStatus(ByVal sender As Object, ByVal e As System.EventArgs) Handles checkboxDirector.Enter, lvDepartments.Enter, txtAddress.Enter, txtBusinessName.Enter, txtContact.Enter, txtDOB.Enter, txtMemo.Enter, txtNINO.Enter, txtPAYEDistrict.Enter, txtPAYEReference.Enter, txtWorkId.Enter
+        If Not IsNothing(omdiStatusbar) Then
+            Select Case sender.name.ToString
+                Case "checkboxDirector"
+                    omdiStatusbar.Text = "Is this employee a director?"
+                Case "lvDepartments"
+                    omdiStatusbar.Text = "Tick the departments this client belongs to"
+                Case "txtAddress"
+                    omdiStatusbar.Text = "Enter the address"
+                Case "txtBusinessName"
+                    omdiStatusbar.Text = "Enter the business name"
+                Case "txtContact"
+                    omdiStatusbar.Text = "Enter the contact name"
+                Case "txtDOB"
+                    omdiStatusbar.Text = "Enter the date of birth"
+                Case "txtMemo"
+                    omdiStatusbar.Text = "Enter any notes here"
+                Case "txtNINO"
+                    omdiStatusbar.Text = "Enter the National Insurance number, e.g. AB123456C"
+                Case "txtPAYEDistrict"
+                    omdiStatusbar.Text = "Enter the PAYE tax district"
+                Case "txtPAYEReference"
+                    omdiStatusbar.Text = "Enter the PAYE reference"
+                Case "txtWorkId"
+                    omdiStatusbar.Text = "Enter the works number"
+            End Select
+        End If
+    End Sub
+
+    Private Sub ClearStatus(ByVal sender As Object, ByVal e As System.EventArgs) Handles checkboxDirector.Leave, lvDepartments.Leave, txtAddress.Leave, txtBusinessName.Leave, txtContact.Leave, txtDOB.Leave, txtMemo.Leave, txtPAYEDistrict.Leave, txtPAYEReference.Leave, txtWorkId.Leave
+        If Not IsNothing(omdiStatusbar) Then omdiStatusbar.Text = ""
+    End Sub
+#End Region
+
 End Class
