@@ -19,9 +19,9 @@ Namespace Global.System.Data.OleDb
         Public PkOrder As Integer
     End Class
 
-    Friend Module JetFile
+    Friend NotInheritable Class JetFile
 
-        Public Function ConnectionKeys(ByVal ConnectionString As String) As Dictionary(Of String, String)
+        Public Shared Function ConnectionKeys(ByVal ConnectionString As String) As Dictionary(Of String, String)
             Dim keys As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
             For Each part As String In If(ConnectionString, "").Split(";"c)
                 Dim i As Integer = part.IndexOf("="c)
@@ -34,7 +34,7 @@ Namespace Global.System.Data.OleDb
             Return keys
         End Function
 
-        Public Function DataSource(ByVal ConnectionString As String) As String
+        Public Shared Function DataSource(ByVal ConnectionString As String) As String
             Dim value As String = Nothing
             ConnectionKeys(ConnectionString).TryGetValue("Data Source", value)
             Return value
@@ -42,7 +42,7 @@ Namespace Global.System.Data.OleDb
 
         ''' <summary>The path of the file as it exists on disk, matching each part whatever its
         ''' case; parts that do not exist are kept as written.</summary>
-        Public Function ResolvePath(ByVal Path As String) As String
+        Public Shared Function ResolvePath(ByVal Path As String) As String
             If IO.Path.DirectorySeparatorChar = "/"c Then Path = Path.Replace("\"c, "/"c)
             Path = IO.Path.GetFullPath(Path)
             If IO.File.Exists(Path) OrElse IO.Directory.Exists(Path) Then Return Path
@@ -60,7 +60,7 @@ Namespace Global.System.Data.OleDb
 
         ''' <summary>Opens the file the connection string names; MustExist as Jet's open (a
         ''' missing file is an error), not as ADOX's Create.</summary>
-        Public Function Connect(ByVal ConnectionString As String, ByVal MustExist As Boolean) As SqliteConnection
+        Public Shared Function Connect(ByVal ConnectionString As String, ByVal MustExist As Boolean) As SqliteConnection
             Dim source As String = DataSource(ConnectionString)
             If String.IsNullOrEmpty(source) Then Throw New InvalidOperationException("The connection string names no Data Source.")
             Dim path As String = ResolvePath(source)
@@ -71,17 +71,17 @@ Namespace Global.System.Data.OleDb
             Return cn
         End Function
 
-        Public Function Quote(ByVal Name As String) As String
+        Public Shared Function Quote(ByVal Name As String) As String
             Return "[" & Name & "]"
         End Function
 
-        Public Function Execute(ByVal Cn As SqliteConnection, ByVal Sql As String) As Integer
+        Public Shared Function Execute(ByVal Cn As SqliteConnection, ByVal Sql As String) As Integer
             Using cmd As New SqliteCommand(Sql, Cn)
                 Return cmd.ExecuteNonQuery()
             End Using
         End Function
 
-        Public Function TableColumns(ByVal Cn As SqliteConnection, ByVal Table As String) As List(Of JetColumn)
+        Public Shared Function TableColumns(ByVal Cn As SqliteConnection, ByVal Table As String) As List(Of JetColumn)
             Dim cols As New List(Of JetColumn)
             Using cmd As New SqliteCommand("PRAGMA table_info(" & Quote(Table) & ")", Cn), rd As SqliteDataReader = cmd.ExecuteReader()
                 While rd.Read()
@@ -94,14 +94,14 @@ Namespace Global.System.Data.OleDb
         End Function
 
         ''' <summary>The table's name as stored, found whatever its case; Nothing if none.</summary>
-        Public Function TableName(ByVal Cn As SqliteConnection, ByVal Table As String) As String
+        Public Shared Function TableName(ByVal Cn As SqliteConnection, ByVal Table As String) As String
             Using cmd As New SqliteCommand("SELECT name FROM sqlite_master WHERE type IN ('table','view') AND name = @n COLLATE NOCASE", Cn)
                 cmd.Parameters.Add(New SqliteParameter("@n", Table))
                 Return TryCast(cmd.ExecuteScalar(), String)
             End Using
         End Function
 
-        Public Function ColumnSql(ByVal Col As JetColumn, ByVal RowId As Boolean) As String
+        Public Shared Function ColumnSql(ByVal Col As JetColumn, ByVal RowId As Boolean) As String
             If RowId Then Return Quote(Col.Name) & " INTEGER PRIMARY KEY AUTOINCREMENT"
             Dim sql As String = Quote(Col.Name) & If(Col.Decl <> "", " " & Col.Decl, "")
             If Col.NotNull Then sql &= " NOT NULL"
@@ -111,7 +111,7 @@ Namespace Global.System.Data.OleDb
 
         ''' <summary>The CREATE TABLE for these columns; a counter that is the whole primary key
         ''' (or the only counter of a table with no key) numbers rows as Jet's did.</summary>
-        Public Function CreateSql(ByVal Table As String, ByVal Cols As List(Of JetColumn)) As String
+        Public Shared Function CreateSql(ByVal Table As String, ByVal Cols As List(Of JetColumn)) As String
             Dim pk As List(Of JetColumn) = Cols.FindAll(Function(c) c.PkOrder > 0)
             pk.Sort(Function(a, b) a.PkOrder.CompareTo(b.PkOrder))
             Dim counters As List(Of JetColumn) = Cols.FindAll(Function(c) IsCounter(c.Decl))
@@ -135,12 +135,12 @@ Namespace Global.System.Data.OleDb
 
         ''' <summary>A counter: Jet's COUNTER/AUTOINCREMENT, or SQLite's own autoincrement key as
         ''' table_info reports it (INTEGER).</summary>
-        Public Function IsCounter(ByVal Decl As String) As Boolean
+        Public Shared Function IsCounter(ByVal Decl As String) As Boolean
             Return Decl.Equals("COUNTER", StringComparison.OrdinalIgnoreCase) OrElse Decl.Equals("AUTOINCREMENT", StringComparison.OrdinalIgnoreCase)
         End Function
 
         ''' <summary>Rebuilds the table with new column definitions, keeping its rows and indexes.</summary>
-        Public Sub Rebuild(ByVal Cn As SqliteConnection, ByVal Table As String, ByVal Cols As List(Of JetColumn))
+        Public Shared Sub Rebuild(ByVal Cn As SqliteConnection, ByVal Table As String, ByVal Cols As List(Of JetColumn))
             Dim indexes As New List(Of String)
             Using cmd As New SqliteCommand("SELECT sql FROM sqlite_master WHERE type = 'index' AND sql IS NOT NULL AND tbl_name = @t", Cn)
                 cmd.Parameters.Add(New SqliteParameter("@t", Table))
@@ -182,11 +182,11 @@ Namespace Global.System.Data.OleDb
             End Try
         End Sub
 
-        Public Function TableSql(ByVal Cn As SqliteConnection, ByVal Table As String) As String
+        Public Shared Function TableSql(ByVal Cn As SqliteConnection, ByVal Table As String) As String
             Using cmd As New SqliteCommand("SELECT sql FROM sqlite_master WHERE type = 'table' AND name = @t", Cn)
                 cmd.Parameters.Add(New SqliteParameter("@t", Table))
                 Return If(TryCast(cmd.ExecuteScalar(), String), "")
             End Using
         End Function
-    End Module
+    End Class
 End Namespace

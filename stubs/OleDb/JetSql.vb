@@ -11,17 +11,17 @@ Imports System.Text.RegularExpressions
 
 Namespace Global.System.Data.OleDb
 
-    Friend Module JetSql
+    Friend NotInheritable Class JetSql
         Public Const DateFormat As String = "yyyy-MM-dd HH:mm:ss"
 
         ''' <summary>ALTER TABLE t ALTER [COLUMN] c type: SQLite cannot change a column in place.</summary>
-        Public ReadOnly AlterColumn As New Regex("^\s*ALTER\s+TABLE\s+(\[[^\]]+\]|[^\s\[]+)\s+ALTER\s+(?:COLUMN\s+)?(\[[^\]]+\]|[^\s\[]+)\s+(.+?)\s*;?\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
-        Private ReadOnly DeleteStar As New Regex("^\s*DELETE\s+(?:\[?\w+\]?\.)?\*\s+FROM\b", RegexOptions.IgnoreCase)
-        Private ReadOnly DigitName As New Regex("^[0-9]+[A-Za-z_][A-Za-z0-9_]*$")
+        Public Shared ReadOnly AlterColumn As New Regex("^\s*ALTER\s+TABLE\s+(\[[^\]]+\]|[^\s\[]+)\s+ALTER\s+(?:COLUMN\s+)?(\[[^\]]+\]|[^\s\[]+)\s+(.+?)\s*;?\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+        Private Shared ReadOnly DeleteStar As New Regex("^\s*DELETE\s+(?:\[?\w+\]?\.)?\*\s+FROM\b", RegexOptions.IgnoreCase)
+        Private Shared ReadOnly DigitName As New Regex("^[0-9]+[A-Za-z_][A-Za-z0-9_]*$")
 
         ''' <summary>The SQLite form of a Jet statement; its parameters become @p1, @p2 ... in
         ''' order, and Count says how many there are.</summary>
-        Public Function Translate(ByVal Sql As String, ByRef Count As Integer) As String
+        Public Shared Function Translate(ByVal Sql As String, ByRef Count As Integer) As String
             Sql = DeleteStar.Replace(Sql, "DELETE FROM")
             Dim ddl As Boolean = Regex.IsMatch(Sql, "^\s*(CREATE|ALTER)\s+TABLE\b", RegexOptions.IgnoreCase)
             Dim sb As New StringBuilder
@@ -111,7 +111,7 @@ Namespace Global.System.Data.OleDb
         End Function
 
         ''' <summary>A parameter's value as Jet would have stored it for its type.</summary>
-        Public Function ToStored(ByVal Type As OleDbType, ByVal Value As Object) As Object
+        Public Shared Function ToStored(ByVal Type As OleDbType, ByVal Value As Object) As Object
             If Value Is Nothing OrElse TypeOf Value Is DBNull Then Return DBNull.Value
             Select Case Type
                 Case OleDbType.Boolean : Value = Convert.ToBoolean(Value)
@@ -126,5 +126,5 @@ Namespace Global.System.Data.OleDb
             If TypeOf Value Is [Enum] Then Return Convert.ToInt64(Value)
             Return Value
         End Function
-    End Module
+    End Class
 End Namespace
