@@ -84,6 +84,8 @@ Public Class frmRecords
             daLoans.SelectCommand.Parameters("ClientID").Value = intClientId
             Me.daLoans.Fill(dataSet)
 
+            'get loan types, which txtCode_Leave looks codes up in
+            Me.daLoanTypes.Fill(dataSet)
 
             'get rates
             Me.daRates.Fill(dataSet)
