@@ -96,6 +96,9 @@ Public Class frmRelocation
         DeleteRecord()
     End Sub
     Private Sub DeleteRecord()
+        ' Marks the shown record for deletion and locks its boxes; OK removes it (btnSave_Click).
+        m_bDelete = True
+        SetReadOnly(True)
     End Sub
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
