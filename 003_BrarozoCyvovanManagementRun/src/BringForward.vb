@@ -18,6 +18,21 @@ Public Class BringForward
     Private m_StartTaxYear, m_EndTaxYear As DateTime
     Private cfgP11d As Config
 
+    ''' <summary>
+    ''' TaxYear is the year the rows are brought into (2013 is 2012-13); its config file is the
+    ''' one under StartupPath.
+    ''' </summary>
+    Public Sub New(ByVal Parent As Form, ByVal StartupPath As String, ByVal ProgramName As String, ByVal ConnectionString As String, ByVal TaxYear As Integer)
+        m_Parent = Parent
+        m_StartupPath = StartupPath
+        m_ProgramName = ProgramName
+        sConnectionString = ConnectionString
+        m_TaxYear = TaxYear
+        m_StartTaxYear = New DateTime(TaxYear - 1, 4, 6)
+        m_EndTaxYear = New DateTime(TaxYear, 4, 5)
+        cfgP11d = New Config(StartupPath, ProgramName)
+    End Sub
+
     ' Has the User been asked about BringForward whilst in this session
     Public Function BroughtForward() As Boolean
 

@@ -1,0 +1,243 @@
+Imports Brarozo.Cyvovan.ClientTreeView
+Imports Brarozo.Cyvovan.Reports
+
+''' <summary>
+''' The members the other frmMain pieces call: loading the form and the client tree, selecting a
+''' client, reloading the benefit tabs after each editor, and the File, Help, client and toolbar
+''' handlers.
+''' </summary>
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Called once from the constructor; an error here is shown there and clears bCanLoad.
+    ''' </summary>
+    Private Sub LoadForm()
+        dtColumnWidths = fillColumnWidthsTable()
+        daClientStatus.Fill(DsBenefits1.ClientStatus)
+        FillClientDataSet(objClient.GetClientTable(m_ProductCode, 0, True), 0, True)
+        LoadTreeView()
+        clienttreeviewClient.ContextMenu = ctxmnuClienttreeView
+        SetupStatusBar()
+        SetupStatusBarClient()
+        SetCaption()
+        SetupReportNames(m_taxYear)
+        SetClaimFormMenuItems()
+        SetTaxYearMenuItem()
+        m_ClientName = ""
+        m_EmployerId = 0
+        m_bIsEmployeeSelected = False
+        ' The column widths are only known from here on, so the grids are sized from now.
+        AddHandler Me.Resize, AddressOf frmMain_Resize
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the clients of ClientTable that the tree shows: all of them for ClientId 0, else the
+    ''' business ClientId (when bIncludeEmployer) and its employees.
+    ''' </summary>
+    Private Sub FillClientDataSet(ByVal ClientTable As DataTable, ByVal ClientId As Integer, ByVal bIncludeEmployer As Boolean)
+        DsBenefits1.Client.Clear()
+        For Each rowClient As DataRow In ClientTable.Rows
+            If ClientId = 0 OrElse (bIncludeEmployer AndAlso CInt(rowClient("ClientID")) = ClientId) OrElse rowClient("EmployerID").ToString = ClientId.ToString Then
+                DsBenefits1.Client.ImportRow(rowClient)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Rebuilds the tree from DsBenefits1.Client (in the current NameFormat) and selects the current
+    ''' client again.
+    ''' </summary>
+    Private Sub LoadTreeView()
+        clienttreeviewClient.LoadTreeView(Me, DsBenefits1.Client)
+        If m_ClientId <> -1 Then clienttreeviewClient.SelectClient(m_ClientId)
+    End Sub
+
+    Private Sub clienttreeviewClient_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles clienttreeviewClient.AfterSelect
+        Dim tagSelected As ClientTreeView.ClientTreeView.tagClient = CType(e.Node.Tag, ClientTreeView.ClientTreeView.tagClient)
+        m_ClientName = e.Node.Text
+        If tagSelected.ClientType = "1" Then
+            m_EmployerId = tagSelected.BusinessId
+        Else
+            m_EmployerId = tagSelected.ClientId
+        End If
+        SetEmployeeSelected(tagSelected.ClientType, tagSelected.ClientId)
+    End Sub
+
+    ''' <summary>
+    ''' Makes ClientId the current client ("1" an employee, else a business) and fills the tabs,
+    ''' menus and status bar for it in the current tax year.
+    ''' </summary>
+    Private Sub SetEmployeeSelected(ByVal ClientType As String, ByVal ClientId As Integer)
+        m_ClientId = ClientId
+        m_bIsEmployeeSelected = (ClientType = "1")
+        RefreshBenefitsTable(ClientId)
+        RefreshLoansTable(ClientId)
+        RefreshAccommodationTable(ClientId)
+        RefreshRelocationTable(ClientId)
+        RefreshMileageTable(ClientId)
+        RefreshCarsTable(ClientId)
+        SetMenuEmployee(m_bIsEmployeeSelected, ClientId)
+        ChangeTabControl(tabcontrolBenefits.SelectedTab.Name)
+    End Sub
+
+#Region "Refresh the benefit tabs"
+    Private Sub RefreshBenefitsTable(ByVal ClientId As Integer)
+        DsBenefits1.General.Clear()
+        daGeneralBenefits.SelectCommand.Parameters("ClientID").Value = ClientId
+        daGeneralBenefits.SelectCommand.Parameters("TaxYear").Value = m_taxYear
+        daGeneralBenefits.Fill(DsBenefits1.General)
+    End Sub
+
+    Private Sub RefreshLoansTable(ByVal ClientId As Integer)
+        DsBenefits1.Loans.Clear()
+        daLoanBenefits.SelectCommand.Parameters("ClientID").Value = ClientId
+        daLoanBenefits.SelectCommand.Parameters("TaxYear").Value = m_taxYear
+        daLoanBenefits.Fill(DsBenefits1.Loans)
+    End Sub
+
+    Private Sub RefreshAccommodationTable(ByVal ClientId As Integer)
+        DsBenefits1.AccommodationRecords.Clear()
+        daAccommodation.SelectCommand.Parameters("ClientID").Value = ClientId
+        daAccommodation.SelectCommand.Parameters("TaxYear").Value = m_taxYear
+        daAccommodation.Fill(DsBenefits1.AccommodationRecords)
+    End Sub
+
+    Private Sub RefreshRelocationTable(ByVal ClientId As Integer)
+        DsBenefits1.Relocation.Clear()
+        daRelocation.SelectCommand.Parameters("ClientId").Value = ClientId
+        daRelocation.SelectCommand.Parameters("TaxYear").Value = m_taxYear
+        daRelocation.Fill(DsBenefits1.Relocation)
+    End Sub
+
+    Private Sub RefreshMileageTable(ByVal ClientId As Integer)
+        DsBenefits1.Mileage.Clear()
+        daMileage.SelectCommand.Parameters("ClientId").Value = ClientId
+        daMileage.SelectCommand.Parameters("TaxYear").Value = m_taxYear
+        daMileage.Fill(DsBenefits1.Mileage)
+    End Sub
+
+    ''' <summary>
+    ''' An employee's car allocations (Cars tab), or a business's own cars (BusinessCars).
+    ''' </summary>
+    Private Sub RefreshCarsTable(ByVal ClientId As Integer)
+        DsBenefits1.Cars.Clear()
+        DsBenefits1.BusinessCars.Clear()
+        If m_bIsEmployeeSelected Then
+            daClientCars.SelectCommand.Parameters("ClientId").Value = ClientId
+            daClientCars.Fill(DsBenefits1.Cars)
+        Else
+            daBusinessCars.SelectCommand.Parameters("BusinessId").Value = ClientId
+            daBusinessCars.Fill(DsBenefits1.BusinessCars)
+        End If
+    End Sub
+#End Region
+
+    ''' <summary>
+    ''' True when another copy of this program is running.
+    ''' </summary>
+    Private Function PreviousInstance() As Boolean
+        Dim pCurrent As Process = Process.GetCurrentProcess()
+        Return Process.GetProcessesByName(pCurrent.ProcessName).Length > 1
+    End Function
+
+    ''' <summary>
+    ''' Reads the clients again after they were added, edited or restored, and rebuilds the tree.
+    ''' </summary>
+    Private Sub ReloadClients()
+        FillClientDataSet(objClient.GetClientTable(m_ProductCode, 0, True), 0, True)
+        LoadTreeView()
+    End Sub
+
+    Private Sub backupRestore()
+        Dim frmBackup As New frmBackupResore
+        frmBackup.ShowDialog(Me)
+        ' A restore replaces both data files, so everything shown is read again.
+        DsBenefits1.ClientStatus.Clear()
+        daClientStatus.Fill(DsBenefits1.ClientStatus)
+        ReloadClients()
+        If m_ClientId <> -1 Then SetEmployeeSelected(IIf(m_bIsEmployeeSelected, "1", "0"), m_ClientId)
+    End Sub
+
+    ''' <summary>
+    ''' Builds the worksheets chosen in frmWorkSheetSelect for the current client and shows each.
+    ''' </summary>
+    Private Sub WorkSheets()
+        If m_ClientId = -1 Then Exit Sub
+        Dim frmSelect As New frmWorkSheetSelect
+        If frmSelect.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+        Dim objReports As New cReports(m_taxYear)
+        If frmSelect.chkboxWorksheet1.Checked AndAlso objReports.GenerateWS1(m_ClientId, m_taxYear) Then CallReport(sWS1Report)
+        If frmSelect.chkboxWorksheet2.Checked AndAlso objReports.GenerateWS2(m_ClientId, m_taxYear) Then CallReport(sWS2Report)
+        If frmSelect.chkboxWorksheet3.Checked AndAlso objReports.GenerateWS3(m_ClientId, m_taxYear) Then CallReport(sWS3Report)
+        If frmSelect.chkboxWorksheet4.Checked AndAlso objReports.GenerateWS4(m_ClientId, m_taxYear) Then CallReport(sWS4Report)
+        If frmSelect.chkboxWorksheet5.Checked AndAlso objReports.GenerateWS5(m_ClientId, m_taxYear) Then CallReport(sWS5Report)
+        If frmSelect.chkboxWorksheet6.Checked AndAlso objReports.GenerateWS6(m_ClientId, m_taxYear) Then CallReport(sWS6Report)
+    End Sub
+
+    Private Sub frmMain_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+        ResizeColumns(dgridGeneralBenefits)
+        ResizeColumns(dgridLoanBenefits)
+        ResizeColumns(dgridCars)
+        ResizeColumns(dgridBusinessCars)
+        ResizeColumns(dgridMileage)
+        ResizeColumns(dgridAccom)
+        ResizeColumns(dgridRelocation)
+    End Sub
+
+#Region "File and Help menus"
+    Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
+        Me.Close()
+    End Sub
+
+    Private Sub mnuAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
+        Dim frmAboutBox As New frmAbout
+        frmAboutBox.ShowDialog(Me)
+    End Sub
+#End Region
+
+#Region "Clients"
+    Private Sub mnuAddClient_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAddClient.Click
+        objClient.NewClient()
+        ReloadClients()
+    End Sub
+
+    Private Sub mnuEditClient_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditClient.Click
+        If m_ClientId <> -1 Then
+            objClient.EditClient(m_ClientId)
+            ReloadClients()
+        End If
+    End Sub
+
+    Private Sub mnuClientSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuClientSelect.Click
+        Dim iClientId As Integer = objClient.ClientSelect(m_taxYear, statusPanel1)
+        ReloadClients()
+        If iClientId <> 0 Then clienttreeviewClient.SelectClient(iClientId)
+    End Sub
+
+    ''' <summary>
+    ''' The buttons are told apart by their Tag; Reports and Benefits open their drop-down menus.
+    ''' </summary>
+    Private Sub toolbarMain_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles toolbarMain.ButtonClick
+        Select Case CStr(e.Button.Tag)
+            Case "3"
+                WorkSheets()
+            Case "4"
+                Dim frmSupportBox As New frmSupport
+                frmSupportBox.ShowDialog(Me)
+            Case "5"
+                Help.ShowHelp(Me, Globals.HelpPath & "p11d.chm", HelpNavigator.TableOfContents)
+            Case "6"
+                objClient.NewClient(m_EmployerId)
+                ReloadClients()
+            Case "8"
+                objClient.NewClient(0, 0)
+                ReloadClients()
+            Case "14"
+                objClient.NewClient()
+                ReloadClients()
+        End Select
+    End Sub
+#End Region
+
+End Class
