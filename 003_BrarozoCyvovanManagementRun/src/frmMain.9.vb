@@ -1,3 +1,4 @@
+Imports Brarozo.Cyvovan.Common
 Imports Brarozo.Cyvovan.ClientTreeView
 Imports Brarozo.Cyvovan.Reports
 

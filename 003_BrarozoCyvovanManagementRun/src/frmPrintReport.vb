@@ -32,7 +32,7 @@ Partial Public Class frmPrintReport
         '
         Me.OleDbSelectEmployees.CommandText = "SELECT ClientId, Title, FirstName, Surname, NINO, ClientType FROM ClientData WHER" & _
         "E (ClientId = ?)"
-        Dim strDataPath As String = Globals.DataPath
+        Dim strDataPath As String = Common.Globals.DataPath
         Me.OleDbConnectionCentralDB.ConnectionString = "Provider=Microsoft.Jet.OleDb.4.0;Data Source=" & strDataPath & "CentralDB.mdb"
         Me.OleDbSelectEmployees.Connection = Me.OleDbConnectionCentralDB
         ' OLE DB binds "?" placeholders by position, so this single parameter feeds the one
