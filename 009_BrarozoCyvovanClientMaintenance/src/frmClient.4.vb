@@ -566,6 +566,9 @@ Partial Public Class frmClient
     Private Sub SetupTabControl(ByVal IsBusiness As Boolean)
 
         tabClientData.SuspendLayout()
+        ' No page is selected while the pages are swapped (Mono paints the selected page of an
+        ' emptied tab control and fails).
+        tabClientData.SelectedIndex = -1
 
         If IsBusiness Then
             tabClientData.TabPages.Clear()

@@ -1,0 +1,167 @@
+Imports System.Configuration
+Imports System.Data.OleDb
+Imports System.Reflection
+Imports Brarozo.Cyvovan.ClientMaintenance
+Imports Brarozo.Cyvovan.Common
+
+''' <summary>The client jobs of frmClient (009) against a CentralDb made from 006's script.</summary>
+Public Class ClientsTests
+
+    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
+
+    ''' <summary>A new data folder holding CentralDb.mdb (and p11d.mdb when asked), set as DataPath.</summary>
+    Private Shared Function NewDataFolder(Optional ByVal WithP11d As Boolean = False) As String
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "clients-" & Guid.NewGuid().ToString("N")) & "/"
+        IO.Directory.CreateDirectory(folder)
+        Dim root As New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Do Until IO.Directory.Exists(IO.Path.Combine(root.FullName, "006_BrarozoCyvovanCommon"))
+            root = root.Parent
+        Loop
+        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & folder & "CentralDb.mdb")
+            cn.Open()
+            Using cmd As New Mono.Data.Sqlite.SqliteCommand(IO.File.ReadAllText(IO.Path.Combine(root.FullName, "006_BrarozoCyvovanCommon/src/CentralDb.sql")), cn)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+        Dim settings = ConfigurationSettings.AppSettings
+        GetType(Specialized.NameObjectCollectionBase).GetProperty("IsReadOnly", Flags).SetValue(settings, False)
+        settings("DataPath") = folder
+        Globals.DataPath = folder
+        If WithP11d Then Assert.True(New Database().DoUpgrade(Nothing, False, folder & "p11d.mdb"))
+        Return folder
+    End Function
+
+    Private Shared Function Query(ByVal File As String, ByVal Sql As String) As DataTable
+        Dim dt As New DataTable
+        Using cn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Globals.DataPath & File)
+            Call New OleDbDataAdapter(Sql, cn).Fill(dt)
+        End Using
+        Return dt
+    End Function
+
+    Private Shared Sub Exec(ByVal File As String, ByVal Sql As String)
+        Using cn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Globals.DataPath & File)
+            cn.Open()
+            Call New OleDbCommand(Sql, cn).ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Shared Function Field(ByVal o As Object, ByVal Name As String) As Object
+        Return o.GetType().GetProperty(Name, Flags).GetValue(o)
+    End Function
+
+    Private Shared Sub Run(ByVal o As Object, ByVal Name As String, ParamArray Args() As Object)
+        o.GetType().GetMethod(Name, Flags).Invoke(o, Args)
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Sub Click(ByVal o As Object, ByVal Name As String)
+        Run(o, Name, Nothing, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Answers each dialog that opens over the form: types Text into its first text box, then
+    ''' presses its Yes or OK button.</summary>
+    Private Shared Function Answer(ByVal Owner As Form, Optional ByVal Text As String = Nothing) As Timer
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                   If f IsNot Owner AndAlso f.Visible AndAlso f.Modal Then
+                                       Dim all As New List(Of Control)
+                                       Dim todo As New Queue(Of Control)({f})
+                                       Do While todo.Count > 0
+                                           For Each c As Control In todo.Dequeue().Controls
+                                               all.Add(c) : todo.Enqueue(c)
+                                           Next
+                                       Loop
+                                       Dim box = all.OfType(Of TextBox)().FirstOrDefault()
+                                       If Text IsNot Nothing AndAlso box IsNot Nothing Then box.Text = Text
+                                       For Each b In all.OfType(Of Button)()
+                                           If {"YES", "OK", "ACCEPT"}.Contains(b.Text.Replace("&", "").Trim().ToUpperInvariant()) Then b.PerformClick() : Exit For
+                                       Next
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    Private Shared Function OpenClients() As frmClient
+        Dim f As New frmClient(2007, New StatusBarPanel)
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Private Shared Sub SelectClient(ByVal f As frmClient, ByVal ClientId As Integer)
+        Dim tv As TreeView = Field(f, "tvClient")
+        Dim todo As New Queue(Of TreeNode)(tv.Nodes.Cast(Of TreeNode))
+        Do While todo.Count > 0
+            Dim n As TreeNode = todo.Dequeue()
+            If n.Tag.ClientId = ClientId Then tv.SelectedNode = n : Application.DoEvents() : Return
+            For Each c As TreeNode In n.Nodes : todo.Enqueue(c) : Next
+        Loop
+        Throw New Exception("no tree node for client " & ClientId)
+    End Sub
+
+    Private Shared Sub Type(ByVal f As Form, ByVal Name As String, ByVal Text As String)
+        CType(Field(f, Name), Control).Text = Text
+    End Sub
+
+    <Fact>
+    Public Sub AddBusinessThenEmployeeSavesBothAndTakesALicence()
+        NewDataFolder()
+        Using f As frmClient = OpenClients()
+            Run(f, "NewBusiness")
+            Type(f, "txtBusinessName", "Acme Ltd")
+            Type(f, "txtPAYEReference", "123/A456")
+            Run(f, "NewEmployee")
+            Type(f, "txtTitle", "MR")
+            Type(f, "txtForename", "John")
+            Type(f, "txtSurname", "Smith")
+            Type(f, "txtNINO", "AB123456C")
+            CType(Field(f, "checkboxDirector"), CheckBox).Checked = True
+            Click(f, "btnAccept_Click")
+        End Using
+        Dim business = Query("CentralDb.mdb", "SELECT * FROM ClientData WHERE ClientType = '0'")
+        Dim employee = Query("CentralDb.mdb", "SELECT * FROM ClientData WHERE ClientType = '1'")
+        Assert.Equal("Acme Ltd", business.Rows(0)("BusName"))
+        Assert.Equal("123/A456", business.Rows(0)("PAYEReference"))
+        Assert.Equal({"MR", "John", "Smith", "AB123456C"}, {employee.Rows(0)("Title"), employee.Rows(0)("FirstName"), employee.Rows(0)("Surname"), employee.Rows(0)("NINO")})
+        Assert.Equal(CInt(business.Rows(0)("ClientId")), CInt(employee.Rows(0)("EmployerId")))
+        Assert.Equal(1, Query("CentralDb.mdb", "SELECT * FROM Registration WHERE reg_product_id = 3 AND reg_user_id = " & business.Rows(0)("ClientId")).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub EditBusinessRenamesItAndAddsADepartment()
+        NewDataFolder()
+        Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, BusName, PAYEReference, EmployerId) VALUES ('0', 'Acme Ltd', '123/A456', 0)")
+        Using f As frmClient = OpenClients()
+            SelectClient(f, 1)
+            Type(f, "txtBusinessName", "Acme Trading")
+            Using Answer(f, "Sales")
+                Click(f, "btnDepartmentAdd_Click")
+            End Using
+            Click(f, "btnAccept_Click")
+        End Using
+        Assert.Equal("Acme Trading", Query("CentralDb.mdb", "SELECT BusName FROM ClientData WHERE ClientId = 1").Rows(0)(0))
+        Assert.Equal("Sales", Query("CentralDb.mdb", "SELECT DepartmentName FROM Departments WHERE EmployerId = 1").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteEmployeeRemovesItAndItsBenefitRows()
+        NewDataFolder(True)
+        Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, BusName, PAYEReference, EmployerId) VALUES ('0', 'Acme Ltd', '123/A456', 0)")
+        Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, FirstName, Surname, EmployerId) VALUES ('1', 'John', 'Smith', 1)")
+        Exec("p11d.mdb", "INSERT INTO General (ClientId, TaxYear) VALUES (2, 2007)")
+        Using f As frmClient = OpenClients()
+            SelectClient(f, 2)
+            Using Answer(f)
+                Click(f, "btnDelete_Click")
+            End Using
+        End Using
+        Assert.Equal(0, Query("CentralDb.mdb", "SELECT * FROM ClientData WHERE ClientId = 2").Rows.Count)
+        Assert.Equal(1, Query("CentralDb.mdb", "SELECT * FROM ClientData WHERE ClientId = 1").Rows.Count)
+        Assert.Equal(0, Query("p11d.mdb", "SELECT * FROM General WHERE ClientId = 2").Rows.Count)
+    End Sub
+
+End Class
