@@ -24,6 +24,8 @@ Public Class frmProgress
         End If
 
         CallbackForWork = Callback
+        ' BeginInvoke needs the window handle: .NET's CenterToParent makes it, Mono's does not.
+        If Not IsHandleCreated Then CreateHandle()
         ' Queued so StartWork runs only after ShowDialog's modal loop has started.
         BeginInvoke(New MethodInvoker(AddressOf StartWork))
         ShowDialog()
