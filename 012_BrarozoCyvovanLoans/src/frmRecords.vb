@@ -246,6 +246,9 @@ Public Class frmRecords
         End If
 
         Me.txtCashEquiv.Text = Math.Round(Result, 2)
+        ' The box is filled by code, never validated, and Mono's EndCurrentEdit does not copy
+        ' boxes into the row as .NET's did, so the binding writes the figure to the row here.
+        Me.txtCashEquiv.DataBindings("Text").WriteValue()
     End Sub
 
     Private Sub Multiple_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
