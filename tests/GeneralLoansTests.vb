@@ -209,6 +209,19 @@ Public Class GeneralLoansTests
     End Sub
 
     <Fact>
+    Public Sub LoanTypePickerHandsBackTheChosenType()
+        NewDataFile("INSERT INTO LoanTypes VALUES ('2', 'House purchase')")
+        Dim picker As New frmType()
+        OnShown(picker, Sub() Click(picker, "btnSelect"))
+        picker.ShowDialog()
+
+        Dim description = "", code = ""
+        picker.GetBenefitType(description, code)
+        Assert.True(picker.bTypeSelected)
+        Assert.Equal({"House purchase", "2"}, {description, code})
+    End Sub
+
+    <Fact>
     Public Sub LoanTypeCodeIsLookedUpInLoanTypes()
         NewDataFile("INSERT INTO LoanTypes VALUES ('2', 'House purchase')")
         Dim form As New frmRecords(2005)
