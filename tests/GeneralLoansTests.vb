@@ -4,6 +4,8 @@ Imports Brarozo.Cyvovan.Common
 Imports Brarozo.Cyvovan.General
 Imports Brarozo.Cyvovan.Loans
 
+''' <summary>Globals.DataPath is shared: tests that set it run in the one collection, not in parallel.</summary>
+<Collection("DataPath")>
 Public Class GeneralLoansTests
 
     ''' <summary>A new folder as DataPath, holding a P11d.mdb with the tables 011 and 012 use as
