@@ -575,7 +575,11 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         Public Overrides Function GetSchemaTable() As DataTable
-            Return m_Reader.GetSchemaTable()
+            Dim schema As DataTable = m_Reader.GetSchemaTable()
+            For Each row As DataRow In schema.Rows
+                If row("DataType") Is GetType(Long) Then row("DataType") = GetType(Integer)
+            Next
+            Return schema
         End Function
 
         Public Overrides Function NextResult() As Boolean
