@@ -539,6 +539,12 @@ Namespace Global.System.Data.OleDb
             End Get
         End Property
 
+        Public Overrides ReadOnly Property VisibleFieldCount As Integer
+            Get
+                Return m_Reader.VisibleFieldCount
+            End Get
+        End Property
+
         Public Overrides ReadOnly Property HasRows As Boolean
             Get
                 Return m_Reader.HasRows
