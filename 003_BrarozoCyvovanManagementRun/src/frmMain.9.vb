@@ -11,11 +11,11 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Called once from the constructor; an error here is shown there and clears bCanLoad.
+    ''' Called once from the constructor, before CanShow makes or upgrades P11d.mdb, so it reads
+    ''' CentralDb only; an error here is shown there and clears bCanLoad.
     ''' </summary>
     Private Sub LoadForm()
         dtColumnWidths = fillColumnWidthsTable()
-        daClientStatus.Fill(DsBenefits1.ClientStatus)
         FillClientDataSet(objClient.GetClientTable(m_ProductCode, 0, True), 0, True)
         LoadTreeView()
         clienttreeviewClient.ContextMenu = ctxmnuClienttreeView
@@ -72,6 +72,7 @@ Partial Public Class frmMain
     Private Sub SetEmployeeSelected(ByVal ClientType As String, ByVal ClientId As Integer)
         m_ClientId = ClientId
         m_bIsEmployeeSelected = (ClientType = "1")
+        daClientStatus.Fill(DsBenefits1.ClientStatus)
         RefreshBenefitsTable(ClientId)
         RefreshLoansTable(ClientId)
         RefreshAccommodationTable(ClientId)
