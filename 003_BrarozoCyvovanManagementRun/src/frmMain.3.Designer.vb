@@ -2128,7 +2128,6 @@ Partial Public Class frmMain
         '
         'Label2
         '
-        Me.Label2.ImageIndex = 1
         Me.Label2.ImageList = Me.imagelistToolbar
         Me.Label2.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Label2.Location = New System.Drawing.Point(8, 8)
