@@ -4,9 +4,15 @@ Imports Brarozo.Cyvovan.Common
 Imports Brarozo.Cyvovan.General
 Imports Brarozo.Cyvovan.Loans
 
-''' <summary>Globals.DataPath is shared: tests that set it run in the one collection, not in parallel.</summary>
-<Collection("DataPath")>
 Public Class GeneralLoansTests
+    Implements IDisposable
+
+    ''' <summary>Each test points Globals.DataPath at its own folder; the setting is given back after.</summary>
+    Private ReadOnly dataPath As String = Globals.DataPath
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Globals.DataPath = dataPath
+    End Sub
 
     ''' <summary>A new folder as DataPath, holding a P11d.mdb with the tables 011 and 012 use as
     ''' DataFile.XSD defines them (and the ADOX stand-in lays them out), and the rows given.</summary>
