@@ -7,10 +7,12 @@ Imports Brarozo.Cyvovan.Loans
 Public Class GeneralLoansTests
     Implements IDisposable
 
-    ''' <summary>Each test points Globals.DataPath at its own folder; the setting is given back after.</summary>
+    ''' <summary>Each test points Globals.DataPath at a folder of its own, removed after, and
+    ''' the setting is given back.</summary>
     Private ReadOnly dataPath As String = Globals.DataPath
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        If Globals.DataPath <> dataPath Then IO.Directory.Delete(Globals.DataPath, True)
         Globals.DataPath = dataPath
     End Sub
 
