@@ -1,4 +1,3 @@
-Imports System.Configuration
 Imports System.Data.OleDb
 Imports System.Reflection
 Imports Brarozo.Cyvovan.Cars
@@ -6,30 +5,47 @@ Imports Brarozo.Cyvovan.Common
 Imports Brarozo.Cyvovan.Reports
 
 Public Class CarsReportsTests
+    Implements IDisposable
 
-    ''' <summary>A new DataPath holding the P11d.mdb the program makes (Database.DoUpgrade) and
-    ''' a CentralDb.mdb made from 006's script.</summary>
-    Private Shared Function NewDataFiles() As String
-        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "cars-" & Guid.NewGuid().ToString("N")) & "/"
-        IO.Directory.CreateDirectory(folder)
-        ' Database reads DataPath from appSettings; Mono reads the config file once, so the
-        ' file is written and its reader made anew.
-        IO.File.WriteAllText(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile, "<configuration><appSettings><add key=""DataPath"" value=""" & folder & """/></appSettings></configuration>")
-        Dim system = GetType(ConfigurationManager).GetField("configSystem", BindingFlags.NonPublic Or BindingFlags.Static)
-        system.SetValue(Nothing, Activator.CreateInstance(system.GetValue(Nothing).GetType(), True))
-        Globals.DataPath = folder
-        Dim script As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../006_BrarozoCyvovanCommon/src/CentralDb.sql")
-        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & folder & "CentralDb.mdb"), cmd As New Mono.Data.Sqlite.SqliteCommand(IO.File.ReadAllText(script), cn)
+    Private ReadOnly oldDir As String = Environment.CurrentDirectory
+    Private ReadOnly oldDataPath As String = Globals.DataPath
+    Private ReadOnly messages As New List(Of String)
+    Private ReadOnly closer As New Timer With {.Interval = 300}
+    Private Const P11d As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=P11d.mdb"
+
+    ''' <summary>A new current folder (DataPath unset, as Database reads it) holding the P11d.mdb the
+    ''' program makes and a CentralDb.mdb from 006's script. A message box shown is noted and closed.</summary>
+    Public Sub New()
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "cars-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        Environment.CurrentDirectory = dir
+        Globals.DataPath = ""
+        Globals.ConfigPath = dir
+        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=CentralDb.mdb"), cmd As New Mono.Data.Sqlite.SqliteCommand(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../006_BrarozoCyvovanCommon/src/CentralDb.sql")), cn)
             cn.Open()
             cmd.ExecuteNonQuery()
         End Using
-        Assert.True(New Database().DoUpgrade(Nothing, True, folder & "P11d.mdb"))
-        Return folder
-    End Function
+        AddHandler closer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                        If f.GetType().DeclaringType Is GetType(MessageBox) Then messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))) : f.Close()
+                                    Next
+                                End Sub
+        closer.Start()
+        Using parent As New Form
+            Assert.True(New Database().DoUpgrade(parent, True, "P11d.mdb"))
+        End Using
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        closer.Dispose()
+        Environment.CurrentDirectory = oldDir
+        Globals.DataPath = oldDataPath
+        Assert.Empty(messages)
+    End Sub
 
     Private Shared Function Rows(query As String) As DataRowCollection
         Dim table As New DataTable()
-        Using da As New OleDbDataAdapter(query, "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Globals.DataPath & "P11d.mdb")
+        Using da As New OleDbDataAdapter(query, P11d)
             da.Fill(table)
         End Using
         Return table.Rows
@@ -66,32 +82,14 @@ Public Class CarsReportsTests
         form.ShowForm(-1, 1, False)
     End Sub
 
-    Private Shared Sub Dump(o As Object)
-        Dim sb As New Text.StringBuilder()
-        For Each f As Form In Application.OpenForms
-            sb.AppendLine("FORM " & f.GetType().FullName & " " & f.Text)
-            For Each fi In f.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance)
-                If fi.FieldType Is GetType(String) Then sb.AppendLine("  F " & fi.Name & "=" & CStr(fi.GetValue(f)))
-            Next
-            For Each c As Control In f.Controls
-                sb.AppendLine("  " & c.GetType().Name & " " & c.Name & " " & c.Text)
-            Next
-        Next
-        IO.File.WriteAllText("/tmp/cars-dump.txt", sb.ToString())
-        Environment.Exit(3)
-    End Sub
-    Shared dumpTimer As Threading.Timer
-
     <Fact>
     Public Sub ACarAddedAndAllocatedIsChargedOnWorksheet2()
-        dumpTimer = New Threading.Timer(AddressOf Dump, Nothing, 40000, -1)
-        NewDataFiles()
         AddCar("AB12CDE", "01/01/2011", "20000", "150")
         Dim car As DataRow = Rows("SELECT * FROM Cars")(0)
         Assert.Equal("AB12CDE", car("RegNo"))
         Assert.Equal(1, CInt(car("BusinessId")))
 
-        Dim alloc As New frmAllocation("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Globals.DataPath & "P11d.mdb", 1)
+        Dim alloc As New frmAllocation(P11d, 1)
         OnShown(alloc, Sub()
                            CType(Ctl(alloc, "cboRegNo"), ComboBox).SelectedIndex = 0
                            Click(alloc, "btnNext")
@@ -110,6 +108,11 @@ Public Class CarsReportsTests
         Dim ws2 As DataRow = Rows("SELECT * FROM WS2")(0)
         Assert.Equal(4200D, CDec(ws2("5U")))
     End Sub
+
+End Class
+
+''' <summary>Rules the car jobs rest on, without a data file.</summary>
+Public Class CarsRulesTests
 
     <Fact>
     Public Sub AWithdrawnCarIsOfferedForANewAllocationAndAnAllocatedOneIsNot()
