@@ -14,7 +14,8 @@ Public Class CarsReportsTests
     Private Const P11d As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=P11d.mdb"
 
     ''' <summary>A new current folder (DataPath unset, as Database reads it) holding the P11d.mdb the
-    ''' program makes and a CentralDb.mdb from 006's script. A message box shown is noted and closed.</summary>
+    ''' program makes and a CentralDb.mdb from 006's script. A message box shown is noted and
+    ''' answered with its first button (Yes, OK).</summary>
     Public Sub New()
         Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "cars-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(dir)
@@ -27,7 +28,7 @@ Public Class CarsReportsTests
         End Using
         AddHandler closer.Tick, Sub()
                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                        If f.GetType().DeclaringType Is GetType(MessageBox) Then messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))) : f.Close()
+                                        If f.GetType().DeclaringType Is GetType(MessageBox) Then messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))) : f.Controls.OfType(Of Button).First().PerformClick()
                                     Next
                                 End Sub
         closer.Start()
@@ -73,13 +74,39 @@ Public Class CarsReportsTests
         OnShown(form, Sub()
                           Ctl(form, "txtRegNo").Text = regNo
                           Ctl(form, "txtMake").Text = "Ford"
-                          CType(Ctl(form, "dtpFirstRegistered"), Controls.Extended.DateTimePicker).Text = firstRegistered
+                          SetDate(form, "dtpFirstRegistered", firstRegistered)
                           Ctl(form, "txtPriceNew").Text = price
                           Ctl(form, "txtEngineSize").Text = "1600"
                           Ctl(form, "txtCO2").Text = co2
                           Click(form, "btnSave")
                       End Sub)
         form.ShowForm(-1, 1, False)
+    End Sub
+
+    ''' <summary>Goes through the allocation wizard for employee 2 of business 1: the employee
+    ''' page, the reason page and the usage page, each after its steps.</summary>
+    Private Shared Sub Allocate(carsId As Integer, clientCarsId As Integer, isNew As Boolean, employee As Action(Of Form), reason As Action(Of Form), usage As Action(Of Form))
+        Dim alloc As New frmAllocation(P11d, 1)
+        OnShown(alloc, Sub()
+                           employee(alloc)
+                           Click(alloc, "btnNext")
+                           reason(alloc)
+                           Click(alloc, "btnNext")
+                           usage(alloc)
+                           Click(alloc, "btnFinish")
+                       End Sub)
+        alloc.ShowForm(carsId, clientCarsId, isNew, "Ann Smith", 2)
+    End Sub
+
+    Private Shared Sub Pick(form As Form, name As String, index As Integer)
+        CType(Ctl(form, name), ComboBox).SelectedIndex = index
+    End Sub
+
+    ''' <summary>Types a date into a date picker and leaves it, which commits it.</summary>
+    Private Shared Sub SetDate(form As Form, name As String, text As String)
+        Dim box As TextBox = CType(Ctl(form, name), Controls.Extended.DateTimePicker).DateTextBox
+        box.Text = text
+        GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
     End Sub
 
     <Fact>
@@ -89,24 +116,101 @@ Public Class CarsReportsTests
         Assert.Equal("AB12CDE", car("RegNo"))
         Assert.Equal(1, CInt(car("BusinessId")))
 
-        Dim alloc As New frmAllocation(P11d, 1)
-        OnShown(alloc, Sub()
-                           CType(Ctl(alloc, "cboRegNo"), ComboBox).SelectedIndex = 0
-                           Click(alloc, "btnNext")
-                           Click(alloc, "btnNext")
-                           CType(Ctl(alloc, "cboPrivateUse"), ComboBox).SelectedIndex = 1
-                           CType(Ctl(alloc, "cboPayForFuel"), ComboBox).SelectedIndex = 1
-                           Click(alloc, "btnFinish")
-                       End Sub)
-        alloc.ShowForm(0, 0, True, "Ann Smith", 2)
+        Allocate(0, 0, True, Sub(f) Pick(f, "cboRegNo", 0), Sub(f)
+                                                              End Sub,
+                 Sub(f)
+                     Pick(f, "cboPrivateUse", 1)
+                     Pick(f, "cboPayForFuel", 1)
+                 End Sub)
         Dim allocation As DataRow = Rows("SELECT * FROM ClientCars")(0)
         Assert.Equal(2, CInt(allocation("ClientId")))
         Assert.Equal(CInt(car("CarsId")), CInt(allocation("CarsId")))
 
         ' 2012-13: 150 g/km petrol is 10% + (150 - 95) / 5 = 21% of the 20,000 list price.
         Assert.True(New cReports(2013).GenerateWS2(2, 2013))
-        Dim ws2 As DataRow = Rows("SELECT * FROM WS2")(0)
-        Assert.Equal(4200D, CDec(ws2("5U")))
+        Assert.Equal(4200D, CDec(Rows("SELECT * FROM WS2")(0)("5U")))
+    End Sub
+
+    <Fact>
+    Public Sub AReplacedCarEndsOnTheDayItsReplacementStartsAndEachIsChargedForItsDays()
+        AddCar("OLD1", "01/01/2011", "20000", "150")
+        AddCar("NEW2", "01/01/2011", "20000", "150")
+        Allocate(0, 0, True, Sub(f) Pick(f, "cboRegNo", 0), Sub(f)
+                                                              End Sub, Sub(f)
+                                                                       End Sub)
+        Allocate(0, 0, True, Sub(f) Pick(f, "cboRegNo", 0),
+                 Sub(f)
+                     CType(Ctl(f, "rdoReplacing"), RadioButton).Checked = True
+                     Pick(f, "cboReplacing", 0)
+                     SetDate(f, "dtpReplaced", "10/10/2012")
+                 End Sub, Sub(f)
+                          End Sub)
+
+        Dim alloc = Rows("SELECT * FROM ClientCars ORDER BY CarsId")
+        Assert.Equal(#10/10/2012#, CDate(alloc(0)("DateWithdrawn")))
+        Assert.Equal(2, CInt(alloc(0)("RecordType")))
+        Assert.Equal(#10/10/2012#, CDate(alloc(1)("DateAvailable")))
+        Assert.Equal("OLD1", alloc(1)("ReplacingRegNo"))
+
+        ' OLD1 is unavailable 177 days (10 Oct to 5 Apr), NEW2 187 (6 Apr to 10 Oct), of 365.
+        Assert.True(New cReports(2013).GenerateWS2(2, 2013))
+        Dim ws2 = Rows("SELECT * FROM WS2")
+        Assert.Equal({"177", "187"}, ws2.Cast(Of DataRow).Select(Function(r) CStr(r("DaysUnavail"))).OrderBy(Function(d) d).ToArray())
+        Assert.Equal(4200D - 2037D + 4200D - 2152D, ws2.Cast(Of DataRow).Sum(Function(r) CDec(r("5U"))))
+    End Sub
+
+    <Fact>
+    Public Sub AWithdrawnAllocationKeepsItsWithdrawalDate()
+        AddCar("AB12CDE", "01/01/2011", "20000", "150")
+        Allocate(0, 0, True, Sub(f) Pick(f, "cboRegNo", 0), Sub(f)
+                                                              End Sub, Sub(f)
+                                                                       End Sub)
+        Dim allocation As DataRow = Rows("SELECT * FROM ClientCars")(0)
+        Allocate(CInt(allocation("CarsId")), CInt(allocation("ClientCarsId")), False, Sub(f)
+                                                                                      End Sub,
+                 Sub(f)
+                     CType(Ctl(f, "rdoWithdraw"), RadioButton).Checked = True
+                     SetDate(f, "dtpDateWithdraw", "12/12/2012")
+                 End Sub, Sub(f)
+                          End Sub)
+        allocation = Rows("SELECT * FROM ClientCars")(0)
+        Assert.Equal(#12/12/2012#, CDate(allocation("DateWithdrawn")))
+        Assert.Equal(5, CInt(allocation("RecordType")))
+    End Sub
+
+    <Fact>
+    Public Sub ACarEditedKeepsItsRowAndADeletedCarTakesItsAllocationsWithIt()
+        AddCar("AB12CDE", "01/01/2011", "20000", "150")
+        Dim carsId As Integer = CInt(Rows("SELECT * FROM Cars")(0)("CarsId"))
+        Dim edit As New frmCars
+        OnShown(edit, Sub()
+                          Ctl(edit, "txtPriceNew").Text = "25000"
+                          Click(edit, "btnSave")
+                      End Sub)
+        edit.ShowForm(carsId, -1, False)
+        Dim cars = Rows("SELECT * FROM Cars")
+        Assert.Equal(1, cars.Count)
+        Assert.Equal(25000D, CDec(cars(0)("PriceNew")))
+        Assert.Equal("AB12CDE", cars(0)("RegNo"))
+
+        Allocate(0, 0, True, Sub(f) Pick(f, "cboRegNo", 0), Sub(f)
+                                                              End Sub, Sub(f)
+                                                                       End Sub)
+        Dim delete As New frmCars
+        OnShown(delete, Sub() Click(delete, "btnSave"))
+        delete.ShowForm(carsId, -1, True)
+        Assert.Equal({"Delete car registration: AB12CDE and its allocations?"}, messages)
+        messages.Clear()
+        Assert.Equal(0, Rows("SELECT * FROM Cars").Count)
+        Assert.Equal(0, Rows("SELECT * FROM ClientCars").Count)
+    End Sub
+
+    <Fact>
+    Public Sub ACarWithNoRegistrationIsRefused()
+        AddCar("", "01/01/2011", "20000", "150")
+        Assert.Equal({"Please enter the registration number."}, messages)
+        messages.Clear()
+        Assert.Equal(0, Rows("SELECT * FROM Cars").Count)
     End Sub
 
 End Class
