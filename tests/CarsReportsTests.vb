@@ -132,6 +132,24 @@ Public Class CarsReportsTests
     End Sub
 
     <Fact>
+    Public Sub TheP11dbChargesClass1ANicOnTheCarBenefitOfEachEmployee()
+        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=CentralDb.mdb"), cmd As New Mono.Data.Sqlite.SqliteCommand("INSERT INTO ClientData (ClientType, BusName) VALUES ('0', 'Acme Ltd'); INSERT INTO ClientData (EmployerId, ClientType, FirstName, Surname, Male) VALUES (1, '1', 'Ann', 'Smith', 'False')", cn)
+            cn.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+        AddCar("AB12CDE", "01/01/2011", "20000", "150")
+        Allocate(0, 0, True, Sub(f) Pick(f, "cboRegNo", 0), Sub(f)
+                                                              End Sub, Sub(f)
+                                                                       End Sub)
+        Using parent As New Form
+            Assert.True(New cP11d(2013).GenerateP11db(parent, 1, New ClientMaintenance.objClientMaintenance().GetClientTable(3, 1), 2013))
+        End Using
+        Assert.Equal(4200D, CDec(Rows("SELECT * FROM P11d WHERE ClientId = 2")(0)("c1CashEquiv")))
+        ' 13.8% of the 4,200 car benefit.
+        Assert.Equal(579.6, CDbl(Rows("SELECT * FROM P11db")(0)("NICsPayable2002")), 2)
+    End Sub
+
+    <Fact>
     Public Sub AReplacedCarEndsOnTheDayItsReplacementStartsAndEachIsChargedForItsDays()
         AddCar("OLD1", "01/01/2011", "20000", "150")
         AddCar("NEW2", "01/01/2011", "20000", "150")
