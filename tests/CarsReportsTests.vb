@@ -84,15 +84,15 @@ Public Class CarsReportsTests
     End Sub
 
     ''' <summary>Goes through the allocation wizard for employee 2 of business 1: the employee
-    ''' page, the reason page and the usage page, each after its steps.</summary>
+    ''' page, the reason page and the usage page, each after its steps (Nothing: none).</summary>
     Private Shared Sub Allocate(carsId As Integer, clientCarsId As Integer, isNew As Boolean, employee As Action(Of Form), reason As Action(Of Form), usage As Action(Of Form))
         Dim alloc As New frmAllocation(P11d, 1)
         OnShown(alloc, Sub()
-                           employee(alloc)
+                           employee?.Invoke(alloc)
                            Click(alloc, "btnNext")
-                           reason(alloc)
+                           reason?.Invoke(alloc)
                            Click(alloc, "btnNext")
-                           usage(alloc)
+                           usage?.Invoke(alloc)
                            Click(alloc, "btnFinish")
                        End Sub)
         alloc.ShowForm(carsId, clientCarsId, isNew, "Ann Smith", 2)
@@ -116,8 +116,7 @@ Public Class CarsReportsTests
         Assert.Equal("AB12CDE", car("RegNo"))
         Assert.Equal(1, CInt(car("BusinessId")))
 
-        Allocate(0, 0, True, Sub(f) Pick(f, "cboRegNo", 0), Sub(f)
-                                                              End Sub,
+        Allocate(0, 0, True, Sub(f) Pick(f, "cboRegNo", 0), Nothing,
                  Sub(f)
                      Pick(f, "cboPrivateUse", 1)
                      Pick(f, "cboPayForFuel", 1)
@@ -138,9 +137,7 @@ Public Class CarsReportsTests
             cmd.ExecuteNonQuery()
         End Using
         AddCar("AB12CDE", "01/01/2011", "20000", "150")
-        Allocate(0, 0, True, Sub(f) Pick(f, "cboRegNo", 0), Sub(f)
-                                                              End Sub, Sub(f)
-                                                                       End Sub)
+        Allocate(0, 0, True, Sub(f) Pick(f, "cboRegNo", 0), Nothing, Nothing)
         Using parent As New Form
             Assert.True(New cP11d(2013).GenerateP11db(parent, 1, New ClientMaintenance.objClientMaintenance().GetClientTable(3, 1), 2013))
         End Using
@@ -153,16 +150,13 @@ Public Class CarsReportsTests
     Public Sub AReplacedCarEndsOnTheDayItsReplacementStartsAndEachIsChargedForItsDays()
         AddCar("OLD1", "01/01/2011", "20000", "150")
         AddCar("NEW2", "01/01/2011", "20000", "150")
-        Allocate(0, 0, True, Sub(f) Pick(f, "cboRegNo", 0), Sub(f)
-                                                              End Sub, Sub(f)
-                                                                       End Sub)
+        Allocate(0, 0, True, Sub(f) Pick(f, "cboRegNo", 0), Nothing, Nothing)
         Allocate(0, 0, True, Sub(f) Pick(f, "cboRegNo", 0),
                  Sub(f)
                      CType(Ctl(f, "rdoReplacing"), RadioButton).Checked = True
                      Pick(f, "cboReplacing", 0)
                      SetDate(f, "dtpReplaced", "10/10/2012")
-                 End Sub, Sub(f)
-                          End Sub)
+                 End Sub, Nothing)
 
         Dim alloc = Rows("SELECT * FROM ClientCars ORDER BY CarsId")
         Assert.Equal(#10/10/2012#, CDate(alloc(0)("DateWithdrawn")))
@@ -180,17 +174,13 @@ Public Class CarsReportsTests
     <Fact>
     Public Sub AWithdrawnAllocationKeepsItsWithdrawalDate()
         AddCar("AB12CDE", "01/01/2011", "20000", "150")
-        Allocate(0, 0, True, Sub(f) Pick(f, "cboRegNo", 0), Sub(f)
-                                                              End Sub, Sub(f)
-                                                                       End Sub)
+        Allocate(0, 0, True, Sub(f) Pick(f, "cboRegNo", 0), Nothing, Nothing)
         Dim allocation As DataRow = Rows("SELECT * FROM ClientCars")(0)
-        Allocate(CInt(allocation("CarsId")), CInt(allocation("ClientCarsId")), False, Sub(f)
-                                                                                      End Sub,
+        Allocate(CInt(allocation("CarsId")), CInt(allocation("ClientCarsId")), False, Nothing,
                  Sub(f)
                      CType(Ctl(f, "rdoWithdraw"), RadioButton).Checked = True
                      SetDate(f, "dtpDateWithdraw", "12/12/2012")
-                 End Sub, Sub(f)
-                          End Sub)
+                 End Sub, Nothing)
         allocation = Rows("SELECT * FROM ClientCars")(0)
         Assert.Equal(#12/12/2012#, CDate(allocation("DateWithdrawn")))
         Assert.Equal(5, CInt(allocation("RecordType")))
@@ -211,9 +201,7 @@ Public Class CarsReportsTests
         Assert.Equal(25000D, CDec(cars(0)("PriceNew")))
         Assert.Equal("AB12CDE", cars(0)("RegNo"))
 
-        Allocate(0, 0, True, Sub(f) Pick(f, "cboRegNo", 0), Sub(f)
-                                                              End Sub, Sub(f)
-                                                                       End Sub)
+        Allocate(0, 0, True, Sub(f) Pick(f, "cboRegNo", 0), Nothing, Nothing)
         Dim delete As New frmCars
         OnShown(delete, Sub() Click(delete, "btnSave"))
         delete.ShowForm(carsId, -1, True)
