@@ -91,7 +91,7 @@ Partial Class frmCars
         '
         Me.txtRegNo.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtRegNo.Location = New System.Drawing.Point(176, 8)
-        Me.txtRegNo.MaxLength = 10
+        Me.txtRegNo.MaxLength = 50
         Me.txtRegNo.Name = "txtRegNo"
         Me.txtRegNo.Size = New System.Drawing.Size(120, 20)
         Me.txtRegNo.TabIndex = 0
