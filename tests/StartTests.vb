@@ -14,56 +14,73 @@ Public Class StartTests
     ''' </summary>
     <Fact>
     Public Sub StartOpensTheMainWindowWithTheClientTree()
+        Dim steps As List(Of String) = RunMain("")
+        ' The unlicensed copy is told so; the password form comes before the main window.
+        Assert.Contains("message", steps)
+        Assert.True(steps.IndexOf("password") < steps.IndexOf("main"), String.Join(",", steps))
+        Assert.Contains("tree Acme Ltd", steps)
+        Assert.Contains("tree Acme Ltd/Smith, Anna", steps)
+        Assert.True(File.Exists("p11d.mdb"))
+    End Sub
+
+    ''' <summary>
+    ''' A licence row (here one whose code does not validate) with no ProductPW holds the empty
+    ''' password: it lets the user in at the first try.
+    ''' </summary>
+    <Fact>
+    Public Sub AnEmptyStoredPasswordLetsTheEmptyPasswordIn()
+        Dim steps As List(Of String) = RunMain("INSERT INTO Licence (licence_type, licence_product_id, licence_date_entered, licence_expiry_date, licence_screens, licence_limit1, licence_limit2, licence_limit3, licence_authorisation_code) VALUES ('F', 3, '2013-01-01 00:00:00', '2013-01-01 00:00:00', 0, 0, 0, 0, 'NOT A CODE');")
+        Assert.DoesNotContain("refused", steps)
+        Assert.Contains("main", steps)
+    End Sub
+
+    ''' <summary>
+    ''' Runs Sub Main in a new data folder whose CentralDb is made from 006's script plus a business,
+    ''' its employee and sExtraSql; message boxes are closed, the password form is sent an empty
+    ''' password, and frmMain is closed once its tree is read. Returns what was seen, in order.
+    ''' </summary>
+    Private Function RunMain(ByVal sExtraSql As String) As List(Of String)
         Dim dir As String = Path.Combine(Path.GetTempPath(), "p11d-start-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
-        Dim oldDir As String = Environment.CurrentDirectory
         Environment.CurrentDirectory = dir
         Brarozo.Cyvovan.Common.Globals.ConfigPath = dir
-        Try
-            ' CentralDb.mdb made from 006's script, as the build makes it.
-            Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=CentralDb.mdb")
-                cn.Open()
-                Dim cmd As New Mono.Data.Sqlite.SqliteCommand(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../006_BrarozoCyvovanCommon/src/CentralDb.sql")), cn)
-                cmd.ExecuteNonQuery()
-                cmd.CommandText = "INSERT INTO ClientData (ClientType, BusName) VALUES ('0', 'Acme Ltd'); INSERT INTO ClientData (EmployerId, ClientType, Title, FirstName, Surname) VALUES (1, '1', 'Ms', 'Anna', 'Smith')"
-                cmd.ExecuteNonQuery()
-            End Using
+        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=CentralDb.mdb")
+            cn.Open()
+            Dim cmd As New Mono.Data.Sqlite.SqliteCommand(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../006_BrarozoCyvovanCommon/src/CentralDb.sql")), cn)
+            cmd.ExecuteNonQuery()
+            cmd.CommandText = "INSERT INTO ClientData (ClientType, BusName) VALUES ('0', 'Acme Ltd'); INSERT INTO ClientData (EmployerId, ClientType, Title, FirstName, Surname) VALUES (1, '1', 'Ms', 'Anna', 'Smith');" & sExtraSql
+            cmd.ExecuteNonQuery()
+        End Using
 
-            Dim steps As New List(Of String)
-            Dim tree As New List(Of String)
-            Using driver As New Timer With {.Interval = 300}
-                AddHandler driver.Tick,
-                    Sub()
-                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                            If Not f.Visible Then Continue For
-                            If f.GetType().DeclaringType Is GetType(MessageBox) Then
-                                steps.Add("message") : f.Close()
-                            ElseIf TypeOf f Is frmStartup Then
-                                steps.Add("password") : CType(f.Controls.Find("btnLogin", True)(0), Button).PerformClick()
-                            ElseIf TypeOf f Is frmMain AndAlso Not steps.Contains("main") Then
-                                steps.Add("main")
-                                For Each business As TreeNode In CType(f.Controls.Find("clienttreeviewClient", True)(0), TreeView).Nodes
-                                    tree.Add(business.Text)
-                                    For Each employee As TreeNode In business.Nodes
-                                        tree.Add(business.Text & "/" & employee.Text)
-                                    Next
+        Dim steps As New List(Of String)
+        Using driver As New Timer With {.Interval = 300}
+            AddHandler driver.Tick,
+                Sub()
+                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                        If Not f.Visible Then Continue For
+                        If f.GetType().DeclaringType Is GetType(MessageBox) Then
+                            steps.Add("message") : f.Close()
+                        ElseIf TypeOf f Is frmStartup AndAlso steps.Contains("password") Then
+                            ' Still there: the password was refused. It is closed, so the test ends.
+                            steps.Add("refused") : f.Close()
+                        ElseIf TypeOf f Is frmStartup Then
+                            steps.Add("password") : f.BeginInvoke(New MethodInvoker(AddressOf CType(f.Controls.Find("btnLogin", True)(0), Button).PerformClick))
+                        ElseIf TypeOf f Is frmMain AndAlso Not steps.Contains("main") Then
+                            steps.Add("main")
+                            For Each business As TreeNode In CType(f.Controls.Find("clienttreeviewClient", True)(0), TreeView).Nodes
+                                steps.Add("tree " & business.Text)
+                                For Each employee As TreeNode In business.Nodes
+                                    steps.Add("tree " & business.Text & "/" & employee.Text)
                                 Next
-                                f.Close()
-                            End If
-                        Next
-                    End Sub
-                driver.Start()
-                Main.Main()
-            End Using
-
-            ' The unlicensed copy is told so; the password form comes before the main window.
-            Assert.Contains("message", steps)
-            Assert.True(steps.IndexOf("password") < steps.IndexOf("main"), String.Join(",", steps))
-            Assert.Equal(New String() {"Acme Ltd", "Acme Ltd/Smith, Anna"}, tree.ToArray())
-            Assert.True(File.Exists("p11d.mdb"))
-        Finally
-            Environment.CurrentDirectory = oldDir
-        End Try
-    End Sub
+                            Next
+                            f.Close()
+                        End If
+                    Next
+                End Sub
+            driver.Start()
+            Main.Main()
+        End Using
+        Return steps
+    End Function
 
 End Class

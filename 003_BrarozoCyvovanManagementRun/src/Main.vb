@@ -142,6 +142,8 @@ Public Module Main
             byKey = System.Text.Encoding.UTF8.GetBytes(Microsoft.VisualBasic.Left(sDecrKey, 8))
             Dim des As New DESCryptoServiceProvider()
             inputByteArray = Convert.FromBase64String(strText)
+            ' An empty cipher text is an empty password; Mono's DES throws on it where .NET gave "".
+            If inputByteArray.Length = 0 Then Return ""
             Dim ms As New MemoryStream()
             Dim cs As New CryptoStream(ms, des.CreateDecryptor(byKey, IV), CryptoStreamMode.Write)
             cs.Write(inputByteArray, 0, inputByteArray.Length)
