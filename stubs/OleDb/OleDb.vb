@@ -539,6 +539,12 @@ Namespace Global.System.Data.OleDb
             End Get
         End Property
 
+        Public Overrides ReadOnly Property VisibleFieldCount As Integer
+            Get
+                Return m_Reader.VisibleFieldCount
+            End Get
+        End Property
+
         Public Overrides ReadOnly Property HasRows As Boolean
             Get
                 Return m_Reader.HasRows
@@ -575,7 +581,11 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         Public Overrides Function GetSchemaTable() As DataTable
-            Return m_Reader.GetSchemaTable()
+            Dim schema As DataTable = m_Reader.GetSchemaTable()
+            For Each row As DataRow In schema.Rows
+                If row("DataType") Is GetType(Long) Then row("DataType") = GetType(Integer)
+            Next
+            Return schema
         End Function
 
         Public Overrides Function NextResult() As Boolean
