@@ -1,4 +1,5 @@
 Imports System.Data.OleDb
+Imports System.Windows.Forms
 Imports Brarozo.Cyvovan.Common
 
 Public Class CommonTests
@@ -9,8 +10,18 @@ Public Class CommonTests
         Inherits MarshalByRefObject
         Public Function Run(folder As String) As String()
             Dim before As String = New Database().NeedUpgrade()
-            Dim upgraded As Boolean = New Database().DoUpgrade(Nothing, False, folder & "p11d.mdb")
-            Return {before, upgraded.ToString(), New Database().NeedUpgrade()}
+            Dim messages As Integer = 0
+            ' A message box would wait for a click: it is closed and counted, so the test fails.
+            Using closer As New Timer With {.Interval = 300}
+                AddHandler closer.Tick, Sub()
+                                            For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                                If f.GetType().DeclaringType Is GetType(MessageBox) Then messages += 1 : f.Close()
+                                            Next
+                                        End Sub
+                closer.Start()
+                Dim upgraded As Boolean = New Database().DoUpgrade(Nothing, False, folder & "p11d.mdb")
+                Return {before, upgraded.ToString(), messages.ToString(), New Database().NeedUpgrade()}
+            End Using
         End Function
     End Class
 
@@ -41,7 +52,7 @@ Public Class CommonTests
             cmd.ExecuteNonQuery()
         End Using
 
-        Assert.Equal({"True", "True", "False"}, StartIn(folder))
+        Assert.Equal({"True", "True", "0", "False"}, StartIn(folder))
 
         Using cn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & folder & "p11d.mdb")
             cn.Open()
