@@ -1,7 +1,7 @@
 -- CentralDb.mdb, the clients and licence database under the DataPath setting, as a SQLite file
 -- (the OleDb replacement in stubs/ opens it as Jet did). The build makes it from this script in
 -- the program's data folder when it is not there yet (Directory.Build.targets). Column types
--- carry the Jet names the replacement reads. It holds no licence and no product: a licence is
+-- carry the Jet names the replacement reads. It holds no licence: a licence is
 -- entered in the program.
 
 -- Businesses (ClientType '0') and employees (ClientType '1', EmployerId = the business).
@@ -64,6 +64,10 @@ CREATE TABLE Product (
     product_name TEXT(50),
     product_seed INT
 );
+
+-- The program is product 3 (CLicencing(3)). Its seed is not 0: with a seed of 0 the licence check
+-- would take the code "00". A licence code is issued for the seed; none is shipped.
+INSERT INTO Product (product_id, product_name, product_seed) VALUES (3, 'P11D', 7417);
 
 CREATE TABLE ClientTypeProducts (
     Client_type INT NOT NULL,
