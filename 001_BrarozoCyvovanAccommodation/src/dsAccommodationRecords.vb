@@ -49,7 +49,7 @@ Partial Public Class dsAccommodationRecords
             MyBase.Columns.Add("MadeGood", GetType(Decimal))
             MyBase.Columns.Add("PaymentsMadeToCost", GetType(Decimal))
             MyBase.Columns.Add("PropertyAddress", GetType(String))
-            MyBase.Columns.Add("Reference", GetType(Integer))
+            MyBase.Columns.Add("Reference", GetType(Integer)).AutoIncrement = True
             MyBase.Columns.Add("RentpaidByEmployee", GetType(Decimal))
             MyBase.Columns.Add("ToDate", GetType(Date))
             For Each name As String In New String() {"FurnitureBen", "FurnitureVal", "Heating", "Lighting", "Other"}

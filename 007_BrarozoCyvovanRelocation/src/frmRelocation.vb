@@ -23,6 +23,9 @@ Public Class frmRelocation
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
+        ' Mono's DataGrid refuses a position change before it has a handle, and this hidden grid
+        ' shares the Relocation position, so its handle is made here.
+        Dim hGrid As IntPtr = dgridReceipts.Handle
 
         omdiStatusbar = c_StatusBar
     End Sub
