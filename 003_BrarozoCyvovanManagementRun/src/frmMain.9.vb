@@ -228,7 +228,7 @@ Partial Public Class frmMain
                 Dim frmSupportBox As New frmSupport
                 frmSupportBox.ShowDialog(Me)
             Case "5"
-                Help.ShowHelp(Me, Globals.HelpPath & "p11d.chm", HelpNavigator.TableOfContents)
+                Help.ShowHelp(Me, Globals.HelpPath & "p11d.chm")
             Case "6"
                 objClient.NewClient(m_EmployerId)
                 ReloadClients()
