@@ -178,7 +178,7 @@ Public Class frmAbout
 
     Private Function GetFileLengthString() As String
         Dim lsPath As String = DataPath & "P11D.MDB"
-        Dim loFileInfo As New System.IO.FileInfo(lsPath)
+        Dim loFileInfo As New System.IO.FileInfo(DataFileName(lsPath))
         Dim lsLength As String
 
         ' KB uses integer division, so it truncates. Str puts a leading space on positive

@@ -3,7 +3,8 @@ Imports System.IO
 ''' <summary>
 ''' Lets the user back up the main and central databases as a pair of files, list the backups in
 ''' every known folder, restore one (upgrading if needed) and delete one. A backup "X.P11" always
-''' has a partner "CX.DTA" in the same folder; restore and delete expect both.
+''' has a partner "CX.DTA" in the same folder; restore and delete expect both. Paths are split at
+''' their last \ or / (file dialogs give / where the separator is /).
 ''' </summary>
 Public Class frmBackupResore
 
@@ -50,7 +51,7 @@ Public Class frmBackupResore
         If lvDataLocation.Items.Count > 0 Then
             ' DataPath is joined directly to a file name here and elsewhere, so it must end with a
             ' backslash.
-            fiDataFile = New FileInfo(lvDataLocation.Items(0).SubItems(0).Text & "P11D.MDB")
+            fiDataFile = New FileInfo(DataFileName(lvDataLocation.Items(0).SubItems(0).Text & "P11D.MDB"))
             BackupData()
         Else
             MessageBox.Show("There are no databases to backup.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -116,7 +117,7 @@ Public Class frmBackupResore
                 If BackupFile(fiDataFile.FullName, saveBackup.FileName, strError) Then
                     ' Keeps the trailing backslash, e.g. "D:\Backups\P11D_x.P11" gives
                     ' "D:\Backups\", matching how DataPath and stored folders are compared.
-                    strBackupPath = saveBackup.FileName.Substring(0, saveBackup.FileName.LastIndexOf("\") + 1)
+                    strBackupPath = saveBackup.FileName.Substring(0, saveBackup.FileName.LastIndexOfAny("\/".ToCharArray()) + 1)
 
                     If strBackupPath <> saveBackup.InitialDirectory Then
                         StoreBackupLocation(strBackupPath)
@@ -213,7 +214,7 @@ Public Class frmBackupResore
         Dim Ret As Boolean = False
         Dim intLastBackSlash As Integer
 
-        intLastBackSlash = destinationFile.LastIndexOf("\")
+        intLastBackSlash = destinationFile.LastIndexOfAny("\/".ToCharArray())
 
         Try
 
@@ -227,7 +228,7 @@ Public Class frmBackupResore
             strCentralDBDestination = destinationFile.Substring(0, intLastBackSlash + 1) + "C" + destinationFile.Substring(intLastBackSlash + 1)
             strCentralDBDestination = strCentralDBDestination.Replace(".P11", ".DTA")
 
-            strTemporaryCentralDBLocation = CreateTemporaryFile(Common.Globals.DataPath + "CentralDB.MDB")
+            strTemporaryCentralDBLocation = CreateTemporaryFile(DataFileName(Common.Globals.DataPath + "CentralDB.MDB"))
 
             RobustCopy(strTemporaryCentralDBLocation, strCentralDBDestination)
 
@@ -395,7 +396,7 @@ Public Class frmBackupResore
                     If Not TestVirtualisation(openRestore.FileName) Then
                         str1 = openRestore.FileName
 
-                        intLastBackSlash = str1.LastIndexOf("\") + 1
+                        intLastBackSlash = str1.LastIndexOfAny("\/".ToCharArray()) + 1
 
                         strCentralFile = str1.Substring(0, intLastBackSlash) + "C" + str1.Substring(intLastBackSlash)
                         strCentralFile = strCentralFile.Replace(".P11", ".DTA")
@@ -460,8 +461,8 @@ Public Class frmBackupResore
         Dim DB As Common.Database
         Dim strLocation As String
         Dim blnRestore As Boolean = False
-        Dim strP11DBLocation As String = Common.Globals.DataPath + "P11D.MDB"
-        Dim strCentralDBLocation As String = Common.Globals.DataPath + "CENTRALDB.MDB"
+        Dim strP11DBLocation As String = DataFileName(Common.Globals.DataPath + "P11D.MDB")
+        Dim strCentralDBLocation As String = DataFileName(Common.Globals.DataPath + "CENTRALDB.MDB")
 
         Cursor.Current = Cursors.WaitCursor
 
@@ -481,7 +482,7 @@ Public Class frmBackupResore
         End If
 
         ' Trailing backslash kept so the folder matches entries in BackupLocations.
-        strLocation = backupFilePath.Substring(0, backupFilePath.LastIndexOf("\") + 1)
+        strLocation = backupFilePath.Substring(0, backupFilePath.LastIndexOfAny("\/".ToCharArray()) + 1)
 
         If Not BackupLocations.Contains(strLocation) Then
             StoreBackupLocation(strLocation)
@@ -554,8 +555,8 @@ Public Class frmBackupResore
         Dim i As Integer = 1
         Dim fileExt, filePath, fileName As String
 
-        filePath = filePathName.Substring(0, filePathName.LastIndexOf("\") + 1)
-        fileName = filePathName.Substring(filePathName.LastIndexOf("\") + 1)
+        filePath = filePathName.Substring(0, filePathName.LastIndexOfAny("\/".ToCharArray()) + 1)
+        fileName = filePathName.Substring(filePathName.LastIndexOfAny("\/".ToCharArray()) + 1)
         fileName = fileName.Substring(0, fileName.LastIndexOf("."))
         fileExt = filePathName.Substring(filePathName.LastIndexOf("."))
 
@@ -602,7 +603,7 @@ Public Class frmBackupResore
         End If
 
 
-        lastChar = directory.LastIndexOf("\")
+        lastChar = directory.LastIndexOfAny("\/".ToCharArray())
         directory = directory.Substring(0, CInt(Val(lastChar)))
         If blnResult Then
 
@@ -680,7 +681,7 @@ Public Class frmBackupResore
                 Dim strBackupFiles() As String
 
                 ' Trailing backslash kept so the folder matches stored entries when it is removed.
-                strBackupPath = strP11File.Substring(0, strP11File.LastIndexOf("\") + 1)
+                strBackupPath = strP11File.Substring(0, strP11File.LastIndexOfAny("\/".ToCharArray()) + 1)
 
                 strBackupFiles = Directory.GetFiles(strBackupPath, "*.P11")
 
