@@ -19,6 +19,11 @@ Partial Public Class frmMain
         FillClientDataSet(objClient.GetClientTable(m_ProductCode, 0, True), 0, True)
         LoadTreeView()
         clienttreeviewClient.ContextMenu = ctxmnuClienttreeView
+        ' The grids are read-only, so their lists offer no new row (Mono's DataGrid fails when an
+        ' empty grid that offers one gets the focus).
+        For Each sTable As String In New String() {"General", "Loans", "Cars", "BusinessCars", "Mileage", "AccommodationRecords", "Relocation"}
+            CType(CType(Me.BindingContext(DsBenefits1, sTable), CurrencyManager).List, DataView).AllowNew = False
+        Next
         SetupStatusBar()
         SetupStatusBarClient()
         SetCaption()
