@@ -546,10 +546,11 @@ Partial Public Class frmMain
     End Sub
 #Region "Menu Help: Contents, Index"
     ''' <summary>
-    ''' F1 opens the help contents, the same as Help &gt; Contents.
+    ''' F1 opens the help contents, the same as Help &gt; Contents. The contents are the help file's
+    ''' opening page; Mono's HelpNavigator overloads of ShowHelp do nothing.
     ''' </summary>
     Protected Overrides Sub OnHelpRequested(ByVal hevent As System.Windows.Forms.HelpEventArgs)
-        Help.ShowHelp(Me, Globals.HelpPath & "p11d.chm", HelpNavigator.TableOfContents)
+        Help.ShowHelp(Me, Globals.HelpPath & "p11d.chm")
     End Sub
 
     Private Sub mnuHelpIndex_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpIndex.Click
@@ -557,7 +558,7 @@ Partial Public Class frmMain
         Help.ShowHelp(Me, path, HelpNavigator.Index)
     End Sub
     Private Sub mnuHelpContents_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpContents.Click
-        Help.ShowHelp(Me, Globals.HelpPath & "p11d.chm", HelpNavigator.TableOfContents)
+        Help.ShowHelp(Me, Globals.HelpPath & "p11d.chm")
     End Sub
 #End Region
 
