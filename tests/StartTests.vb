@@ -1,3 +1,4 @@
+Imports System.Data.OleDb
 Imports System.IO
 Imports System.Windows.Forms
 Imports Brarozo.Cyvovan.Management.Run
@@ -35,11 +36,33 @@ Public Class StartTests
     End Sub
 
     ''' <summary>
+    ''' Choosing an employee in the tree fills the General Benefits tab with that employee's rows
+    ''' of the current tax year (2013), not those of other years.
+    ''' </summary>
+    <Fact>
+    Public Sub SelectingAnEmployeeShowsTheirBenefitsOfTheTaxYear()
+        Dim iRows As Integer = -1
+        RunMain("", Sub(f)
+                        Using cn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=P11d.mdb")
+                            cn.Open()
+                            Call New OleDbCommand("INSERT INTO [General] (ClientID, BenefitID, Cost, TaxYear) VALUES (2, 5, 100, 2013)", cn).ExecuteNonQuery()
+                            Call New OleDbCommand("INSERT INTO [General] (ClientID, BenefitID, Cost, TaxYear) VALUES (2, 5, 100, 2012)", cn).ExecuteNonQuery()
+                        End Using
+                        Dim tree As TreeView = CType(f.Controls.Find("clienttreeviewClient", True)(0), TreeView)
+                        tree.SelectedNode = tree.Nodes(0).Nodes(0)
+                        Dim grid As DataGrid = CType(f.Controls.Find("dgridGeneralBenefits", True)(0), DataGrid)
+                        iRows = f.BindingContext(grid.DataSource, grid.DataMember).Count
+                    End Sub)
+        Assert.Equal(1, iRows)
+    End Sub
+
+    ''' <summary>
     ''' Runs Sub Main in a new data folder whose CentralDb is made from 006's script plus a business,
     ''' its employee and sExtraSql; message boxes are closed, the password form is sent an empty
-    ''' password, and frmMain is closed once its tree is read. Returns what was seen, in order.
+    ''' password, and frmMain is closed once its tree is read (and onMain has run on it). Returns
+    ''' what was seen, in order.
     ''' </summary>
-    Private Function RunMain(ByVal sExtraSql As String) As List(Of String)
+    Private Function RunMain(ByVal sExtraSql As String, Optional ByVal onMain As Action(Of Form) = Nothing) As List(Of String)
         Dim dir As String = Path.Combine(Path.GetTempPath(), "p11d-start-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
         Environment.CurrentDirectory = dir
@@ -73,6 +96,7 @@ Public Class StartTests
                                     steps.Add("tree " & business.Text & "/" & employee.Text)
                                 Next
                             Next
+                            If onMain IsNot Nothing Then onMain(f)
                             f.Close()
                         End If
                     Next
