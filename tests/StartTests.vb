@@ -67,6 +67,7 @@ Public Class StartTests
         Directory.CreateDirectory(dir)
         Environment.CurrentDirectory = dir
         Brarozo.Cyvovan.Common.Globals.ConfigPath = dir
+        Brarozo.Cyvovan.Common.Globals.DataPath = ""
         Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=CentralDb.mdb")
             cn.Open()
             Dim cmd As New Mono.Data.Sqlite.SqliteCommand(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../006_BrarozoCyvovanCommon/src/CentralDb.sql")), cn)
