@@ -34,7 +34,9 @@ Public Class frmProgress
         ' The job runs on the UI thread, so the window repaints only when the job refreshes or
         ' pumps messages.
         CallbackForWork.Invoke(Me.progEmployees, Me.labelEmployee)
-        ' Disposing closes the dialog, which lets ShowDialog return.
+        ' Disposing closes the dialog, which lets ShowDialog return. Mono's modal loop re-enables
+        ' the owner only for a dialog closed first, so it is closed, then disposed.
+        Close()
         Dispose()
     End Sub
 

@@ -675,7 +675,7 @@ Partial Public Class frmClientData
 				End If
 
 				' Gender is "M" when Male is True and "F" when it is False.
-				If Not rowTemp("Male") Is DBNull.Value And rowTemp("Male") = True Then
+				If Not rowTemp("Male") Is DBNull.Value AndAlso rowTemp("Male") = True Then
 					Gender = "M"
 				Else
 					Gender = "F"

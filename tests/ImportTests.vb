@@ -1,0 +1,116 @@
+Imports System.IO
+Imports System.Reflection
+Imports Brarozo.Cyvovan.ClientMaintenance
+Imports Brarozo.Cyvovan.Common
+
+''' <summary>
+''' Client > Client select opens frmClient, whose Get Data and Refresh Data import a PAYE-Master
+''' data file: here a file in the OleDb replacement's format (SQLite) holding the host's COM, DEP,
+''' EMP and EMP2 tables. The dialogs are answered as a user would: PAYE-Master, the leavers option
+''' given, the data file; a message box is noted and answered with its first button (Yes, OK).
+''' </summary>
+Public Class ImportTests
+    Implements IDisposable
+
+    Private ReadOnly oldDir As String = Environment.CurrentDirectory
+    Private ReadOnly oldDataPath As String = Globals.DataPath
+    Private ReadOnly messages As New List(Of String)
+    Private ReadOnly tree As New List(Of String)
+    Private ReadOnly driver As New Timer With {.Interval = 200}
+    Private ReadOnly dta As String
+    Private button, leavers As String
+
+    ''' <summary>A new current folder holding CentralDb.mdb from 006's script and Harbour.dta: a
+    ''' business, departments Sales, Works and UNUSED, two current employees (LStatus 7), one who
+    ''' left this period (8) and one who left this year (9).</summary>
+    Public Sub New()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "import-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Environment.CurrentDirectory = dir
+        Globals.DataPath = ""
+        Globals.ConfigPath = dir
+        Sql("CentralDb.mdb", File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../006_BrarozoCyvovanCommon/src/CentralDb.sql")))
+        dta = Path.Combine(dir, "Harbour.dta")
+        Sql(dta, "CREATE TABLE COM (CoName TEXT, CoAddr1 TEXT, CoPCode TEXT, CoTaxRef TEXT, CoTaxDistrict TEXT);" &
+            "CREATE TABLE DEP (DeptNo INTEGER PRIMARY KEY, DeptName TEXT);" &
+            "CREATE TABLE EMP (EmpNo INTEGER PRIMARY KEY, Title TEXT, Forenames TEXT, Surname TEXT, Addr1 TEXT, BDate TEXT, Sex TEXT, NiNo TEXT, DeptNo INTEGER, LStatus TEXT);" &
+            "CREATE TABLE EMP2 (EmpID INTEGER PRIMARY KEY, MEMO TEXT);" &
+            "INSERT INTO COM VALUES ('Harbour Tools Ltd', '1 Quay St', 'BH15 1AA', '123/AB456', 'Poole');" &
+            "INSERT INTO DEP VALUES (1, 'Sales'), (2, 'Works'), (3, 'UNUSED');" &
+            "INSERT INTO EMP VALUES (1, 'Mr', 'John Paul', 'Ward', '2 High St', '19700314', 'M', 'AB123456C', 1, '7'), (2, 'Ms', 'Kate', 'Lane', NULL, '19800101', 'F', NULL, 2, '7')," &
+            " (3, 'Mr', 'Sam', 'Gone', NULL, '', 'M', NULL, 2, '8'), (4, 'Mr', 'Tom', 'Older', NULL, '', 'M', NULL, 2, '9');" &
+            "INSERT INTO EMP2 VALUES (1, 'note one');")
+        AddHandler driver.Tick, AddressOf Drive
+        driver.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        driver.Dispose()
+        Environment.CurrentDirectory = oldDir
+        Globals.DataPath = oldDataPath
+    End Sub
+
+    Private Shared Function Sql(file As String, text As String) As DataTable
+        Dim table As New DataTable()
+        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & file), da As New Mono.Data.Sqlite.SqliteDataAdapter(text, cn)
+            da.Fill(table)
+        End Using
+        Return table
+    End Function
+
+    Private Shared Sub Click(form As Form, name As String)
+        Dim c As Object = form.Controls.Find(name, True)(0)
+        c.PerformClick()
+    End Sub
+
+    Private Sub Drive()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            If Not f.Visible Then Continue For
+            If f.GetType().DeclaringType Is GetType(MessageBox) Then
+                messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                f.Controls.OfType(Of Button).First().PerformClick()
+            ElseIf TypeOf f Is ProductSelection Then
+                Click(f, "RadioPAYE") : Click(f, "btnOK")
+            ElseIf TypeOf f Is LeaverSelection Then
+                Click(f, leavers) : Click(f, "btnOK")
+            ElseIf f.GetType().DeclaringType Is GetType(CommonDialog) Then
+                f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = dta
+                f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+            ElseIf TypeOf f Is frmClient AndAlso button IsNot Nothing Then
+                Dim b As String = button
+                button = Nothing
+                f.BeginInvoke(New MethodInvoker(Sub()
+                                                    Click(f, b)
+                                                    For Each business As TreeNode In CType(f.Controls.Find("tvClient", True)(0), TreeView).Nodes
+                                                        tree.Add(business.Text)
+                                                        tree.AddRange(business.Nodes.Cast(Of TreeNode).Select(Function(n) business.Text & "/" & n.Text))
+                                                    Next
+                                                    f.Close()
+                                                End Sub))
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Opens frmClient as Client > Client select does and clicks the button there.</summary>
+    Private Sub Run(buttonName As String, leaversRadio As String)
+        button = buttonName
+        leavers = leaversRadio
+        Call New objClientMaintenance().ClientSelect()
+    End Sub
+
+    Private Shared Function Employees() As String
+        Return String.Join(";", Sql("CentralDb.mdb", "SELECT c.FirstName || ' ' || TRIM(c.Inital) || ' ' || c.Surname || ' ' || c.PMWClientId || ' ' || IFNULL(d.DepartmentName, '-') FROM ClientData c LEFT JOIN ClientDepartments cd ON cd.ClientId = c.ClientId LEFT JOIN Departments d ON d.DepartmentId = cd.DepartmentId WHERE c.ClientType = '1' ORDER BY c.ClientId").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+    End Function
+
+    <Fact>
+    Public Sub GetImportsTheBusinessItsDepartmentsAndCurrentEmployees()
+        Run("btnGetPAYEdata", "RadioCurrent")
+        Dim business As DataRow = Sql("CentralDb.mdb", "SELECT * FROM ClientData WHERE ClientType = '0'").Rows(0)
+        Assert.Equal("Harbour Tools Ltd|Harbour.dta|BH15 1AA", business("BusName") & "|" & business("PMWDataFile") & "|" & business("Postcode"))
+        Assert.Equal("Sales;Works", String.Join(";", Sql("CentralDb.mdb", "SELECT DepartmentName FROM Departments ORDER BY PMWId").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
+        Assert.Equal("John P Ward 1 Sales;Kate  Lane 2 Works", Employees())
+        Assert.Equal({"Harbour Tools Ltd", "Harbour Tools Ltd/Lane, Kate", "Harbour Tools Ltd/Ward, John"}, tree)
+        Assert.Empty(messages)
+    End Sub
+
+End Class
