@@ -113,4 +113,19 @@ Public Class ImportTests
         Assert.Empty(messages)
     End Sub
 
+    ''' <summary>Refresh matches the business by name and file, and the employee by payroll number:
+    ''' Kate, now Lane-Hill in the file, is updated in place; with leavers this period, Sam (8)
+    ''' comes in and Tom (9) does not.</summary>
+    <Fact>
+    Public Sub RefreshUpdatesAChangedEmployeeAndTakesOnlyTheLeaversChosen()
+        Sql("CentralDb.mdb", "INSERT INTO ClientData (ClientId, EmployerId, ClientType, BusName, PMWDataFile) VALUES (1, 0, '0', 'Harbour Tools Ltd', 'Harbour.dta');" &
+            "INSERT INTO ClientData (ClientId, EmployerId, ClientType, FirstName, Surname, PMWClientId, WorkNumber) VALUES (2, 1, '1', 'Kate', 'Lane', 2, '2');" &
+            "INSERT INTO Departments (DepartmentId, DepartmentName, EmployerId, PMWId) VALUES (1, 'Works', 1, 2); INSERT INTO ClientDepartments VALUES (2, 1)")
+        Sql(dta, "UPDATE EMP SET Surname = 'Lane-Hill' WHERE EmpNo = 2")
+        Run("btnRefreshPAYEdata", "RadioLeaverThisPeriod")
+        Assert.Equal("Kate  Lane-Hill 2 Works;John P Ward 1 Sales;Sam  Gone 3 Works", Employees())
+        Assert.Equal({"Harbour Tools Ltd", "Harbour Tools Ltd/Gone, Sam", "Harbour Tools Ltd/Lane-Hill, Kate", "Harbour Tools Ltd/Ward, John"}, tree)
+        Assert.Empty(messages)
+    End Sub
+
 End Class

@@ -857,7 +857,10 @@ Namespace Global.System.Data.OleDb
             Return DirectCast(MyBase.GetDeleteCommand(), OleDbCommand)
         End Function
 
+        ''' <summary>The builder reuses a command's parameters when it builds the command again; one
+        ''' that was a null test (Int32) starts again with a fresh parameter's type.</summary>
         Protected Overrides Sub ApplyParameterInfo(ByVal parameter As DbParameter, ByVal datarow As DataRow, ByVal statementType As StatementType, ByVal whereClause As Boolean)
+            parameter.ResetDbType()
         End Sub
 
         Protected Overloads Overrides Function GetParameterName(ByVal parameterOrdinal As Integer) As String
