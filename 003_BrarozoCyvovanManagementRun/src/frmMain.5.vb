@@ -361,6 +361,7 @@ Partial Public Class frmMain
                             If objP11d.GenerateP11d(ClientBeingPrinted, m_taxYear, frmReport.Employees.Rows.Count > 1) Then
                                 If objP11d.PrintWs4 Then
                                     'Worksheet4 needed for P11d report
+                                    CallReport(sWS4Report)
                                 End If
                                 ' The cars report is shown inside the loop, once for each employee
                                 ' that needs it. The P11D itself is shown once, after the loop.
@@ -386,6 +387,9 @@ Partial Public Class frmMain
             Next
             If CountGeneratedReports() > 0 Then
                 CallReport(sP11dReport)
+            End If
+            If P9DCounter > 0 Then
+                CallReport(sP9dReport)
             End If
         End If
         Me.Cursor = Cursors.Default

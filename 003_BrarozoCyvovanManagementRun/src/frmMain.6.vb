@@ -165,6 +165,8 @@ Partial Public Class frmMain
         End If
 
         If Not (P11dRep.GenerateS198S336Claim(m_EmployerId, ClientTable)) Then
+            MessageBox.Show("There is no information")
+            Exit Sub
         End If
 
         ' A year of 2006 or later prints the S336 report and earlier years print the S198 report.
