@@ -88,6 +88,32 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub AThirdCarGoesOnTheCarsReport()
+        For car = 1 To 3
+            Sql("P11d.mdb", $"INSERT INTO Cars (CarsId, BusinessId, RegNo, Make, Model, EngineSize, FuelType, CO2Emmission, PriceNew, PriceAccessories, DateFirstRegistered) VALUES ({car}, 1, 'CAR{car}', 'Ford', 'Focus', 1600, 'P', 150, 20000, 0, '2011-01-01 00:00:00')",
+                $"INSERT INTO ClientCars (ClientId, CarsId, RecordType, DateAvailable, PrivateUse, PrivateUseFuel, CapitalContribution, PrivateUseSum, PrivateFrequency, Accessories) VALUES (2, {car}, {If(car = 1, 1, 3)}, '2012-04-06 00:00:00', -1, 0, 0, 0, 1, 0)")
+        Next
+        Dim p11d As New cP11d(2013)
+        Assert.True(p11d.GenerateP11d(2, 2013))
+        Assert.True(p11d.PrintCarsReport)
+        ' 2012-13: 150 g/km petrol is 21% of the 20,000 list price.
+        Assert.Equal(4200D, CDec(Shown("CarsReport.rpt", "CarsReport")("c1CashEquiv")))
+    End Sub
+
+    <Fact>
+    Public Sub P11dbChargesClass1AOnTheBenefitsWithTheAdjustments()
+        Sql("P11d.mdb", "INSERT INTO [General] (ClientID, BenefitID, BenefitDescription, Cost, AmountGood, Total, TaxYear) VALUES (2, 11, 'Medical', 500, 100, 400, 2013)",
+            "INSERT INTO NICAdjustments (ClientID, NoPayments, AllPayments, AlreadySent, NICAdjustmentAddedDesc, NICAdjustmentAddedAmount, NICAdjustmentRemovedAmount) VALUES (1, 0, 0, 0, 'Bonus', 100, 0)")
+        Using parent As New Form
+            Assert.True(New cP11d(2013).GenerateP11db(parent, 1, New ClientMaintenance.objClientMaintenance().GetClientTable(3, 1), 2013))
+        End Using
+        Dim row = Shown("P11Db-2013.rpt", "P11db")
+        Assert.Equal(500D, CDec(row("TotalBenefitsDue")))
+        ' 13.8% of the 400 benefit and the 100 added.
+        Assert.Equal(69.0, CDbl(row("NICsPayableEnd")), 2)
+    End Sub
+
+    <Fact>
     Public Sub P9dShowsTheExpensePaymentsSummed()
         Sql("P11d.mdb", "INSERT INTO [General] (ClientID, BenefitID, Cost, Total, TaxYear) VALUES (2, 1, 100, 100, 2013), (2, 1, 50, 50, 2013)")
         Assert.True(New cP11d(2013).GenerateP9D(2, 2013))
@@ -122,7 +148,7 @@ Public Class ReportsTests
 
     <Fact>
     Public Sub Worksheet4ChargesALoanAtTheYearsOfficialRate()
-        Sql("P11d.mdb", "INSERT INTO Loans (ClientID, LoanID, LoanType, OutstandingMade, OutstandingDischarged, MaximumOutstanding, InterestPaid, DateMade, TaxYear, JointBorrowers) VALUES (2, 'L1', 'A', 10000, 10000, 10000, 100, '2010-01-01 00:00:00', 2013, 1)")
+        Sql("P11d.mdb", "INSERT INTO Loans (ClientID, LoanID, LoanType, OutstandingMade, OutstandingDischarged, MaximumOutstanding, InterestPaid, DateMade, TaxYear, JointBorrowers) VALUES (2, 1, '2', 10000, 10000, 10000, 100, '2010-01-01 00:00:00', 2013, 1)")
         Assert.True(New cReports(2013).GenerateWS4(2, 2013, "", False))
         ' 2012-13's official rate of 4% on an average 10,000 for 12 months, less 100 paid.
         Assert.Equal(300D, CDec(Shown("P11dWS4-2013.rpt", "WS4")("Loan1L")))
