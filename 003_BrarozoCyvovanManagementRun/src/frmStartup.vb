@@ -55,6 +55,9 @@ Public Class frmStartup
             Else
                 MessageBox.Show(clsAssembly.Product & " is closing down.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Application.Exit()
+                ' Under Mono, Exit does not stop Main's next ShowDialog (frmMain), as the quit
+                ' message did on Windows; End stops the process, as Cancel does.
+                End
             End If
 
         End If
