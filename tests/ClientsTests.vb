@@ -1,4 +1,3 @@
-Imports System.Configuration
 Imports System.Data.OleDb
 Imports System.Reflection
 Imports Brarozo.Cyvovan.ClientMaintenance
@@ -9,8 +8,8 @@ Public Class ClientsTests
 
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
 
-    ''' <summary>A new data folder holding CentralDb.mdb (and p11d.mdb when asked), set as DataPath.</summary>
-    Private Shared Function NewDataFolder(Optional ByVal WithP11d As Boolean = False) As String
+    ''' <summary>A new data folder holding CentralDb.mdb, set as DataPath.</summary>
+    Private Shared Function NewDataFolder() As String
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "clients-" & Guid.NewGuid().ToString("N")) & "/"
         IO.Directory.CreateDirectory(folder)
         Dim root As New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
@@ -23,11 +22,7 @@ Public Class ClientsTests
                 cmd.ExecuteNonQuery()
             End Using
         End Using
-        Dim settings = ConfigurationSettings.AppSettings
-        GetType(Specialized.NameObjectCollectionBase).GetProperty("IsReadOnly", Flags).SetValue(settings, False)
-        settings("DataPath") = folder
         Globals.DataPath = folder
-        If WithP11d Then Assert.True(New Database().DoUpgrade(Nothing, False, folder & "p11d.mdb"))
         Return folder
     End Function
 
@@ -149,7 +144,10 @@ Public Class ClientsTests
 
     <Fact>
     Public Sub DeleteEmployeeRemovesItAndItsBenefitRows()
-        NewDataFolder(True)
+        IO.File.Create(NewDataFolder() & "p11d.mdb").Dispose()
+        For Each table In {"AccommodationRecords", "ClientCars", "ClientStatus", "General", "Loans", "Mileage", "Relocation"}
+            Exec("p11d.mdb", "CREATE TABLE " & table & " (ClientId LONG, TaxYear LONG)")
+        Next
         Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, BusName, PAYEReference, EmployerId) VALUES ('0', 'Acme Ltd', '123/A456', 0)")
         Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, FirstName, Surname, EmployerId) VALUES ('1', 'John', 'Smith', 1)")
         Exec("p11d.mdb", "INSERT INTO General (ClientId, TaxYear) VALUES (2, 2007)")
