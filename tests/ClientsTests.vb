@@ -162,4 +162,23 @@ Public Class ClientsTests
         Assert.Equal(0, Query("p11d.mdb", "SELECT * FROM General WHERE ClientId = 2").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub EditClientOpensOnTheClientAsked()
+        NewDataFolder()
+        Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, BusName, PAYEReference, EmployerId) VALUES ('0', 'Acme Ltd', '123/A456', 0)")
+        Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, FirstName, Surname, EmployerId) VALUES ('1', 'John', 'Smith', 1)")
+        Dim shown As Integer = -1
+        Using t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each f In Application.OpenForms.OfType(Of frmClientData)().ToArray()
+                                       shown = CType(Field(f, "tvClient"), TreeView).SelectedNode.Tag.ClientId
+                                       f.Close()
+                                   Next
+                               End Sub
+            t.Start()
+            Call New objClientMaintenance().EditClient(2)
+        End Using
+        Assert.Equal(2, shown)
+    End Sub
+
 End Class

@@ -23,9 +23,10 @@ Public Class objClientMaintenance
 
         Dim objForm As New frmClientData
 
-        ' ClientID 0 opens the form with no client preselected.
+        ' ClientID 0 opens the form with no client preselected. The client is selected once the
+        ' form's own Load has built the tree.
         If ClientID <> 0 Then
-            objForm.SelectClient(ClientID)
+            AddHandler objForm.Load, Sub() objForm.SelectClient(ClientID)
         End If
         objForm.ShowDialog()
 
