@@ -8,11 +8,15 @@ Imports Brarozo.Cyvovan.MileageAllowance
 Imports Brarozo.Cyvovan.Relocation
 
 Public Class AccommodationMileageRelocationTests
+    Implements IDisposable
 
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
     Private ReadOnly dataPath As String
+    Private ReadOnly oldDataPath As String = Brarozo.Cyvovan.Common.Globals.DataPath
+    Private ReadOnly oldCulture As CultureInfo = Thread.CurrentThread.CurrentCulture
 
-    ' Each test gets its own P11d.mdb with the tables these editors use; dates are typed day-first.
+    ' Each test gets its own P11d.mdb with the tables these editors use, as DataFile.XSD and the
+    ' upgrade make them; dates are typed day-first, as on the UK machines the program is for.
     Public Sub New()
         Thread.CurrentThread.CurrentCulture = New CultureInfo("en-GB")
         dataPath = IO.Path.Combine(IO.Path.GetTempPath(), "amr" & Guid.NewGuid().ToString("N")) & "/"
@@ -23,6 +27,12 @@ Public Class AccommodationMileageRelocationTests
             "CREATE TABLE MileageRates (ClientID INTEGER PRIMARY KEY, CVBelow INTEGER, CVAbove INTEGER, MCBelow INTEGER, MCAbove INTEGER, CYBelow INTEGER, CYAbove INTEGER, TaxYear INTEGER);" &
             "CREATE TABLE Relocation (Reference INTEGER PRIMARY KEY AUTOINCREMENT, ClientId INTEGER, TaxYear INTEGER, GrossExpense CURRENCY, CostEmployer CURRENCY, CostEmployee CURRENCY, CostAccommodation CURRENCY, QualifyingExpenses CURRENCY)")
         Brarozo.Cyvovan.Common.Globals.DataPath = dataPath
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Brarozo.Cyvovan.Common.Globals.DataPath = oldDataPath
+        Thread.CurrentThread.CurrentCulture = oldCulture
+        IO.Directory.Delete(dataPath, True)
     End Sub
 
     ' The first row's cells joined with "|", numbers written plainly (8750, True as 1).
