@@ -8,21 +8,31 @@ Imports Brarozo.Cyvovan.MileageAllowance
 Imports Brarozo.Cyvovan.Relocation
 
 Public Class AccommodationMileageRelocationTests
+    Implements IDisposable
 
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
     Private ReadOnly dataPath As String
+    Private ReadOnly oldDataPath As String = Brarozo.Cyvovan.Common.Globals.DataPath
+    Private ReadOnly oldCulture As CultureInfo = Thread.CurrentThread.CurrentCulture
 
-    ' Each test gets its own P11d.mdb with the tables these editors use; dates are typed day-first.
+    ' Each test gets its own P11d.mdb with the tables these editors use, as DataFile.XSD and the
+    ' upgrade make them; dates are typed day-first, as on the UK machines the program is for.
     Public Sub New()
         Thread.CurrentThread.CurrentCulture = New CultureInfo("en-GB")
         dataPath = IO.Path.Combine(IO.Path.GetTempPath(), "amr" & Guid.NewGuid().ToString("N")) & "/"
         IO.Directory.CreateDirectory(dataPath)
-        Sql("CREATE TABLE AccommodationRecords (Reference INTEGER PRIMARY KEY AUTOINCREMENT, ClientID TEXT, TaxYear INTEGER, Description TEXT, PropertyAddress TEXT, FromDate DATETIME, ToDate DATETIME, AccommodationCost CURRENCY, AnnualValue CURRENCY, CashEquivalent CURRENCY, EmployerRentPaid CURRENCY, MadeGood CURRENCY, PaymentsMadeToCost CURRENCY, RentpaidByEmployee CURRENCY, FurnitureBen CURRENCY, FurnitureVal CURRENCY, Heating CURRENCY, Lighting CURRENCY, Other CURRENCY, OtherDescription TEXT, Repairs CURRENCY, Expenses CURRENCY, FullTaxYear CURRENCY, RateableValue CURRENCY);" &
+        Sql("CREATE TABLE AccommodationRecords (Reference INTEGER PRIMARY KEY AUTOINCREMENT, ClientID INT, TaxYear INTEGER, Description TEXT, PropertyAddress TEXT, FromDate DATETIME, ToDate DATETIME, AccommodationCost CURRENCY, AnnualValue CURRENCY, CashEquivalent CURRENCY, EmployerRentPaid CURRENCY, MadeGood CURRENCY, PaymentsMadeToCost CURRENCY, RentpaidByEmployee CURRENCY, FurnitureBen CURRENCY, FurnitureVal CURRENCY, Heating CURRENCY, Lighting CURRENCY, Other CURRENCY, OtherDescription TEXT, Repairs CURRENCY, Expenses CURRENCY, FullTaxYear CURRENCY, RateableValue CURRENCY);" &
             "CREATE TABLE InterestRate (DateFrom DATETIME, DateTo DATETIME, InterestRate DOUBLE);" &
-            "CREATE TABLE Mileage (MileageId INTEGER PRIMARY KEY AUTOINCREMENT, ClientId INTEGER, TaxYear INTEGER, VehicleType INTEGER, TotalMileage INTEGER, TotalEmployerPaid CURRENCY, taxDeducted CURRENCY, MileageAllowance CURRENCY, S232Claim BIT, TotalPassengerMiles INTEGER, TotalPassengerPaid CURRENCY, Passenger1BusinessMiles INTEGER, Passenger1ExtraPaid CURRENCY, Passenger2BusinessMiles INTEGER, Passenger2ExtraPaid CURRENCY, Passenger3BusinessMiles INTEGER, Passenger3ExtraPaid CURRENCY, Passenger4BusinessMiles INTEGER, Passenger4ExtraPaid CURRENCY, Passenger5BusinessMiles INTEGER, Passenger5ExtraPaid CURRENCY);" &
+            "CREATE TABLE Mileage (MileageId INTEGER PRIMARY KEY AUTOINCREMENT, ClientId INTEGER, TaxYear INTEGER, VehicleType INTEGER, TotalMileage INTEGER, TotalEmployerPaid CURRENCY, taxDeducted CURRENCY, MileageAllowance CURRENCY, S232Claim YESNO, TotalPassengerMiles INTEGER, TotalPassengerPaid CURRENCY, Passenger1BusinessMiles INTEGER, Passenger1ExtraPaid CURRENCY, Passenger2BusinessMiles INTEGER, Passenger2ExtraPaid CURRENCY, Passenger3BusinessMiles INTEGER, Passenger3ExtraPaid CURRENCY, Passenger4BusinessMiles INTEGER, Passenger4ExtraPaid CURRENCY, Passenger5BusinessMiles INTEGER, Passenger5ExtraPaid CURRENCY);" &
             "CREATE TABLE MileageRates (ClientID INTEGER PRIMARY KEY, CVBelow INTEGER, CVAbove INTEGER, MCBelow INTEGER, MCAbove INTEGER, CYBelow INTEGER, CYAbove INTEGER, TaxYear INTEGER);" &
             "CREATE TABLE Relocation (Reference INTEGER PRIMARY KEY AUTOINCREMENT, ClientId INTEGER, TaxYear INTEGER, GrossExpense CURRENCY, CostEmployer CURRENCY, CostEmployee CURRENCY, CostAccommodation CURRENCY, QualifyingExpenses CURRENCY)")
         Brarozo.Cyvovan.Common.Globals.DataPath = dataPath
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Brarozo.Cyvovan.Common.Globals.DataPath = oldDataPath
+        Thread.CurrentThread.CurrentCulture = oldCulture
+        IO.Directory.Delete(dataPath, True)
     End Sub
 
     ' The first row's cells joined with "|", numbers written plainly (8750, True as 1).
@@ -64,6 +74,7 @@ Public Class AccommodationMileageRelocationTests
                                       failure = If(failure, New TimeoutException(String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(o) o.Text & ": " & String.Join(" ", o.Controls.Cast(Of Control).Select(Function(c) c.Text))))))
                                       For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                           f.Close()
+                                          If f.Visible Then f.Dispose()
                                       Next
                                   End Sub
         AddHandler form.Shown, Sub()
