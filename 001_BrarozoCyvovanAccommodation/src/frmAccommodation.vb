@@ -178,9 +178,9 @@ Public Class frmAccommodation
 
         'Work out period covered by benefit day is included remember
         intDays = CType(DateDiff(CType(DateInterval.Day, DateInterval), datTaxYear, datTaxRepayDate) + 1, Short)
-        ' Only an in-year start date with an end on or before it stops the calculation. In that
-        ' case the cash equivalent box keeps its previous value.
-        If datTaxYear <> dtTaxYearStart And intDays <= 0 Then Exit Sub
+        ' A period with no days in the tax year stops the calculation. In that case the cash
+        ' equivalent box keeps its previous value.
+        If intDays <= 0 Then Exit Sub
 
         'Fill in variables
         decAnnualValue = CType(Val(txtAnnualValue.Text), Decimal)
@@ -243,8 +243,8 @@ Public Class frmAccommodation
                 decExcessCost = decAnnualValue - decRentPaidByEmployer
             End If
 
-            ' The additional charge is added to the basic charge, and the total is floored at
-            ' zero.
+            ' The additional charge, floored at zero, is added to the basic charge.
+            If decExcessCost < 0 Then decExcessCost = 0
             decCashEquivilent = decExcessCost + decCashEquivilent
 
             If decCashEquivilent < 0 Then decCashEquivilent = 0
@@ -558,6 +558,8 @@ Public Class frmAccommodation
         ' a day-first culture such as en-GB.
         If txtFromDate.Text = "" Then dtFrom = CType("6/4/" & CStr(dtTaxYearFrom), DateTime) Else dtFrom = CType(txtFromDate.Text, DateTime)
         If txtToDate.Text = "" Then dtTo = CType("5/4/" & CStr(iTaxYear), DateTime) Else dtTo = CType(txtToDate.Text, DateTime)
+        If dtFrom < dtTaxYearStart Then dtFrom = dtTaxYearStart
+        If dtTo > dtTaxYearEnd Then dtTo = dtTaxYearEnd
 
         Dim iDays As Integer = Helper.CalculateNumberOfDays(dtFrom, dtTo)
 

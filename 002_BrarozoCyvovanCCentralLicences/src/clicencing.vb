@@ -738,7 +738,7 @@ Public Class CLicencing
 
             FileOpen(1, Common.Globals.DataPath & "counts" & m_iProductId & ".dat", OpenMode.Binary, OpenAccess.ReadWrite, OpenShare.Default, Len(dFirst.ToShortDateString()))
 
-            FileGetObject(1, dFirst.ToShortDateString(), 1)
+            Dim oFirst As Object = Nothing : FileGetObject(1, oFirst, 1) : dFirst = CDate(oFirst)
             FileClose(1)
         End If
 
@@ -782,7 +782,7 @@ Public Class CLicencing
 
             FileOpen(1, Common.Globals.DataPath & "counts" & m_iProductId & ".dat", OpenMode.Binary, OpenAccess.ReadWrite, OpenShare.Default, Len(dFirst.ToShortDateString()))
 
-            FileGetObject(1, dFirst.ToShortDateString(), 1)
+            Dim oFirst As Object = Nothing : FileGetObject(1, oFirst, 1) : dFirst = CDate(oFirst)
             FileClose(1)
         End If
 

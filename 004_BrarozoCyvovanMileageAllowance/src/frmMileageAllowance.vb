@@ -104,7 +104,7 @@ Public Class frmMileageAllowance
         End If
 
         If Not drCurrent.Item("TotalEmployerPaid") Is DBNull.Value Then
-            txtPaidEmployer.Text = drCurrent.TotalEmployerPaid
+            txtPaidEmployer.Text = drCurrent.TotalEmployerPaid : bPaidEmployerChanged = True
         End If
 
         If Not drCurrent.Item("TaxDeducted") Is DBNull.Value Then
@@ -496,15 +496,15 @@ Public Class frmMileageAllowance
             ' stored rates. Allow1 is the figure tested against the net payment.
             Allow1 = IIf((BusinessMiles > 10000), 10000, BusinessMiles) * Rate2Below + Amount1
 
-            ' Until a key is pressed in txtPaidEmployer, every recalculation overwrites it with
-            ' Allow2. After that the user's figure is kept for the rest of this dialog.
+            ' Until a key is pressed in txtPaidEmployer or a stored payment is loaded, every
+            ' recalculation overwrites it with Allow2. After that the figure is kept.
             If bPaidEmployerChanged = False Then
                 txtPaidEmployer.Text = Allow2
             End If
 
-            ' Any difference flags the claim, whether the net payment is above or below Allow1.
-            ' Example: paid 5,000, tax deducted 0, Allow1 4,500 gives True.
-            If PaidEmployer - TaxDeducted <> Allow1 Then
+            ' A net payment below Allow1 flags the claim; one above it is the taxable excess below.
+            ' Example: paid 4,000, tax deducted 0, Allow1 4,500 gives True.
+            If PaidEmployer - TaxDeducted < Allow1 Then
                 bS232Claim = True
             Else
                 bS232Claim = False

@@ -119,7 +119,6 @@ Public Class frmRelocation
         Catch oEx As Exception
             MsgBox(oEx.Message)
         End Try
-        Me.Close()
 
     End Sub
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -224,7 +223,7 @@ Public Class frmRelocation
                     txtCostEmployee.Focus()
                 End If
             Else
-                stsBar.Text = ""
+                epPaymentByEmployee.Clear()
             End If
         End If
 

@@ -293,7 +293,7 @@ Public Class cP11d
                 ' references from the client details, in the order GetClientDetails returns them.
                 If m_TaxYear = 2003 Then
                     .Item("EmployerRef") = ClientId
-                    .Item("AccountsOfficeRef") = sCoAccountRef
+                    .Item("AccountsOfficeRef") = sCoPayeRef
                 Else
                     .Item("EmployerRef") = sCoAccountRef
                     .Item("AccountsOfficeRef") = sCoPayeRef
@@ -366,7 +366,7 @@ Public Class cP11d
         Dim dtClient As New DataTable
         Dim dtP11dbClient As New DataTable
         Dim sClientName As String
-        Dim iClientId As Short
+        Dim iClientId As Integer
 
         ' get all of the clients that have details for this tax year only if P9d has not already been generated
         With pgbInfo
@@ -405,7 +405,6 @@ Public Class cP11d
             End If
             ' confirm is a client
             If drData.Item("ClientType") = "1" Then
-                ' iClientId is a Short, so an id above 32,767 throws OverflowException here.
                 iClientId = drData.Item("ClientID")
                 ' see if has p11db
                 If IsP11dbClient(dtP11dbClient, iClientId) Then
@@ -1020,9 +1019,7 @@ Public Class cP11d
         End Try
         Try
             Call oWs1.GenerateWS4(_iclientsId, _TaxYear, "", bMultiple)
-            If oWs1.Ws4LoanCount > 2 Then
-                bPrintWs4 = True
-            End If
+            bPrintWs4 = oWs1.Ws4LoanCount > 2
             ' The loan count from WS4 is kept for the LoansCount column.
             iCarsCount = oWs1.Ws4LoanCount
         Catch ex As Exception
@@ -2261,10 +2258,10 @@ Public Class cP11d
         ' Get the clients which have a S198 claim
         Dim sSql As String
         Try
-            ' Not limited by tax year, so an S198 record from any year qualifies.
             sSql = "SELECT DISTINCTROW ClientID FROM [General]" & _
-                    " WHERE S198Claim = TRUE"
+                    " WHERE S198Claim = TRUE AND TaxYear = ?"
             oAdapter = New OleDb.OleDbDataAdapter(sSql, cnP11d)
+            oAdapter.SelectCommand.Parameters.AddWithValue("TaxYear", m_TaxYear)
             oAdapter.Fill(dsS198S336Claim, "General")
         Catch ex As Exception
             MessageBox.Show("Set up connection and dataReader of benefit db:" & vbCrLf & ex.Message)

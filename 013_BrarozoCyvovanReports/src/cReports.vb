@@ -291,7 +291,7 @@ Public Class cReports
                     End If
 
                     ' The additional charge applies only when the cost exceeds 75,000. At or
-                    ' below that figure, Cost and iDays are written as 0.
+                    ' below that figure, Cost, iDays and the additional-charge figures are written as 0.
                     If Cost > 75000 Then
                         If cr("PaymentsMadeToCost").ToString <> "" Then
                             cPaymentsToCost = cr("PaymentsMadeToCost").ToString
@@ -338,6 +338,7 @@ Public Class cReports
                     Else
                         Cost = 0
                         iDays = 0
+                        cPaymentsToCost = 0 : cShareOfCost = 0 : cTempExcess = 0 : cExcess = 0 : cCalcInterest = 0 : cRentPaidbyEmployer = 0 : cCalcRentPaid = 0 : cTempCalcRentPaid = 0 : cInterestBenefit = 0 : cRentAccom = 0 : cTotalBenefit = 0
                     End If
 
                     'Expenses 
@@ -1027,6 +1028,7 @@ Public Class cReports
                 c9Y = 0
                 c9Z = 0
                 bReInstated = False
+                dtFuelWithdrawn = Nothing
                 dFFTW = 0
                 c5ccN = 0
 
@@ -1646,7 +1648,7 @@ Public Class cReports
                                     ' Before 2005, a reinstatement in the same year clears the
                                     ' withdrawal date, so none is reported.
                                     If m_TaxYear < 2005 Then
-                                        dtFuelWithdrawn = Nothing
+                                        dtFuelWithdrawn = Nothing : bWithDrawn2 = True
                                     End If
                                 End If
                             End If
@@ -2649,9 +2651,9 @@ Public Class cReports
                         dtTempMadeDate = dtTaxYearStart
                     End If
 
-                    ' GetCompleteTaxMonths returns the number of whole tax months, between 0
-                    ' and 12.
-                    GetCompleteTaxMonths(dtTempMadeDate, dtTempDisDate, iMonths)
+                    ' GetCompleteTaxMonths returns the number of whole tax months in the year,
+                    ' between 0 and 12.
+                    GetCompleteTaxMonths(If(dtTempMadeDate < dtTaxYearStart, dtTaxYearStart, dtTempMadeDate), dtTempDisDate, iMonths)
 
                     'A - amount outstanding when made
                     If Not drLoans("outstandingMade") Is System.DBNull.Value Then
