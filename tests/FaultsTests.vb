@@ -134,6 +134,13 @@ Public Class FaultsTests
     End Sub
 
     <Fact>
+    Public Sub AnAllocationSavedWithNoDateShowsNoAvailableDateOnTheP46Car()
+        Car(2, "A1", False, Date.MinValue, Date.MinValue)
+        Assert.True(New cP11d(2013).GenerateP46Cars(2, CInt(Rows("SELECT CarsId FROM Cars")(0)(0)), 2013, False))
+        Assert.Equal("", CStr(Rows("SELECT DateMadeAvailable FROM P46Cars")(0)(0)).Trim())
+    End Sub
+
+    <Fact>
     Public Sub ALoanFromAnEarlierYearCountsOnlyItsMonthsInThisYear()
         Insert("InterestRate", "InterestRate", 5, "DateFrom", #4/6/2004#, "DateTo", #4/5/2005#)
         Insert("Loans", "ClientID", 2, "TaxYear", 2005, "OutstandingMade", 10000, "OutstandingDischarged", 10000, "MaximumOutstanding", 10000, "InterestPaid", 0, "DateMade", #4/6/2000#, "DateDischarged", #10/5/2004#, "JointBorrowers", 1)

@@ -681,7 +681,7 @@ Public Class cP11d
                         ' accessories must be shown in original acc price box
                         AccPriceAmount = IIf(IsDBNull(drCar("Accessories")), 0, drCar("Accessories"))
                         ' car available from in available box
-                        If drCar("Dateavailable") IsNot DBNull.Value Then
+                        If drCar("Dateavailable") IsNot DBNull.Value AndAlso drCar("dateAvailable") > Now.AddYears(-50) Then
                             sAvailFrom = Format(drCar("dateAvailable"), "d")
                         End If
                         ' fill in values
