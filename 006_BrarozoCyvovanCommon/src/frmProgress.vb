@@ -24,6 +24,8 @@ Public Class frmProgress
         End If
 
         CallbackForWork = Callback
+        ' BeginInvoke needs the window handle: .NET's CenterToParent makes it, Mono's does not.
+        If Not IsHandleCreated Then CreateHandle()
         ' Queued so StartWork runs only after ShowDialog's modal loop has started.
         BeginInvoke(New MethodInvoker(AddressOf StartWork))
         ShowDialog()
@@ -34,7 +36,9 @@ Public Class frmProgress
         ' The job runs on the UI thread, so the window repaints only when the job refreshes or
         ' pumps messages.
         CallbackForWork.Invoke(Me.progEmployees, Me.labelEmployee)
-        ' Disposing closes the dialog, which lets ShowDialog return.
+        ' Disposing closes the dialog, which lets ShowDialog return. Mono's modal loop re-enables
+        ' the owner only for a dialog closed first, so it is closed, then disposed.
+        Close()
         Dispose()
     End Sub
 
