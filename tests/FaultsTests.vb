@@ -238,14 +238,12 @@ Public Class FaultsTests
 
     <Fact>
     Public Sub TheUnlicensedGracePeriodEndsAWeekAfterFirstUse()
-        Dim licence As New CCentralLicences.CLicencing(3)
-        Assert.True(licence.NoLicenceGracePeriodSilent())
-        ' The counts file as the program writes it, holding a first use 30 days back.
+        ' The counts file as the program writes it, holding a first use 30 days back (ClientsTests
+        ' runs the silent check; this is the one the program shows).
         FileOpen(1, "counts3.dat", OpenMode.Binary, OpenAccess.Default, OpenShare.Default, 10)
         FilePutObject(1, Today.AddDays(-30).ToShortDateString(), 1)
         FileClose(1)
-        Assert.False(licence.NoLicenceGracePeriodSilent())
-        Assert.False(licence.NoLicenceGracePeriod())
+        Assert.False(New CCentralLicences.CLicencing(3).NoLicenceGracePeriod())
     End Sub
 
 End Class

@@ -738,7 +738,7 @@ Public Class CLicencing
 
             FileOpen(1, Common.Globals.DataPath & "counts" & m_iProductId & ".dat", OpenMode.Binary, OpenAccess.ReadWrite, OpenShare.Default, Len(dFirst.ToShortDateString()))
 
-            Dim oFirst As Object = Nothing : FileGetObject(1, oFirst, 1) : dFirst = CDate(oFirst)
+            FileGetObject(1, dFirst, 1)
             FileClose(1)
         End If
 
@@ -782,7 +782,7 @@ Public Class CLicencing
 
             FileOpen(1, Common.Globals.DataPath & "counts" & m_iProductId & ".dat", OpenMode.Binary, OpenAccess.ReadWrite, OpenShare.Default, Len(dFirst.ToShortDateString()))
 
-            Dim oFirst As Object = Nothing : FileGetObject(1, oFirst, 1) : dFirst = CDate(oFirst)
+            FileGetObject(1, dFirst, 1)
             FileClose(1)
         End If
 
