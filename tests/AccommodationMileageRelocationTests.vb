@@ -137,7 +137,7 @@ Public Class AccommodationMileageRelocationTests
                 Click(d, "btnOK")
             End Sub)
         ' 10,000 miles at 45p and 2,000 at 25p allow 5,000, so 1,000 of the 6,000 is taxable.
-        Assert.Equal("0|12000|6000|1000|1|7|2003", Sql("SELECT VehicleType, TotalMileage, TotalEmployerPaid, MileageAllowance, S232Claim, ClientId, TaxYear FROM Mileage"))
+        Assert.Equal("0|12000|6000|1000|0|7|2003", Sql("SELECT VehicleType, TotalMileage, TotalEmployerPaid, MileageAllowance, S232Claim, ClientId, TaxYear FROM Mileage"))
         Dim id = CInt(Sql("SELECT MileageId FROM Mileage"))
 
         f = New frmMileageAllowance(Nothing)
