@@ -50,7 +50,7 @@ Public Class frmBackupResore
         If lvDataLocation.Items.Count > 0 Then
             ' DataPath is joined directly to a file name here and elsewhere, so it must end with a
             ' backslash.
-            fiDataFile = New FileInfo(lvDataLocation.Items(0).SubItems(0).Text & "P11D.MDB")
+            fiDataFile = New FileInfo(lvDataLocation.Items(0).SubItems(0).Text & "p11d.mdb")
             BackupData()
         Else
             MessageBox.Show("There are no databases to backup.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -116,7 +116,7 @@ Public Class frmBackupResore
                 If BackupFile(fiDataFile.FullName, saveBackup.FileName, strError) Then
                     ' Keeps the trailing backslash, e.g. "D:\Backups\P11D_x.P11" gives
                     ' "D:\Backups\", matching how DataPath and stored folders are compared.
-                    strBackupPath = saveBackup.FileName.Substring(0, saveBackup.FileName.LastIndexOf("\") + 1)
+                    strBackupPath = saveBackup.FileName.Substring(0, saveBackup.FileName.LastIndexOfAny("\/".ToCharArray()) + 1)
 
                     If strBackupPath <> saveBackup.InitialDirectory Then
                         StoreBackupLocation(strBackupPath)
@@ -213,7 +213,7 @@ Public Class frmBackupResore
         Dim Ret As Boolean = False
         Dim intLastBackSlash As Integer
 
-        intLastBackSlash = destinationFile.LastIndexOf("\")
+        intLastBackSlash = destinationFile.LastIndexOfAny("\/".ToCharArray())
 
         Try
 
@@ -227,7 +227,7 @@ Public Class frmBackupResore
             strCentralDBDestination = destinationFile.Substring(0, intLastBackSlash + 1) + "C" + destinationFile.Substring(intLastBackSlash + 1)
             strCentralDBDestination = strCentralDBDestination.Replace(".P11", ".DTA")
 
-            strTemporaryCentralDBLocation = CreateTemporaryFile(Common.Globals.DataPath + "CentralDB.MDB")
+            strTemporaryCentralDBLocation = CreateTemporaryFile(Common.Globals.DataPath + "CentralDb.mdb")
 
             RobustCopy(strTemporaryCentralDBLocation, strCentralDBDestination)
 
@@ -395,7 +395,7 @@ Public Class frmBackupResore
                     If Not TestVirtualisation(openRestore.FileName) Then
                         str1 = openRestore.FileName
 
-                        intLastBackSlash = str1.LastIndexOf("\") + 1
+                        intLastBackSlash = str1.LastIndexOfAny("\/".ToCharArray()) + 1
 
                         strCentralFile = str1.Substring(0, intLastBackSlash) + "C" + str1.Substring(intLastBackSlash)
                         strCentralFile = strCentralFile.Replace(".P11", ".DTA")
@@ -452,7 +452,7 @@ Public Class frmBackupResore
     End Sub
 
     ''' <summary>
-    ''' Overwrites the live P11D.MDB and then CENTRALDB.MDB. If the second copy fails the main
+    ''' Overwrites the live p11d.mdb and then CentralDb.mdb. If the second copy fails the main
     ''' database has already been replaced and False is returned. The upgrade check and folder
     ''' storing run whatever the copy result.
     ''' </summary>
@@ -460,8 +460,8 @@ Public Class frmBackupResore
         Dim DB As Common.Database
         Dim strLocation As String
         Dim blnRestore As Boolean = False
-        Dim strP11DBLocation As String = Common.Globals.DataPath + "P11D.MDB"
-        Dim strCentralDBLocation As String = Common.Globals.DataPath + "CENTRALDB.MDB"
+        Dim strP11DBLocation As String = Common.Globals.DataPath + "p11d.mdb"
+        Dim strCentralDBLocation As String = Common.Globals.DataPath + "CentralDb.mdb"
 
         Cursor.Current = Cursors.WaitCursor
 
@@ -481,7 +481,7 @@ Public Class frmBackupResore
         End If
 
         ' Trailing backslash kept so the folder matches entries in BackupLocations.
-        strLocation = backupFilePath.Substring(0, backupFilePath.LastIndexOf("\") + 1)
+        strLocation = backupFilePath.Substring(0, backupFilePath.LastIndexOfAny("\/".ToCharArray()) + 1)
 
         If Not BackupLocations.Contains(strLocation) Then
             StoreBackupLocation(strLocation)
@@ -602,7 +602,7 @@ Public Class frmBackupResore
         End If
 
 
-        lastChar = directory.LastIndexOf("\")
+        lastChar = directory.LastIndexOfAny("\/".ToCharArray())
         directory = directory.Substring(0, CInt(Val(lastChar)))
         If blnResult Then
 

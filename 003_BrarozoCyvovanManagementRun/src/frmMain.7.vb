@@ -549,15 +549,15 @@ Partial Public Class frmMain
     ''' F1 opens the help contents, the same as Help &gt; Contents.
     ''' </summary>
     Protected Overrides Sub OnHelpRequested(ByVal hevent As System.Windows.Forms.HelpEventArgs)
-        Help.ShowHelp(Me, Globals.HelpPath & "p11d.chm", HelpNavigator.TableOfContents)
+        Help.ShowHelp(Me, Globals.HelpPath & "p11d.chm")
     End Sub
 
     Private Sub mnuHelpIndex_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpIndex.Click
         Dim path As String = Globals.HelpPath & "p11d.chm"
-        Help.ShowHelp(Me, path, HelpNavigator.Index)
+        Help.ShowHelp(Me, path)
     End Sub
     Private Sub mnuHelpContents_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpContents.Click
-        Help.ShowHelp(Me, Globals.HelpPath & "p11d.chm", HelpNavigator.TableOfContents)
+        Help.ShowHelp(Me, Globals.HelpPath & "p11d.chm")
     End Sub
 #End Region
 

@@ -71,7 +71,7 @@ Partial Public Class frmMain
 #End Region
 #Region " Update Notes "
     Private Sub MnuUpdateNotes_Click(ByVal _sender As System.Object, ByVal _e As System.EventArgs) Handles MnuUpdateNotes.Click
-        Help.ShowHelp(Me, Globals.HelpUpdatesPath & "p11d_updates.chm", HelpNavigator.TableOfContents)
+        Help.ShowHelp(Me, Globals.HelpUpdatesPath & "p11d_updates.chm")
     End Sub
 #End Region
 #Region " Panel "
