@@ -3,7 +3,8 @@ Imports System.IO
 ''' <summary>
 ''' Lets the user back up the main and central databases as a pair of files, list the backups in
 ''' every known folder, restore one (upgrading if needed) and delete one. A backup "X.P11" always
-''' has a partner "CX.DTA" in the same folder; restore and delete expect both.
+''' has a partner "CX.DTA" in the same folder; restore and delete expect both. Paths are split at
+''' their last \ or / (file dialogs give / where the separator is /).
 ''' </summary>
 Public Class frmBackupResore
 
@@ -50,7 +51,7 @@ Public Class frmBackupResore
         If lvDataLocation.Items.Count > 0 Then
             ' DataPath is joined directly to a file name here and elsewhere, so it must end with a
             ' backslash.
-            fiDataFile = New FileInfo(lvDataLocation.Items(0).SubItems(0).Text & "p11d.mdb")
+            fiDataFile = New FileInfo(DataFileName(lvDataLocation.Items(0).SubItems(0).Text & "P11D.MDB"))
             BackupData()
         Else
             MessageBox.Show("There are no databases to backup.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -227,7 +228,7 @@ Public Class frmBackupResore
             strCentralDBDestination = destinationFile.Substring(0, intLastBackSlash + 1) + "C" + destinationFile.Substring(intLastBackSlash + 1)
             strCentralDBDestination = strCentralDBDestination.Replace(".P11", ".DTA")
 
-            strTemporaryCentralDBLocation = CreateTemporaryFile(Common.Globals.DataPath + "CentralDb.mdb")
+            strTemporaryCentralDBLocation = CreateTemporaryFile(DataFileName(Common.Globals.DataPath + "CentralDB.MDB"))
 
             RobustCopy(strTemporaryCentralDBLocation, strCentralDBDestination)
 
@@ -452,7 +453,7 @@ Public Class frmBackupResore
     End Sub
 
     ''' <summary>
-    ''' Overwrites the live p11d.mdb and then CentralDb.mdb. If the second copy fails the main
+    ''' Overwrites the live P11D.MDB and then CENTRALDB.MDB. If the second copy fails the main
     ''' database has already been replaced and False is returned. The upgrade check and folder
     ''' storing run whatever the copy result.
     ''' </summary>
@@ -460,8 +461,8 @@ Public Class frmBackupResore
         Dim DB As Common.Database
         Dim strLocation As String
         Dim blnRestore As Boolean = False
-        Dim strP11DBLocation As String = Common.Globals.DataPath + "p11d.mdb"
-        Dim strCentralDBLocation As String = Common.Globals.DataPath + "CentralDb.mdb"
+        Dim strP11DBLocation As String = DataFileName(Common.Globals.DataPath + "P11D.MDB")
+        Dim strCentralDBLocation As String = DataFileName(Common.Globals.DataPath + "CENTRALDB.MDB")
 
         Cursor.Current = Cursors.WaitCursor
 
@@ -554,8 +555,8 @@ Public Class frmBackupResore
         Dim i As Integer = 1
         Dim fileExt, filePath, fileName As String
 
-        filePath = filePathName.Substring(0, filePathName.LastIndexOf("\") + 1)
-        fileName = filePathName.Substring(filePathName.LastIndexOf("\") + 1)
+        filePath = filePathName.Substring(0, filePathName.LastIndexOfAny("\/".ToCharArray()) + 1)
+        fileName = filePathName.Substring(filePathName.LastIndexOfAny("\/".ToCharArray()) + 1)
         fileName = fileName.Substring(0, fileName.LastIndexOf("."))
         fileExt = filePathName.Substring(filePathName.LastIndexOf("."))
 
@@ -680,7 +681,7 @@ Public Class frmBackupResore
                 Dim strBackupFiles() As String
 
                 ' Trailing backslash kept so the folder matches stored entries when it is removed.
-                strBackupPath = strP11File.Substring(0, strP11File.LastIndexOf("\") + 1)
+                strBackupPath = strP11File.Substring(0, strP11File.LastIndexOfAny("\/".ToCharArray()) + 1)
 
                 strBackupFiles = Directory.GetFiles(strBackupPath, "*.P11")
 

@@ -546,7 +546,8 @@ Partial Public Class frmMain
     End Sub
 #Region "Menu Help: Contents, Index"
     ''' <summary>
-    ''' F1 opens the help contents, the same as Help &gt; Contents.
+    ''' F1 opens the help contents, the same as Help &gt; Contents. The contents are the help file's
+    ''' opening page; Mono's HelpNavigator overloads of ShowHelp do nothing.
     ''' </summary>
     Protected Overrides Sub OnHelpRequested(ByVal hevent As System.Windows.Forms.HelpEventArgs)
         Help.ShowHelp(Me, Globals.HelpPath & "p11d.chm")
