@@ -77,16 +77,16 @@ Public Class UtilitiesTests
 
     <Fact>
     Public Sub TaxYearShowsThatYearsBenefits()
-        Dim years As New List(Of Object)
+        Dim years As New List(Of String)
         Run("", Sub(f)
                     Sql("p11d.mdb", "INSERT INTO [General] (ClientID, BenefitID, TaxYear) VALUES (2, 1, 2012), (2, 2, 2013)")
                     Employee(f)
                     Click(f, "mnuTaxYear2012")
                     For Each row As DataRow In Member(Member(f, "DsBenefits1"), "General").Rows
-                        years.Add(row("BenefitID"))
+                        years.Add(row("BenefitID").ToString())
                     Next
                 End Sub)
-        Assert.Equal({CObj(2)}, years)
+        Assert.Equal({"1"}, years)
     End Sub
 
     <Fact>
@@ -94,7 +94,7 @@ Public Class UtilitiesTests
         Dim shown As Integer
         Run("", Sub(f)
                     Sql("p11d.mdb", "INSERT INTO [General] (ClientID, BenefitID, BenefitDescription, TaxYear) VALUES (2, 1, 'Gym', 2012)")
-                    Click(f, "mnuTaxYear2012")
+                    Click(f, "mnuTaxYear2013")
                     Employee(f)
                     Click(f, "mnuBringForward")
                     shown = Member(Member(f, "DsBenefits1"), "General").Rows.Count
@@ -144,7 +144,6 @@ Public Class UtilitiesTests
     <Fact>
     Public Sub AdjustmentsAreSavedForTheEmployer()
         Run("", Sub(f)
-                    Click(f, "mnuTaxYear2012")
                     CType(Member(f, "clienttreeviewClient"), TreeView).SelectedNode = CType(Member(f, "clienttreeviewClient"), TreeView).Nodes(0)
                     Click(f, "mnuAdjustments")
                 End Sub,
@@ -185,7 +184,7 @@ Public Class UtilitiesTests
 
     <Fact>
     Public Sub HelpContentsOpensTheHelpFileInTheViewer()
-        Globals.HelpPath = AppDomain.CurrentDomain.BaseDirectory & "Help/"
+        Globals.HelpPath = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Help") & "/"
         File.WriteAllText("viewer", "#!/bin/sh" & vbLf & "echo ""$@"" > viewed" & vbLf)
         Process.Start("chmod", "+x viewer").WaitForExit()
         Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Path.GetFullPath("viewer"))
