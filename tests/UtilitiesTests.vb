@@ -10,7 +10,7 @@ Imports Brarozo.Cyvovan.Management.Run
 Public Class UtilitiesTests
     Implements IDisposable
 
-    Private ReadOnly dataPath As String = Globals.DataPath
+    Private ReadOnly dataPath As String = Globals.DataPath, configPath As String = Globals.ConfigPath, helpPath As String = Globals.HelpPath
     Private ReadOnly culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
 
     Public Sub New()
@@ -28,7 +28,7 @@ Public Class UtilitiesTests
     Public Sub Dispose() Implements IDisposable.Dispose
         Environment.CurrentDirectory = Path.GetTempPath()
         Directory.Delete(Globals.ConfigPath, True)
-        Globals.DataPath = dataPath
+        Globals.DataPath = dataPath : Globals.ConfigPath = configPath : Globals.HelpPath = helpPath
         Threading.Thread.CurrentThread.CurrentCulture = culture
     End Sub
 
