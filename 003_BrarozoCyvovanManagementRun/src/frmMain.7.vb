@@ -555,7 +555,7 @@ Partial Public Class frmMain
 
     Private Sub mnuHelpIndex_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpIndex.Click
         Dim path As String = Globals.HelpPath & "p11d.chm"
-        Help.ShowHelp(Me, path, HelpNavigator.Index)
+        Help.ShowHelp(Me, path)
     End Sub
     Private Sub mnuHelpContents_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpContents.Click
         Help.ShowHelp(Me, Globals.HelpPath & "p11d.chm")
