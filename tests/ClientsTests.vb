@@ -181,4 +181,13 @@ Public Class ClientsTests
         Assert.Equal(2, shown)
     End Sub
 
+    <Fact>
+    Public Sub UnlicensedGracePeriodEndsSevenDaysAfterFirstUse()
+        Dim counts As String = NewDataFolder() & "counts3.dat"
+        FileOpen(1, counts, OpenMode.Binary)
+        FilePutObject(1, Date.Today.AddDays(-10).ToShortDateString(), 1)
+        FileClose(1)
+        Assert.False(New CCentralLicences.CLicencing(3).NoLicenceGracePeriodSilent())
+    End Sub
+
 End Class

@@ -738,7 +738,7 @@ Public Class CLicencing
 
             FileOpen(1, Common.Globals.DataPath & "counts" & m_iProductId & ".dat", OpenMode.Binary, OpenAccess.ReadWrite, OpenShare.Default, Len(dFirst.ToShortDateString()))
 
-            FileGetObject(1, dFirst.ToShortDateString(), 1)
+            FileGetObject(1, dFirst, 1)
             FileClose(1)
         End If
 
@@ -782,7 +782,7 @@ Public Class CLicencing
 
             FileOpen(1, Common.Globals.DataPath & "counts" & m_iProductId & ".dat", OpenMode.Binary, OpenAccess.ReadWrite, OpenShare.Default, Len(dFirst.ToShortDateString()))
 
-            FileGetObject(1, dFirst.ToShortDateString(), 1)
+            FileGetObject(1, dFirst, 1)
             FileClose(1)
         End If
 
