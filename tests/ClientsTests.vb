@@ -98,8 +98,13 @@ Public Class ClientsTests
         Throw New Exception("no tree node for client " & ClientId)
     End Sub
 
+    ''' <summary>Types into a field and leaves it, so a bound field writes to its data.</summary>
     Private Shared Sub Type(ByVal f As Form, ByVal Name As String, ByVal Text As String)
-        CType(Field(f, Name), Control).Text = Text
+        Dim c As Control = Field(f, Name)
+        c.Text = Text
+        For Each b As Binding In c.DataBindings
+            b.WriteValue()
+        Next
     End Sub
 
     <Fact>
@@ -188,6 +193,25 @@ Public Class ClientsTests
         FilePutObject(1, Date.Today.AddDays(-10).ToShortDateString(), 1)
         FileClose(1)
         Assert.False(New CCentralLicences.CLicencing(3).NoLicenceGracePeriodSilent())
+    End Sub
+
+    <Fact>
+    Public Sub NewClientAddsABusinessThroughTheClientDataForm()
+        NewDataFolder()
+        Using t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each f In Application.OpenForms.OfType(Of frmClientData)().Where(Function(x) x.Visible).ToArray()
+                                       Type(f, "txtBusinessName", "Acme Ltd")
+                                       Type(f, "txtPAYEReference", "123A456")
+                                       Click(f, "btnAccept_Click")
+                                       f.Close()
+                                   Next
+                               End Sub
+            t.Start()
+            Call New objClientMaintenance().NewClient(0, 0)
+        End Using
+        Dim business = Query("CentralDb.mdb", "SELECT * FROM ClientData")
+        Assert.Equal({"0", "Acme Ltd", "123A456"}, {business.Rows(0)("ClientType"), business.Rows(0)("BusName"), business.Rows(0)("PAYEReference")})
     End Sub
 
 End Class

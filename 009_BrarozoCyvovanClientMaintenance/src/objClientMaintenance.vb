@@ -118,7 +118,8 @@ Public Class objClientMaintenance
         ' tell a saved client from a cancelled one.
         NewClient = True
         Dim objForm As New frmClientData
-        objForm.AddClient(0)
+        ' The client is added once the form's own Load has filled the data.
+        AddHandler objForm.Load, Sub() objForm.AddClient(0)
         objForm.ShowDialog()
     End Function
 
@@ -131,7 +132,7 @@ Public Class objClientMaintenance
     Public Function NewClient(ByVal iEmployerId As Integer) As Boolean
         NewClient = True
         Dim objForm As New frmClientData
-        objForm.AddClient(iEmployerId)
+        AddHandler objForm.Load, Sub() objForm.AddClient(iEmployerId)
         objForm.ShowDialog()
     End Function
 
@@ -145,7 +146,7 @@ Public Class objClientMaintenance
     Public Function NewClient(ByVal iEmployerId As Integer, ByVal iClientType As Integer) As Boolean
         NewClient = True
         Dim objForm As New frmClientData
-        objForm.AddClient(iEmployerId, iClientType)
+        AddHandler objForm.Load, Sub() objForm.AddClient(iEmployerId, iClientType)
         ' This overload opens the form through ShowNew with the client type instead of
         ' ShowDialog.
         objForm.ShowNew(iClientType)
