@@ -214,4 +214,18 @@ Public Class ClientsTests
         Assert.Equal({"0", "Acme Ltd", "123A456"}, {business.Rows(0)("ClientType"), business.Rows(0)("BusName"), business.Rows(0)("PAYEReference")})
     End Sub
 
+    <Fact>
+    Public Sub DeleteClientRemovesTheEmployeeThroughTheClientDataForm()
+        NewDataFolder()
+        Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, BusName, PAYEReference, EmployerId) VALUES ('0', 'Acme Ltd', '123/A456', 0)")
+        Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, FirstName, Surname, EmployerId) VALUES ('1', 'John', 'Smith', 1)")
+        Using Answer(Nothing)
+            Call New objClientMaintenance().DeleteClient(2)
+        End Using
+        For Each f In Application.OpenForms.OfType(Of frmClientData)().ToArray()
+            f.Close()
+        Next
+        Assert.Equal({"1"}, Query("CentralDb.mdb", "SELECT ClientId FROM ClientData").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
+    End Sub
+
 End Class

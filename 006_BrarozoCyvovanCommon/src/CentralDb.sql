@@ -17,7 +17,7 @@ CREATE TABLE ClientData (
     DateOfBirth TEXT(50),
     Male TEXT(50),
     Female TEXT(50),
-    Director YESNO,
+    Director YESNO NOT NULL DEFAULT 0,
     WorkNumber TEXT(50),
     TaxCode TEXT(50),
     BusName TEXT(50),
