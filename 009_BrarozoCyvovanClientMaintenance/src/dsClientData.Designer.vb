@@ -421,6 +421,7 @@ Partial Public Class dsClientData
             MyBase.Columns.Add(Me.columnTitle)
             Me.columnDirector = New Global.System.Data.DataColumn("Director", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDirector)
+            Me.columnDirector.DefaultValue = False
             Me.columnPAYEReference = New Global.System.Data.DataColumn("PAYEReference", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPAYEReference)
             Me.columnWorkNumber = New Global.System.Data.DataColumn("WorkNumber", GetType(String), Nothing, Global.System.Data.MappingType.Element)
