@@ -18,7 +18,7 @@ Public Class ImportTests
     Private ReadOnly tree As New List(Of String)
     Private ReadOnly driver As New Timer With {.Interval = 200}
     Private ReadOnly dta As String
-    Private button, leavers As String
+    Private button, product, leavers, fileName As String
 
     ''' <summary>A new current folder holding CentralDb.mdb from 006's script and Harbour.dta: a
     ''' business, departments Sales, Works and UNUSED, two current employees (LStatus 7), one who
@@ -70,17 +70,18 @@ Public Class ImportTests
                 messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                 f.Controls.OfType(Of Button).First().PerformClick()
             ElseIf TypeOf f Is ProductSelection Then
-                Click(f, "RadioPAYE") : Click(f, "btnOK")
+                Click(f, product) : Click(f, "btnOK")
             ElseIf TypeOf f Is LeaverSelection Then
                 Click(f, leavers) : Click(f, "btnOK")
             ElseIf f.GetType().DeclaringType Is GetType(CommonDialog) Then
-                f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = dta
+                f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
                 f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
             ElseIf TypeOf f Is frmClient AndAlso button IsNot Nothing Then
                 Dim b As String = button
                 button = Nothing
                 f.BeginInvoke(New MethodInvoker(Sub()
                                                     Click(f, b)
+                                                    If Not f.Enabled Then tree.Add("frmClient left disabled") : f.Enabled = True
                                                     For Each business As TreeNode In CType(f.Controls.Find("tvClient", True)(0), TreeView).Nodes
                                                         tree.Add(business.Text)
                                                         tree.AddRange(business.Nodes.Cast(Of TreeNode).Select(Function(n) business.Text & "/" & n.Text))
@@ -92,9 +93,11 @@ Public Class ImportTests
     End Sub
 
     ''' <summary>Opens frmClient as Client > Client select does and clicks the button there.</summary>
-    Private Sub Run(buttonName As String, leaversRadio As String)
+    Private Sub Run(buttonName As String, leaversRadio As String, Optional productRadio As String = "RadioPAYE", Optional dataFile As String = Nothing)
         button = buttonName
         leavers = leaversRadio
+        product = productRadio
+        fileName = If(dataFile, dta)
         Call New objClientMaintenance().ClientSelect()
     End Sub
 
@@ -125,6 +128,26 @@ Public Class ImportTests
         Run("btnRefreshPAYEdata", "RadioLeaverThisPeriod")
         Assert.Equal("Kate  Lane-Hill 2 Works;John P Ward 1 Sales;Sam  Gone 3 Works", Employees())
         Assert.Equal({"Harbour Tools Ltd", "Harbour Tools Ltd/Gone, Sam", "Harbour Tools Ltd/Lane-Hill, Kate", "Harbour Tools Ltd/Ward, John"}, tree)
+        Assert.Empty(messages)
+    End Sub
+
+    ''' <summary>The payroll products' files (here BRAROZO Payroll Business) hold Company,
+    ''' CompanyDepartments, Employees and EmployeePayments: an employee's department is the one of
+    ''' the latest payment, a woman is marked Female, and a leaver (ActiveStatus 3) stays out.</summary>
+    <Fact>
+    Public Sub GetFromAPayrollFileTakesTheLatestPaymentsDepartmentAndTheGender()
+        Dim mdb As String = Path.GetFullPath("Quay.mdb")
+        Sql(mdb, "CREATE TABLE Company (Name TEXT, Address1 TEXT, IROSEMail TEXT, TaxEmployerRef TEXT, PreferencesString TEXT);" &
+            "CREATE TABLE CompanyDepartments (DepartmentID INTEGER PRIMARY KEY, DepartmentName TEXT);" &
+            "CREATE TABLE Employees (EmployeeNo INTEGER PRIMARY KEY, ActiveStatus INTEGER, Forename1 TEXT, Forename2 TEXT, Surname TEXT, Male YESNO, DepartmentNo INTEGER);" &
+            "CREATE TABLE EmployeePayments (PayrollDate DATETIME, EmployeeNo INTEGER, DepartmentNo INTEGER);" &
+            "INSERT INTO Company VALUES ('Quay Bakery Ltd', '3 Quay St', 'pay@quay.example', 'AB456', '000000000000000000100000');" &
+            "INSERT INTO CompanyDepartments VALUES (10, 'Bakery'), (20, 'Shop');" &
+            "INSERT INTO Employees VALUES (1, 1, 'Bob', 'James', 'Baker', 1, 10), (2, 1, 'Sue', NULL, 'Till', 0, 10), (3, 3, 'Ex', NULL, 'Staff', 1, 10);" &
+            "INSERT INTO EmployeePayments VALUES ('2026-05-31 00:00:00', 2, 20), ('2026-04-30 00:00:00', 2, 10);")
+        Run("btnGetPAYEdata", "RadioCurrent", "RadioIPB", mdb)
+        Assert.Equal("Bob J Baker 1 Bakery;Sue  Till 2 Shop", Employees())
+        Assert.Equal("True False;False True", String.Join(";", Sql("CentralDb.mdb", "SELECT Male || ' ' || Female FROM ClientData WHERE ClientType = '1' ORDER BY ClientId").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
         Assert.Empty(messages)
     End Sub
 

@@ -638,7 +638,8 @@ Public Class PMWImport
                         cEmpl.Telephone = GetData(row, "PhoneNo")
                         cEmpl.DateOfBirth = GetPMWDate(row, "DOB")
                         cEmpl.Email = GetData(row, "EmailAddress")
-                        Select Case GetData(row, "Male")
+                        ' As text, so that False (a woman) is not taken for Nothing (no value).
+                        Select Case CStr(GetData(row, "Male"))
                             Case Is = Nothing
                             Case Is = True
                                 cEmpl.Male = True
