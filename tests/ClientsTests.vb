@@ -1,4 +1,3 @@
-Imports System.Configuration
 Imports System.Data.OleDb
 Imports System.Reflection
 Imports Brarozo.Cyvovan.ClientMaintenance
@@ -9,8 +8,8 @@ Public Class ClientsTests
 
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
 
-    ''' <summary>A new data folder holding CentralDb.mdb (and p11d.mdb when asked), set as DataPath.</summary>
-    Private Shared Function NewDataFolder(Optional ByVal WithP11d As Boolean = False) As String
+    ''' <summary>A new data folder holding CentralDb.mdb, set as DataPath.</summary>
+    Private Shared Function NewDataFolder() As String
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "clients-" & Guid.NewGuid().ToString("N")) & "/"
         IO.Directory.CreateDirectory(folder)
         Dim root As New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
@@ -23,11 +22,7 @@ Public Class ClientsTests
                 cmd.ExecuteNonQuery()
             End Using
         End Using
-        Dim settings = ConfigurationSettings.AppSettings
-        GetType(Specialized.NameObjectCollectionBase).GetProperty("IsReadOnly", Flags).SetValue(settings, False)
-        settings("DataPath") = folder
         Globals.DataPath = folder
-        If WithP11d Then Assert.True(New Database().DoUpgrade(Nothing, False, folder & "p11d.mdb"))
         Return folder
     End Function
 
@@ -103,8 +98,13 @@ Public Class ClientsTests
         Throw New Exception("no tree node for client " & ClientId)
     End Sub
 
+    ''' <summary>Types into a field and leaves it, so a bound field writes to its data.</summary>
     Private Shared Sub Type(ByVal f As Form, ByVal Name As String, ByVal Text As String)
-        CType(Field(f, Name), Control).Text = Text
+        Dim c As Control = Field(f, Name)
+        c.Text = Text
+        For Each b As Binding In c.DataBindings
+            b.WriteValue()
+        Next
     End Sub
 
     <Fact>
@@ -149,7 +149,10 @@ Public Class ClientsTests
 
     <Fact>
     Public Sub DeleteEmployeeRemovesItAndItsBenefitRows()
-        NewDataFolder(True)
+        IO.File.Create(NewDataFolder() & "p11d.mdb").Dispose()
+        For Each table In {"AccommodationRecords", "ClientCars", "ClientStatus", "General", "Loans", "Mileage", "Relocation"}
+            Exec("p11d.mdb", "CREATE TABLE " & table & " (ClientId LONG, TaxYear LONG)")
+        Next
         Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, BusName, PAYEReference, EmployerId) VALUES ('0', 'Acme Ltd', '123/A456', 0)")
         Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, FirstName, Surname, EmployerId) VALUES ('1', 'John', 'Smith', 1)")
         Exec("p11d.mdb", "INSERT INTO General (ClientId, TaxYear) VALUES (2, 2007)")
@@ -162,6 +165,67 @@ Public Class ClientsTests
         Assert.Equal(0, Query("CentralDb.mdb", "SELECT * FROM ClientData WHERE ClientId = 2").Rows.Count)
         Assert.Equal(1, Query("CentralDb.mdb", "SELECT * FROM ClientData WHERE ClientId = 1").Rows.Count)
         Assert.Equal(0, Query("p11d.mdb", "SELECT * FROM General WHERE ClientId = 2").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub EditClientOpensOnTheClientAsked()
+        NewDataFolder()
+        Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, BusName, PAYEReference, EmployerId) VALUES ('0', 'Acme Ltd', '123/A456', 0)")
+        Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, FirstName, Surname, EmployerId) VALUES ('1', 'John', 'Smith', 1)")
+        Dim shown As Integer = -1
+        Using t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each f In Application.OpenForms.OfType(Of frmClientData)().ToArray()
+                                       shown = CType(Field(f, "tvClient"), TreeView).SelectedNode.Tag.ClientId
+                                       f.Close()
+                                   Next
+                               End Sub
+            t.Start()
+            Call New objClientMaintenance().EditClient(2)
+        End Using
+        Assert.Equal(2, shown)
+    End Sub
+
+    <Fact>
+    Public Sub UnlicensedGracePeriodEndsSevenDaysAfterFirstUse()
+        Dim counts As String = NewDataFolder() & "counts3.dat"
+        FileOpen(1, counts, OpenMode.Binary)
+        FilePutObject(1, Date.Today.AddDays(-10).ToShortDateString(), 1)
+        FileClose(1)
+        Assert.False(New CCentralLicences.CLicencing(3).NoLicenceGracePeriodSilent())
+    End Sub
+
+    <Fact>
+    Public Sub NewClientAddsABusinessThroughTheClientDataForm()
+        NewDataFolder()
+        Using t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each f In Application.OpenForms.OfType(Of frmClientData)().Where(Function(x) x.Visible).ToArray()
+                                       Type(f, "txtBusinessName", "Acme Ltd")
+                                       Type(f, "txtPAYEReference", "123A456")
+                                       Click(f, "btnAccept_Click")
+                                       f.Close()
+                                   Next
+                               End Sub
+            t.Start()
+            Call New objClientMaintenance().NewClient(0, 0)
+        End Using
+        Dim business = Query("CentralDb.mdb", "SELECT * FROM ClientData")
+        Assert.Equal({"0", "Acme Ltd", "123A456"}, {business.Rows(0)("ClientType"), business.Rows(0)("BusName"), business.Rows(0)("PAYEReference")})
+    End Sub
+
+    <Fact>
+    Public Sub DeleteClientRemovesTheEmployeeThroughTheClientDataForm()
+        NewDataFolder()
+        Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, BusName, PAYEReference, EmployerId) VALUES ('0', 'Acme Ltd', '123/A456', 0)")
+        Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, FirstName, Surname, EmployerId) VALUES ('1', 'John', 'Smith', 1)")
+        Using Answer(Nothing)
+            Call New objClientMaintenance().DeleteClient(2)
+        End Using
+        For Each f In Application.OpenForms.OfType(Of frmClientData)().ToArray()
+            f.Close()
+        Next
+        Assert.Equal({"1"}, Query("CentralDb.mdb", "SELECT ClientId FROM ClientData").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
     End Sub
 
 End Class
