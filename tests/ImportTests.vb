@@ -64,18 +64,24 @@ Public Class ImportTests
     End Sub
 
     Private Sub Drive()
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-            If Not f.Visible Then Continue For
-            If f.GetType().DeclaringType Is GetType(MessageBox) Then
-                messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                f.Controls.OfType(Of Button).First().PerformClick()
-            ElseIf TypeOf f Is ProductSelection Then
+        Dim forms As Form() = Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible).ToArray()
+        Dim box As Form = forms.FirstOrDefault(Function(x) x.GetType().DeclaringType Is GetType(MessageBox))
+        If box IsNot Nothing Then
+            ' Mono's file dialog tells of a remembered folder that is gone: not the program's message.
+            If Not forms.Any(Function(x) x.GetType().DeclaringType Is GetType(CommonDialog)) Then messages.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+            box.Controls.OfType(Of Button).First().PerformClick()
+            Return
+        End If
+        For Each f As Form In forms
+            If TypeOf f Is ProductSelection Then
                 Click(f, product) : Click(f, "btnOK")
             ElseIf TypeOf f Is LeaverSelection Then
                 Click(f, leavers) : Click(f, "btnOK")
             ElseIf f.GetType().DeclaringType Is GetType(CommonDialog) Then
-                f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
-                f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                ' Into the file's folder first (Mono's dialog opens in the folder it last showed), then the file.
+                Dim inFolder As Boolean = f.Controls.OfType(Of ComboBox).Any(Function(c) c.GetType().Name = "DirComboBox" AndAlso c.Text = Path.GetFileName(Path.GetDirectoryName(fileName)))
+                f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox)).Text = If(inFolder, fileName, Path.GetDirectoryName(fileName))
+                f.BeginInvoke(New MethodInvoker(AddressOf f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick))
             ElseIf TypeOf f Is frmClient AndAlso button IsNot Nothing Then
                 Dim b As String = button
                 button = Nothing
