@@ -16,8 +16,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub LoadForm()
         dtColumnWidths = fillColumnWidthsTable()
-        FillClientDataSet(objClient.GetClientTable(m_ProductCode, 0, True), 0, True)
-        LoadTreeView()
+        ReloadClients()
         clienttreeviewClient.ContextMenu = ctxmnuClienttreeView
         ' The grids are read-only, so their lists offer no new row (Mono's DataGrid fails when an
         ' empty grid that offers one gets the focus).
@@ -149,7 +148,8 @@ Partial Public Class frmMain
     End Function
 
     ''' <summary>
-    ''' Reads the clients again after they were added, edited or restored, and rebuilds the tree.
+    ''' Reads the clients and rebuilds the tree: at load, and after clients were added, edited or
+    ''' restored.
     ''' </summary>
     Private Sub ReloadClients()
         FillClientDataSet(objClient.GetClientTable(m_ProductCode, 0, True), 0, True)
