@@ -19,6 +19,20 @@ Public Class ControlsTests
         End Using
     End Sub
 
+    ''' <summary>A date typed into the picker's box: digits, the separator and Backspace reach
+    ''' the box, a letter does not.</summary>
+    <Fact>
+    Public Sub DatePickerBoxTakesTypedDigitsAndRefusesLetters()
+        Using form As New Form(), picker As New DateTimePicker()
+            form.Controls.Add(picker)
+            Dim keyPress = GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim handled = From c In "1/" & ChrW(8) & "a"
+                          Let e = New KeyPressEventArgs(c)
+                          Select keyPress.Invoke(picker.DateTextBox, {e}) Is Nothing AndAlso e.Handled
+            Assert.Equal({False, False, False, True}, handled.ToArray())
+        End Using
+    End Sub
+
     <Fact>
     Public Sub PasswordBoxMasksWhatIsTyped()
         Using box As New PasswordBox()

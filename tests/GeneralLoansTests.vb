@@ -93,7 +93,7 @@ Public Class GeneralLoansTests
 
     <Fact>
     Public Sub AddedGeneralBenefitIsSavedWithCostLessMadeGood()
-        NewDataFile(Medical)
+        NewDataFile(Medical, "INSERT INTO SubBenefit VALUES (11, 0, 'Insurance'), (11, 1, 'Treatment')")
         Dim form As New Records(2005)
         OnShown(form, Sub()
                           Type(form, "txtTypeID", "11")
@@ -107,6 +107,8 @@ Public Class GeneralLoansTests
         Assert.Equal({7, 2005, 11}, {CInt(row("ClientID")), CInt(row("TaxYear")), CInt(row("BenefitID"))})
         Assert.Equal("Medical", row("BenefitDescription"))
         Assert.Equal(70D, CDec(row("Total")))
+        ' The sub-benefit the combo shows, the first, untouched.
+        Assert.Equal(0, row("SubBenefitId"))
     End Sub
 
     <Fact>

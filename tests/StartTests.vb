@@ -43,17 +43,48 @@ Public Class StartTests
     Public Sub SelectingAnEmployeeShowsTheirBenefitsOfTheTaxYear()
         Dim iRows As Integer = -1
         RunMain("", Sub(f)
-                        Using cn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=P11d.mdb")
-                            cn.Open()
-                            Call New OleDbCommand("INSERT INTO [General] (ClientID, BenefitID, Cost, TaxYear) VALUES (2, 5, 100, 2013)", cn).ExecuteNonQuery()
-                            Call New OleDbCommand("INSERT INTO [General] (ClientID, BenefitID, Cost, TaxYear) VALUES (2, 5, 100, 2012)", cn).ExecuteNonQuery()
-                        End Using
+                        P11dSql("INSERT INTO [General] (ClientID, BenefitID, Cost, TaxYear) VALUES (2, 5, 100, 2013)",
+                                "INSERT INTO [General] (ClientID, BenefitID, Cost, TaxYear) VALUES (2, 5, 100, 2012)")
                         Dim tree As TreeView = CType(f.Controls.Find("clienttreeviewClient", True)(0), TreeView)
                         tree.SelectedNode = tree.Nodes(0).Nodes(0)
                         Dim grid As DataGrid = CType(f.Controls.Find("dgridGeneralBenefits", True)(0), DataGrid)
                         iRows = f.BindingContext(grid.DataSource, grid.DataMember).Count
                     End Sub)
         Assert.Equal(1, iRows)
+    End Sub
+
+    ''' <summary>
+    ''' The employee's Cars tab, shown again after the business: the allocation the user clicks
+    ''' (the grid's MouseUp makes it the current cell) is the one Edit and Delete Allocation read,
+    ''' and entering the grid does not throw.
+    ''' </summary>
+    <Fact>
+    Public Sub TheClickedCarAllocationIsTheOneEditedOrDeleted()
+        Dim iRow As Integer = -1
+        RunMain("", Sub(f)
+                        P11dSql("INSERT INTO Cars (BusinessId, RegNo, Make, Model) VALUES (1, 'AB12CDE', 'Ford', 'Focus'), (1, 'XY34FGH', 'Vauxhall', 'Astra')",
+                                "INSERT INTO ClientCars (ClientId, CarsId, RecordType) VALUES (2, 1, 1), (2, 2, 3)")
+                        Dim tree As TreeView = CType(f.Controls.Find("clienttreeviewClient", True)(0), TreeView)
+                        Dim grid As DataGrid = CType(f.Controls.Find("dgridCars", True)(0), DataGrid)
+                        For Each node As TreeNode In {tree.Nodes(0), tree.Nodes(0).Nodes(0), tree.Nodes(0), tree.Nodes(0).Nodes(0)}
+                            tree.SelectedNode = node
+                            Application.DoEvents()
+                        Next
+                        grid.Focus()
+                        grid.CurrentCell = New DataGridCell(1, 0)
+                        iRow = grid.CurrentCell.RowNumber
+                    End Sub)
+        Assert.Equal(1, iRow)
+    End Sub
+
+    ''' <summary>Runs the statements on the P11d.mdb that the started program made.</summary>
+    Private Shared Sub P11dSql(ParamArray statements As String())
+        Using cn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=P11d.mdb")
+            cn.Open()
+            For Each statement In statements
+                Call New OleDbCommand(statement, cn).ExecuteNonQuery()
+            Next
+        End Using
     End Sub
 
     ''' <summary>

@@ -89,53 +89,58 @@ Partial Public Class frmMain
 
 #Region "Refresh the benefit tabs"
     Private Sub RefreshBenefitsTable(ByVal ClientId As Integer)
-        DsBenefits1.General.Clear()
         daGeneralBenefits.SelectCommand.Parameters("ClientID").Value = ClientId
         daGeneralBenefits.SelectCommand.Parameters("TaxYear").Value = m_taxYear
-        daGeneralBenefits.Fill(DsBenefits1.General)
+        RefillGrid(dgridGeneralBenefits, DsBenefits1.General, daGeneralBenefits)
     End Sub
 
     Private Sub RefreshLoansTable(ByVal ClientId As Integer)
-        DsBenefits1.Loans.Clear()
         daLoanBenefits.SelectCommand.Parameters("ClientID").Value = ClientId
         daLoanBenefits.SelectCommand.Parameters("TaxYear").Value = m_taxYear
-        daLoanBenefits.Fill(DsBenefits1.Loans)
+        RefillGrid(dgridLoanBenefits, DsBenefits1.Loans, daLoanBenefits)
     End Sub
 
     Private Sub RefreshAccommodationTable(ByVal ClientId As Integer)
-        DsBenefits1.AccommodationRecords.Clear()
         daAccommodation.SelectCommand.Parameters("ClientID").Value = ClientId
         daAccommodation.SelectCommand.Parameters("TaxYear").Value = m_taxYear
-        daAccommodation.Fill(DsBenefits1.AccommodationRecords)
+        RefillGrid(dgridAccom, DsBenefits1.AccommodationRecords, daAccommodation)
     End Sub
 
     Private Sub RefreshRelocationTable(ByVal ClientId As Integer)
-        DsBenefits1.Relocation.Clear()
         daRelocation.SelectCommand.Parameters("ClientId").Value = ClientId
         daRelocation.SelectCommand.Parameters("TaxYear").Value = m_taxYear
-        daRelocation.Fill(DsBenefits1.Relocation)
+        RefillGrid(dgridRelocation, DsBenefits1.Relocation, daRelocation)
     End Sub
 
     Private Sub RefreshMileageTable(ByVal ClientId As Integer)
-        DsBenefits1.Mileage.Clear()
         daMileage.SelectCommand.Parameters("ClientId").Value = ClientId
         daMileage.SelectCommand.Parameters("TaxYear").Value = m_taxYear
-        daMileage.Fill(DsBenefits1.Mileage)
+        RefillGrid(dgridMileage, DsBenefits1.Mileage, daMileage)
     End Sub
 
     ''' <summary>
     ''' An employee's car allocations (Cars tab), or a business's own cars (BusinessCars).
     ''' </summary>
     Private Sub RefreshCarsTable(ByVal ClientId As Integer)
-        DsBenefits1.Cars.Clear()
-        DsBenefits1.BusinessCars.Clear()
-        If m_bIsEmployeeSelected Then
-            daClientCars.SelectCommand.Parameters("ClientId").Value = ClientId
-            daClientCars.Fill(DsBenefits1.Cars)
-        Else
-            daBusinessCars.SelectCommand.Parameters("BusinessId").Value = ClientId
-            daBusinessCars.Fill(DsBenefits1.BusinessCars)
-        End If
+        daClientCars.SelectCommand.Parameters("ClientId").Value = ClientId
+        daBusinessCars.SelectCommand.Parameters("BusinessId").Value = ClientId
+        ' The other view's table is emptied.
+        RefillGrid(dgridCars, DsBenefits1.Cars, If(m_bIsEmployeeSelected, daClientCars, Nothing))
+        RefillGrid(dgridBusinessCars, DsBenefits1.BusinessCars, If(m_bIsEmployeeSelected, Nothing, daBusinessCars))
+    End Sub
+
+    ''' <summary>
+    ''' Reads a tab's rows again (with no adapter, empties them) with the grid unbound meanwhile.
+    ''' Mono's DataGrid throws inside its CurrentCell setter when its table is emptied or refilled
+    ''' while bound, and from then on ignores the CurrentCell that the edit and delete handlers read,
+    ''' or keeps an empty row list that throws when the grid is entered.
+    ''' </summary>
+    Private Sub RefillGrid(ByVal grid As DataGrid, ByVal table As DataTable, ByVal adapter As OleDb.OleDbDataAdapter)
+        Dim sMember As String = grid.DataMember
+        grid.SetDataBinding(Nothing, "")
+        table.Clear()
+        If adapter IsNot Nothing Then adapter.Fill(table)
+        grid.SetDataBinding(DsBenefits1, sMember)
     End Sub
 #End Region
 

@@ -1216,9 +1216,11 @@ namespace Brarozo.Cyvovan.Controls.Extended
                 Focus();
                 return;
             }
-            // Backspace, Ctrl+C, Ctrl+V and Ctrl+X are passed on unchanged.
+            // Backspace, Ctrl+C, Ctrl+V and Ctrl+X are passed on unchanged. The picker's KeyPress is
+            // raised on a copy: Mono's picker edits its own date there and marks the key handled,
+            // which would keep it out of the box.
             if (e.KeyChar == 8 | e.KeyChar == 3 | e.KeyChar == 22 | e.KeyChar == 24 | e.KeyChar == 27) {
-                base.OnKeyPress(e);
+                base.OnKeyPress(new System.Windows.Forms.KeyPressEventArgs(e.KeyChar));
                 return;
             }
             // Enter moves to the next control. The Leave that follows performs the validation.
@@ -1236,7 +1238,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
                 ErrorMessage.SetError(this, "Invalid character.");
             } else
             {
-                base.OnKeyPress(e);
+                base.OnKeyPress(new System.Windows.Forms.KeyPressEventArgs(e.KeyChar));
                 ErrorMessage.SetError(this, "");
             }
         }

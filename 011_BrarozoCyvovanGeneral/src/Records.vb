@@ -477,6 +477,9 @@ Public Class Records
             Else
                 comboSubBenefit.Visible = True
                 labelOfType.Visible = True
+                ' The combo shows the first sub-benefit; Mono leaves its index at -1 when the list
+                ' is refilled, which would store none.
+                comboSubBenefit.SelectedIndex = 0
             End If
 
             'default fields

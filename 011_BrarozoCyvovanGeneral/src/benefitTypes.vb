@@ -34,8 +34,12 @@ Public Class BenefitTypes
 
         FillDataSet(myDataSet)
         ' Clearing before the merge makes a reload replace the rows instead of adding duplicates.
+        ' The grid is unbound meanwhile: Mono's DataGrid throws when a read-only grid's table is
+        ' emptied or refilled while bound, and then when the grid is entered.
+        grdTypes.DataSource = Nothing
         DsBenefitTypes1.Clear()
         DsBenefitTypes1.Merge(myDataSet)
+        grdTypes.DataSource = DsBenefitTypes1.BenefitDescription
 
     End Sub
 

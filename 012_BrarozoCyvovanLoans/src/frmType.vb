@@ -24,9 +24,12 @@ Public Class frmType
 
         FillDataSet(dataSet)
 
-        ' merge it with the main data set
+        ' merge it with the main data set, the grid unbound meanwhile: Mono's DataGrid throws when
+        ' a read-only grid's table is emptied or refilled while bound, and then when it is entered.
+        grdTypes.DataSource = Nothing
         DsTypes1.Clear()
         DsTypes1.Merge(dataSet)
+        grdTypes.DataSource = DsTypes1.LoanTypes
 
     End Sub
 
