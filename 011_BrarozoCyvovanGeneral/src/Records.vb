@@ -479,7 +479,7 @@ Public Class Records
                 labelOfType.Visible = True
                 ' The combo shows the first sub-benefit; Mono leaves its index at -1 when the list
                 ' is refilled, which would store none.
-                comboSubBenefit.SelectedIndex = 0
+                If comboSubBenefit.Items.Count > 0 Then comboSubBenefit.SelectedIndex = 0
             End If
 
             'default fields
