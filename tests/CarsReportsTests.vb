@@ -160,7 +160,7 @@ Public Class CarsReportsTests
 
         Dim alloc = Rows("SELECT * FROM ClientCars ORDER BY CarsId")
         Assert.Equal(#10/10/2012#, CDate(alloc(0)("DateWithdrawn")))
-        Assert.Equal(2, CInt(alloc(0)("RecordType")))
+        Assert.Equal(5, CInt(alloc(0)("RecordType")))
         Assert.Equal(#10/10/2012#, CDate(alloc(1)("DateAvailable")))
         Assert.Equal("OLD1", alloc(1)("ReplacingRegNo"))
 

@@ -77,6 +77,26 @@ Public Class StartTests
         Assert.Equal(1, iRow)
     End Sub
 
+    ''' <summary>
+    ''' An unlicensed copy first used 8 days ago (counts3.dat holds that date) is past its 7-day
+    ''' grace period: the business's report buttons are off.
+    ''' </summary>
+    <Fact>
+    Public Sub PastTheGracePeriodTheReportsAreOff()
+        Dim bReports As Boolean = True
+        RunMain("", Sub(f)
+                        Dim tree As TreeView = CType(f.Controls.Find("clienttreeviewClient", True)(0), TreeView)
+                        tree.SelectedNode = tree.Nodes(0)
+                        bReports = f.Controls.Find("btnP11D", True)(0).Enabled
+                    End Sub,
+                Sub()
+                    FileOpen(1, "counts3.dat", OpenMode.Binary)
+                    FilePutObject(1, Today.AddDays(-8).ToShortDateString(), 1)
+                    FileClose(1)
+                End Sub)
+        Assert.False(bReports)
+    End Sub
+
     ''' <summary>Runs the statements on the P11d.mdb that the started program made.</summary>
     Private Shared Sub P11dSql(ParamArray statements As String())
         Using cn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=P11d.mdb")
@@ -90,10 +110,10 @@ Public Class StartTests
     ''' <summary>
     ''' Runs Sub Main in a new data folder whose CentralDb is made from 006's script plus a business,
     ''' its employee and sExtraSql; message boxes are closed, the password form is sent an empty
-    ''' password, and frmMain is closed once its tree is read (and onMain has run on it). Returns
-    ''' what was seen, in order.
+    ''' password, and frmMain is closed once its tree is read (and onMain has run on it); beforeMain
+    ''' runs in the data folder just before Sub Main. Returns what was seen, in order.
     ''' </summary>
-    Private Function RunMain(ByVal sExtraSql As String, Optional ByVal onMain As Action(Of Form) = Nothing) As List(Of String)
+    Private Function RunMain(ByVal sExtraSql As String, Optional ByVal onMain As Action(Of Form) = Nothing, Optional ByVal beforeMain As Action = Nothing) As List(Of String)
         Dim dir As String = Path.Combine(Path.GetTempPath(), "p11d-start-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
         Environment.CurrentDirectory = dir
@@ -134,6 +154,7 @@ Public Class StartTests
                     Next
                 End Sub
             driver.Start()
+            beforeMain?.Invoke()
             Main.Main()
         End Using
         Return steps

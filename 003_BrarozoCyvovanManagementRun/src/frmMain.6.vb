@@ -248,8 +248,8 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Walks every employee of m_EmployerId and prints a P46(Car) for each employee who has at
-    ''' least one car allocation. Employees with no allocations are skipped without a message.
+    ''' Walks every employee of m_EmployerId and prints a P46(Car) for each of their car
+    ''' allocations. Employees with no allocations are skipped without a message.
     ''' </summary>
     Private Sub GenerateEmployerP46()
         Dim P11dRep As New cP11d(m_taxYear)
@@ -282,19 +282,19 @@ Partial Public Class frmMain
                 objClient.GetClientField(drowEmployee("ClientId"), "NiNO", strNINo)
 
                 If strNINo.Length > 0 Then
-                    'print report for employee
-                    bNoCars = False
+                    'print report for each of the employee's allocations
+                    For Each drowCar As DataRow In tblCarsClient.Rows
+                        bNoCars = False
 
-                    ' Only the first allocation row is passed, so each employee gets at most one
-                    ' P46 per run. Its ClientId comes from the allocation row, not from
-                    ' m_ClientId.
-                    If P11dRep.GenerateP46Cars(tblCarsClient.Rows(0)("ClientId"), tblCarsClient.Rows(0)("CarsId"), m_taxYear, bNoCars) Then
-                        CallReport(sP46Report)
-                    Else
-                        If Not bNoCars Then
-                            MessageBox.Show("There is no information")
+                        ' Its ClientId comes from the allocation row, not from m_ClientId.
+                        If P11dRep.GenerateP46Cars(drowCar("ClientId"), drowCar("CarsId"), m_taxYear, bNoCars) Then
+                            CallReport(sP46Report)
+                        Else
+                            If Not bNoCars Then
+                                MessageBox.Show("There is no information")
+                            End If
                         End If
-                    End If
+                    Next
                 Else
                     'no NI number
                     Dim strFirstName As String = ""

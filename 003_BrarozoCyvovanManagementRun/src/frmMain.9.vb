@@ -32,6 +32,8 @@ Partial Public Class frmMain
         m_ClientName = ""
         m_EmployerId = 0
         m_bIsEmployeeSelected = False
+        ' The licence check without its messages (Main's shows them): unlicensed, the reports are off.
+        bNotLicensed = Not New CCentralLicences.CLicencing(3).IsLicencedSilent()
         ' The column widths are only known from here on, so the grids are sized from now.
         AddHandler Me.Resize, AddressOf frmMain_Resize
     End Sub

@@ -439,12 +439,12 @@ Public Class frmAllocation
                 If (sCarDate = "" And cRepAllocation.DateWithdrawn < Now.AddYears(-50)) Then
                     'set the date withdrawn on the record we are replacing
                     cRepAllocation.DateWithdrawn = dtpReplaced.Text
-                    cRepAllocation.RecordType = 2
+                    cRepAllocation.RecordType = 5
                     Exit For
                 ElseIf cRepAllocation.DateWithdrawn = sCarDate Then
                     'set the date withdrawn on the record we are replacing
                     cRepAllocation.DateWithdrawn = dtpReplaced.Text
-                    cRepAllocation.RecordType = 2
+                    cRepAllocation.RecordType = 5
                     Exit For
                 End If
             Next

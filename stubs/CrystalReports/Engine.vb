@@ -1,10 +1,12 @@
 ' Stands for Crystal Reports' engine (CrystalDecisions.CrystalReports.Engine). A report
 ' definition here is a plain text file: one line "table NAME DATAFILE" for each table the report
 ' shows (DATAFILE the data file it was designed against), "formula NAME" for its formula fields,
-' and lines starting with ' as comments. The report's "rendering" is the rows of those tables,
-' read from the data file each table's Location points at.
+' "select NAME CONDITION" for a table's record selection (an SQL condition in which {@FORMULA}
+' stands for that formula field's value), and lines starting with ' as comments. The report's
+' "rendering" is the rows of those tables, read from the data file each table's Location points at.
 Imports System.Data.OleDb
 Imports System.IO
+Imports System.Text.RegularExpressions
 Imports CrystalDecisions.Shared
 
 Namespace CrystalDecisions.CrystalReports.Engine
@@ -31,6 +33,8 @@ Namespace CrystalDecisions.CrystalReports.Engine
                         m_Database.Tables.Add(New Table(sParts(1), If(sParts.Length > 2, sParts(2), "")))
                     Case "formula"
                         Dim fDeclared As FormulaFieldDefinition = m_DataDefinition.FormulaFields.Item(sParts(1))
+                    Case "select"
+                        m_Database.Tables.Find(Function(t) t.Name = sParts(1)).Selection = sParts(2)
                 End Select
             Next
         End Sub
@@ -80,6 +84,11 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 Try
                     Using cn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & tTable.Location)
                         Dim da As New OleDbDataAdapter("SELECT * FROM [" & tTable.Name & "]", cn)
+                        ' A record selection gets the values of the formula fields it names as parameters, in order.
+                        If tTable.Selection <> "" Then da.SelectCommand.CommandText &= " WHERE " & Regex.Replace(tTable.Selection, "\{@\w+\}", "?")
+                        For Each mField As Match In Regex.Matches(tTable.Selection, "\{@(\w+)\}")
+                            da.SelectCommand.Parameters.AddWithValue(mField.Groups(1).Value, m_DataDefinition.FormulaFields.Item(mField.Groups(1).Value).Text.Trim("'"c))
+                        Next
                         da.Fill(dt)
                     End Using
                 Catch ex As Exception
@@ -169,6 +178,9 @@ Namespace CrystalDecisions.CrystalReports.Engine
 
         ' The data file the table's rows are read from.
         Public Property Location As String
+
+        ' The record selection: an SQL condition on the table's rows ("" for all of them).
+        Public Property Selection As String = ""
     End Class
 
     Public Class DataDefinition
