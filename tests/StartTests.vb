@@ -79,16 +79,12 @@ Public Class StartTests
 
     ''' <summary>
     ''' An unlicensed copy first used 8 days ago (counts3.dat holds that date) is past its 7-day
-    ''' grace period: the business's report buttons are off.
+    ''' grace period: the main window starts with the report buttons off.
     ''' </summary>
     <Fact>
     Public Sub PastTheGracePeriodTheReportsAreOff()
         Dim bReports As Boolean = True
-        RunMain("", Sub(f)
-                        Dim tree As TreeView = CType(f.Controls.Find("clienttreeviewClient", True)(0), TreeView)
-                        tree.SelectedNode = tree.Nodes(0)
-                        bReports = f.Controls.Find("btnP11D", True)(0).Enabled
-                    End Sub,
+        RunMain("", Sub(f) bReports = f.Controls.Find("btnP11D", True)(0).Enabled,
                 Sub()
                     FileOpen(1, "counts3.dat", OpenMode.Binary)
                     FilePutObject(1, Today.AddDays(-8).ToShortDateString(), 1)

@@ -34,6 +34,7 @@ Partial Public Class frmMain
         m_bIsEmployeeSelected = False
         ' The licence check without its messages (Main's shows them): unlicensed, the reports are off.
         bNotLicensed = Not New CCentralLicences.CLicencing(3).IsLicencedSilent()
+        If bNotLicensed Then SetMenuOptions(m_ClientId, False, "0")
         ' The column widths are only known from here on, so the grids are sized from now.
         AddHandler Me.Resize, AddressOf frmMain_Resize
     End Sub
