@@ -155,8 +155,9 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
-    Public Sub CompanyCarReportNamesTheBusinessAndShowsItsCars()
-        Sql("P11d.mdb", "INSERT INTO Cars (CarsId, BusinessId, RegNo, PriceNew) VALUES (1, 1, 'AB12CDE', 20000)")
+    Public Sub CompanyCarReportNamesTheBusinessAndShowsItsCarsAlone()
+        ' Another business's car comes first in the table; the report selects the client's own.
+        Sql("P11d.mdb", "INSERT INTO Cars (CarsId, BusinessId, RegNo, PriceNew) VALUES (1, 9, 'ZZ99ZZZ', 1), (2, 1, 'AB12CDE', 20000)")
         Using form As New Management.Run.Reports("CompanyCarReport.rpt", "Acme Ltd", "1")
             form.Show()
             Assert.Contains(Controls(form).OfType(Of Label), Function(l) l.Text.Contains("fCompanyName = 'Acme Ltd'"))
