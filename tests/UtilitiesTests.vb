@@ -10,7 +10,7 @@ Imports Brarozo.Cyvovan.Management.Run
 Public Class UtilitiesTests
     Implements IDisposable
 
-    Private ReadOnly dataPath As String = Globals.DataPath, configPath As String = Globals.ConfigPath, helpPath As String = Globals.HelpPath
+    Private ReadOnly dataPath As String = Globals.DataPath, configPath As String = Globals.ConfigPath, helpPath As String = Globals.HelpPath, reportsPath As String = Globals.ReportsPath
     Private ReadOnly culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
 
     Public Sub New()
@@ -28,7 +28,7 @@ Public Class UtilitiesTests
     Public Sub Dispose() Implements IDisposable.Dispose
         Environment.CurrentDirectory = Path.GetTempPath()
         Directory.Delete(Globals.ConfigPath, True)
-        Globals.DataPath = dataPath : Globals.ConfigPath = configPath : Globals.HelpPath = helpPath
+        Globals.DataPath = dataPath : Globals.ConfigPath = configPath : Globals.HelpPath = helpPath : Globals.ReportsPath = reportsPath
         Threading.Thread.CurrentThread.CurrentCulture = culture
     End Sub
 
@@ -101,6 +101,75 @@ Public Class UtilitiesTests
                 End Sub)
         Assert.Equal(1, shown)
         Assert.Equal("2012,2013", Sql("p11d.mdb", "SELECT group_concat(TaxYear) FROM (SELECT TaxYear FROM [General] WHERE BenefitDescription = 'Gym' ORDER BY TaxYear)"))
+    End Sub
+
+    ''' <summary>A second Bring Forward asks first, with ConfigPath relative as App.config has it.</summary>
+    <Fact>
+    Public Sub ASecondBringForwardAsksFirst()
+        Directory.CreateDirectory("Data")
+        Globals.ConfigPath = "Data"
+        Dim seen = Run("", Sub(f)
+                               Click(f, "mnuBringForward")
+                               Click(f, "mnuBringForward")
+                           End Sub)
+        Globals.ConfigPath = Environment.CurrentDirectory
+        Assert.Contains("You may have already brought forward information from last year. Do you wish to continue?", seen)
+    End Sub
+
+    ''' <summary>Deleting the clicked last general benefit, then clicking the row left, makes that
+    ''' row current (Mono's grid kept the deleted row selected and threw).</summary>
+    <Fact>
+    Public Sub AfterADeleteAnotherRowCanBeClicked()
+        Dim row As Integer = -1
+        Run("", Sub(f)
+                    Dim grid As DataGrid = Member(f, "dgridGeneralBenefits")
+                    Sql("p11d.mdb", "INSERT INTO [General] (ClientID, BenefitID, BenefitDescription, Cost, AmountGood, Total, [YesNo], Trading, S198Claim, TaxYear) VALUES (2, 11, 'Medical', 100, 0, 100, 0, 0, 0, 2013), (2, 11, 'Medical', 50, 0, 50, 0, 0, 0, 2013)")
+                    Employee(f)
+                    Dim clickRow = Sub(r As Integer)
+                                       Dim cell = grid.GetCellBounds(r, 0)
+                                       For Each raise In {"OnMouseDown", "OnMouseUp"}
+                                           GetType(DataGrid).GetMethod(raise, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New MouseEventArgs(MouseButtons.Left, 1, cell.X + 2, cell.Y + 2, 0)})
+                                       Next
+                                   End Sub
+                    clickRow(1)
+                    Press(f, "btnDeleteBenefit")
+                    clickRow(0)
+                    row = grid.CurrentCell.RowNumber
+                End Sub, Sub(d) Press(d, "btnUpdate"))
+        Assert.Equal(0, row)
+    End Sub
+
+    <Fact>
+    Public Sub AGeneralBenefitWithNoTypeIsNotSaved()
+        Dim seen = Run("", Sub(f)
+                               Employee(f)
+                               Click(f, "mnuitemAddGeneral")
+                           End Sub,
+                       Sub(d)
+                           d.Controls.Find("txtCost", True)(0).Text = "100"
+                           Press(d, "btnUpdate")
+                       End Sub)
+        Assert.Contains("Please add a type for this receipt", seen)
+        Assert.Equal(0L, Sql("p11d.mdb", "SELECT count(*) FROM [General]"))
+    End Sub
+
+    ''' <summary>Work sheet 3, offered blank, opens for a registered business's employee with no vans.</summary>
+    <Fact>
+    Public Sub WorkSheet3OpensWithNoVans()
+        Globals.ReportsPath = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Reports") & "/"
+        Sql("CentralDb.mdb", "INSERT INTO Registration VALUES (1, 3, '2013-01-01 00:00:00')")
+        Dim shown As Boolean
+        Run("", Sub(f)
+                    Employee(f)
+                    Click(f, "mnuWorksheets")
+                    Dim report As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(o) o.Text = "Reports")
+                    shown = report IsNot Nothing
+                    If shown Then report.Close()
+                End Sub,
+            Sub(d)
+                If TypeOf d Is frmWorkSheetSelect Then CType(d.Controls.Find("chkboxWorksheet3", True)(0), CheckBox).Checked = True : Press(d, "btnAccept")
+            End Sub)
+        Assert.True(shown)
     End Sub
 
     <Fact>
@@ -182,14 +251,16 @@ Public Class UtilitiesTests
         Assert.Equal(0L, Sql("CentralDb.mdb", "SELECT count(*) FROM Licence"))
     End Sub
 
-    <Fact>
-    Public Sub HelpContentsOpensTheHelpFileInTheViewer()
+    ''' <summary>Help &gt; Contents, or F1 with the focus on the client tree.</summary>
+    <Theory, InlineData(False), InlineData(True)>
+    Public Sub HelpContentsOrF1OpensTheHelpFileInTheViewer(ByVal bF1 As Boolean)
         Globals.HelpPath = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Help") & "/"
         File.WriteAllText("viewer", "#!/bin/sh" & vbLf & "echo ""$@"" > viewed" & vbLf)
         Process.Start("chmod", "+x viewer").WaitForExit()
         Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Path.GetFullPath("viewer"))
         Run("", Sub(f)
-                    Click(f, "mnuHelpContents")
+                    Dim tree As Control = Member(f, "clienttreeviewClient")
+                    If bF1 Then tree.PreProcessMessage(Message.Create(tree.Handle, &H100, New IntPtr(Keys.F1), IntPtr.Zero)) Else Click(f, "mnuHelpContents")
                     Threading.Thread.Sleep(1000)
                 End Sub)
         Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Nothing)

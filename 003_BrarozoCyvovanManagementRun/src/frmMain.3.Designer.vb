@@ -359,6 +359,7 @@ Partial Public Class frmMain
         'mnuHelpContents
         '
         Me.mnuHelpContents.Index = 0
+        Me.mnuHelpContents.Shortcut = System.Windows.Forms.Shortcut.F1
         Me.mnuHelpContents.Text = "&Contents..."
         '
         'mnuHelpIndex

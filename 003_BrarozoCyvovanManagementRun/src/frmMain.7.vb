@@ -545,18 +545,15 @@ Partial Public Class frmMain
         statusPanelClient1.Text = ActionString
     End Sub
 #Region "Menu Help: Contents, Index"
-    ''' <summary>
-    ''' F1 opens the help contents, the same as Help &gt; Contents. The contents are the help file's
-    ''' opening page; Mono's HelpNavigator overloads of ShowHelp do nothing.
-    ''' </summary>
-    Protected Overrides Sub OnHelpRequested(ByVal hevent As System.Windows.Forms.HelpEventArgs)
-        Help.ShowHelp(Me, Globals.HelpPath & "p11d.chm")
-    End Sub
-
     Private Sub mnuHelpIndex_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpIndex.Click
         Dim path As String = Globals.HelpPath & "p11d.chm"
         Help.ShowHelp(Me, path)
     End Sub
+    ''' <summary>
+    ''' Also F1, the item's shortcut, wherever the focus is: Mono raises HelpRequested only on the
+    ''' focused control, not on the form. The contents are the help file's opening page; Mono's
+    ''' HelpNavigator overloads of ShowHelp do nothing.
+    ''' </summary>
     Private Sub mnuHelpContents_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpContents.Click
         Help.ShowHelp(Me, Globals.HelpPath & "p11d.chm")
     End Sub

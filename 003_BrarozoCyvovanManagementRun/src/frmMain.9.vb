@@ -133,10 +133,13 @@ Partial Public Class frmMain
     ''' Reads a tab's rows again (with no adapter, empties them) with the grid unbound meanwhile.
     ''' Mono's DataGrid throws inside its CurrentCell setter when its table is emptied or refilled
     ''' while bound, and from then on ignores the CurrentCell that the edit and delete handlers read,
-    ''' or keeps an empty row list that throws when the grid is entered.
+    ''' or keeps an empty row list that throws when the grid is entered. The selected rows are
+    ''' dropped first: Mono's DataGrid keeps them by number past a refill and throws at the next
+    ''' click when one is gone.
     ''' </summary>
     Private Sub RefillGrid(ByVal grid As DataGrid, ByVal table As DataTable, ByVal adapter As OleDb.OleDbDataAdapter)
         Dim sMember As String = grid.DataMember
+        For i As Integer = 0 To table.Rows.Count - 1 : grid.UnSelect(i) : Next
         grid.SetDataBinding(Nothing, "")
         table.Clear()
         If adapter IsNot Nothing Then adapter.Fill(table)
@@ -173,6 +176,7 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Builds the worksheets chosen in frmWorkSheetSelect for the current client and shows each.
+    ''' Work sheet 3 is offered blank too, so it shows when the client has no vans.
     ''' </summary>
     Private Sub WorkSheets()
         If m_ClientId = -1 Then Exit Sub
@@ -181,7 +185,7 @@ Partial Public Class frmMain
         Dim objReports As New cReports(m_taxYear)
         If frmSelect.chkboxWorksheet1.Checked AndAlso objReports.GenerateWS1(m_ClientId, m_taxYear) Then CallReport(sWS1Report)
         If frmSelect.chkboxWorksheet2.Checked AndAlso objReports.GenerateWS2(m_ClientId, m_taxYear) Then CallReport(sWS2Report)
-        If frmSelect.chkboxWorksheet3.Checked AndAlso objReports.GenerateWS3(m_ClientId, m_taxYear) Then CallReport(sWS3Report)
+        If frmSelect.chkboxWorksheet3.Checked Then objReports.GenerateWS3(m_ClientId, m_taxYear) : CallReport(sWS3Report)
         If frmSelect.chkboxWorksheet4.Checked AndAlso objReports.GenerateWS4(m_ClientId, m_taxYear) Then CallReport(sWS4Report)
         If frmSelect.chkboxWorksheet5.Checked AndAlso objReports.GenerateWS5(m_ClientId, m_taxYear) Then CallReport(sWS5Report)
         If frmSelect.chkboxWorksheet6.Checked AndAlso objReports.GenerateWS6(m_ClientId, m_taxYear) Then CallReport(sWS6Report)

@@ -6,7 +6,7 @@ Public Class Config
     Private fiConfig As IO.FileInfo
 
     'Set some variables for use in the Config Class. Set the name of the config file....this should not change!
-    Private Const CONFIG_NAME As String = "\Config.xml"
+    Private Const CONFIG_NAME As String = "/Config.xml"
 
     Public Sub New(ByVal StartupPath As String, ByVal ProgramName As String)
         'make sure that we have the correct "Config.xml" file loaded as we run the app

@@ -343,8 +343,8 @@ Public Class Records
     '#########################################################################################
     Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
         Try
-            ' Delete mode skips the type check. Saving needs a type ID.
-            If m_bDelete Or txtTypeID.Text <> "" Then
+            ' Delete mode skips the type check. Saving needs a type ID (an empty box shows its NullText, "0").
+            If m_bDelete Or txtTypeID.Text <> txtTypeID.NullText Then
                 If m_bDelete Then
                     Me.DeleteRecord()
                 Else
@@ -721,7 +721,7 @@ Public Class Records
     End Sub
 
     Private Sub NewRecord()
-        If bAddNew = True Or txtTypeID.Text <> "" Then
+        If bAddNew = True Or txtTypeID.Text <> txtTypeID.NullText Then
 
             ' Commits any pending edit on the current row before AddNew moves the binding to a
             ' fresh row.
