@@ -228,4 +228,154 @@ Public Class ClientsTests
         Assert.Equal({"1"}, Query("CentralDb.mdb", "SELECT ClientId FROM ClientData").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
     End Sub
 
+    ''' <summary>Runs Job on the Client Details form that Open shows, answering its dialogs, then
+    ''' closes it; an error Job meets is thrown once the form has closed.</summary>
+    Private Shared Sub OnClientData(ByVal Open As Action, ByVal Job As Action(Of frmClientData))
+        Dim failure As Exception = Nothing
+        Using t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each f In Application.OpenForms.OfType(Of frmClientData)().Where(Function(x) x.Visible).ToArray()
+                                       t.Stop()
+                                       Try
+                                           Using Answer(f)
+                                               Job(f)
+                                           End Using
+                                       Catch ex As Exception
+                                           failure = ex
+                                       End Try
+                                       If f.Visible Then f.Close()
+                                   Next
+                               End Sub
+            t.Start()
+            Open()
+        End Using
+        If failure IsNot Nothing Then Throw failure
+    End Sub
+
+    ''' <summary>CentralDb with business 1 and its employees 2 (tax code 1257L, no NI number) and 3
+    ''' (no tax code).</summary>
+    Private Shared Sub BusinessWithTwoEmployees()
+        NewDataFolder()
+        Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, BusName, PAYEReference, EmployerId) VALUES ('0', 'Acme Ltd', '123/A456', 0)")
+        Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, FirstName, Surname, EmployerId, TaxCode, NINO) VALUES ('1', 'John', 'Smith', 1, '1257L', NULL), ('1', 'Ann', 'Jones', 1, NULL, 'AB123456C')")
+    End Sub
+
+    Private Shared Function AllNodes(ByVal tv As TreeView) As List(Of TreeNode)
+        Dim all As New List(Of TreeNode)
+        Dim todo As New Queue(Of TreeNode)(tv.Nodes.Cast(Of TreeNode))
+        Do While todo.Count > 0
+            all.Add(todo.Peek())
+            For Each c As TreeNode In todo.Dequeue().Nodes : todo.Enqueue(c) : Next
+        Loop
+        Return all
+    End Function
+
+    Private Shared Sub SelectNode(ByVal f As Form, ByVal ClientId As Integer)
+        Dim tv As TreeView = Field(f, "tvClient")
+        tv.SelectedNode = AllNodes(tv).First(Function(n) n.Tag.ClientId = ClientId)
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub ClientDetailsSwitchesClientsAfterADateOfBirthWasTyped()
+        BusinessWithTwoEmployees()
+        Dim shown As String = Nothing
+        OnClientData(Sub() Call New objClientMaintenance().EditClient(2),
+                     Sub(f)
+                         Dim dob As TextBox = CType(Field(f, "txtDOB"), Controls.Extended.DateTimePicker).DateTextBox
+                         dob.Focus()
+                         dob.Text = "01/02/1980"
+                         SelectNode(f, 3)
+                         shown = CType(Field(f, "tabClientData"), TabControl).SelectedTab.Name
+                     End Sub)
+        Assert.Equal("tabPersonal", shown)
+    End Sub
+
+    <Fact>
+    Public Sub EditClientListsTheBusinessDepartments()
+        BusinessWithTwoEmployees()
+        Exec("CentralDb.mdb", "INSERT INTO Departments (DepartmentName, EmployerId) VALUES ('Sales', 1), ('Admin', 1)")
+        Dim clicked As ListViewItem = Nothing
+        OnClientData(Sub() Call New objClientMaintenance().EditClient(1),
+                     Sub(f)
+                         Dim lv As ListView = Field(f, "lvDepartments")
+                         clicked = lv.GetItemAt(lv.Items(1).Bounds.X + 5, lv.Items(1).Bounds.Y + 5)
+                     End Sub)
+        Assert.Equal("Admin", clicked?.Text)
+    End Sub
+
+    <Fact>
+    Public Sub DeletingAnEmployeeRemovesItsNodeFromTheClientDetailsTree()
+        BusinessWithTwoEmployees()
+        Dim left As IEnumerable(Of Integer) = Nothing
+        OnClientData(Sub() Call New objClientMaintenance().EditClient(2),
+                     Sub(f)
+                         Click(f, "btnDelete_Click")
+                         left = AllNodes(Field(f, "tvClient")).Select(Function(n) CInt(n.Tag.ClientId)).ToArray()
+                     End Sub)
+        Assert.Equal({1, 3}, left)
+    End Sub
+
+    <Fact>
+    Public Sub DeletingABusinessDeletesItsEmployees()
+        BusinessWithTwoEmployees()
+        Using Answer(Nothing)
+            Call New objClientMaintenance().DeleteClient(1)
+        End Using
+        For Each f In Application.OpenForms.OfType(Of frmClientData)().ToArray()
+            f.Close()
+        Next
+        Assert.Equal(0, Query("CentralDb.mdb", "SELECT * FROM ClientData").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ClientSelectOkReturnsThePickedClient()
+        BusinessWithTwoEmployees()
+        Dim picked As Integer
+        Using t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each f In Application.OpenForms.OfType(Of frmClient)().Where(Function(x) x.Visible).ToArray()
+                                       t.Stop()
+                                       SelectClient(f, 3)
+                                       Click(f, "btnAccept_Click")
+                                   Next
+                               End Sub
+            t.Start()
+            picked = New objClientMaintenance().ClientSelect(2007)
+        End Using
+        Assert.Equal(3, picked)
+    End Sub
+
+    <Fact>
+    Public Sub AnEmployeeWithNoTaxCodeShowsNone()
+        BusinessWithTwoEmployees()
+        Dim shown As String = Nothing
+        OnClientData(Sub() Call New objClientMaintenance().EditClient(2),
+                     Sub(f)
+                         SelectNode(f, 3)
+                         shown = CType(Field(f, "txtTaxCode"), Control).Text
+                     End Sub)
+        Assert.Equal("", shown)
+    End Sub
+
+    <Fact>
+    Public Sub ClientDetailsOkWithNoNINumberKeepsTheFormOpen()
+        BusinessWithTwoEmployees()
+        Dim open As Boolean
+        OnClientData(Sub() Call New objClientMaintenance().EditClient(2),
+                     Sub(f)
+                         CType(Field(f, "btnAccept"), Button).PerformClick()
+                         Application.DoEvents()
+                         open = f.Visible
+                     End Sub)
+        Assert.True(open)
+    End Sub
+
+    <Fact>
+    Public Sub CancellingANewBusinessGivesItsLicenceBack()
+        NewDataFolder()
+        OnClientData(Sub() Call New objClientMaintenance().NewClient(0, 0), Sub(f) f.Close())
+        Assert.Equal(0, Query("CentralDb.mdb", "SELECT * FROM Registration").Rows.Count)
+    End Sub
+
 End Class

@@ -394,7 +394,7 @@ Public Class ClientTreeView
         ' removed. A node must be selected on entry.
         Dim intClientID As Integer = CType(Me.SelectedNode.Tag, tagClient).ClientId
         SelectClient(ClientID)
-        Me.Nodes.Remove(Me.SelectedNode)
+        Me.SelectedNode.Remove()
         SelectClient(intClientID)
     End Sub
 
@@ -410,7 +410,7 @@ Public Class ClientTreeView
             End If
             If Not newnode Is Nothing Then Exit For
         Next
-        Nodes.Remove(newnode)
+        newnode.Remove()
     End Sub
 
     Public Sub SetCurrentNode(ByVal tnNew As TreeNode)
@@ -437,7 +437,7 @@ Public Class ClientTreeView
     End Sub
 
     Public Sub RemoveCurrentNode()
-        Me.Nodes.Remove(Me.SelectedNode)
+        Me.SelectedNode.Remove()
     End Sub
 
     ''' <summary>

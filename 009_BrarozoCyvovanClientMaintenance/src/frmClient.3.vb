@@ -119,7 +119,7 @@ Partial Public Class frmClient
         '
         'btnAccept
         '
-        Me.btnAccept.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnAccept.DialogResult = System.Windows.Forms.DialogResult.None
         Me.btnAccept.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnAccept.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.btnAccept.Location = New System.Drawing.Point(360, 5)

@@ -464,7 +464,7 @@ Partial Public Class frmClient
 
         bChanged = False
 
-        Me.Close()
+        Me.DialogResult = Windows.Forms.DialogResult.OK
 
         System.Windows.Forms.Cursor.Current = Cursors.Default
     End Sub

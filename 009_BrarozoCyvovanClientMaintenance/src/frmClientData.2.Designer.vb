@@ -157,7 +157,7 @@ Partial Public Class frmClientData
         Me.btnAccept.AccessibleName = resources.GetString("btnAccept.AccessibleName")
         Me.btnAccept.Anchor = CType(resources.GetObject("btnAccept.Anchor"), System.Windows.Forms.AnchorStyles)
         Me.btnAccept.BackgroundImage = CType(resources.GetObject("btnAccept.BackgroundImage"), System.Drawing.Image)
-        Me.btnAccept.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.btnAccept.DialogResult = System.Windows.Forms.DialogResult.None
         Me.btnAccept.Dock = CType(resources.GetObject("btnAccept.Dock"), System.Windows.Forms.DockStyle)
         Me.btnAccept.Enabled = CType(resources.GetObject("btnAccept.Enabled"), Boolean)
         Me.btnAccept.FlatStyle = CType(resources.GetObject("btnAccept.FlatStyle"), System.Windows.Forms.FlatStyle)

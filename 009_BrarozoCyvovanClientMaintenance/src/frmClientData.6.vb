@@ -124,6 +124,7 @@ Partial Public Class frmClientData
 			End If
 		End If
 		UpdateDataSet()
+		Me.DialogResult = DialogResult.OK
 	End Sub
 
 	''' <summary>
@@ -554,6 +555,7 @@ Partial Public Class frmClientData
 			btnDepartmentAdd.Visible = False
 			btnDepartmentRemove.Visible = False
 
+			tabClientData.SelectedIndex = -1 ' no page is selected while the pages are swapped (Mono fails otherwise)
 			tabClientData.TabPages.Clear()
 
 			tabClientData.Controls.Add(tabPersonal)
@@ -571,6 +573,7 @@ Partial Public Class frmClientData
 			btnDepartmentAdd.Visible = True
 			btnDepartmentRemove.Visible = True
 
+			tabClientData.SelectedIndex = -1 ' no page is selected while the pages are swapped (Mono fails otherwise)
 			tabClientData.TabPages.Clear()
 			tabClientData.Controls.Add(tabBusiness)
 			tabClientData.Controls.Add(tabContact)

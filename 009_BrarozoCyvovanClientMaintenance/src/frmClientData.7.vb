@@ -345,6 +345,7 @@ Partial Public Class frmClientData
 		End Try
 
 		lvDepartments.Clear()
+		lvDepartments.Columns.Add("Department Name", lvDepartments.Width - 35, HorizontalAlignment.Left)
 
 		' Only type "1" clients get check boxes, and the ItemCheck handler ignores every other
 		' type.

@@ -159,9 +159,10 @@ Public Function RemoveCurrentClient()
 
                             Dim drTemp As DataRow
                             Dim drTempDepands As DataRow
-                            ' Only the department links of each employee of this employer are
-                            ' deleted in this loop. Constraints stay off while ClientDepartments
-                            ' is cleared and refilled for each employee.
+                            ' Each employee of this employer and its department links are
+                            ' deleted in this loop (UpdateDelete below saves the employees' rows).
+                            ' Constraints stay off while ClientDepartments is cleared and refilled
+                            ' for each employee.
                             For Each drTemp In DsClientData1.ClientData.Rows
                                 If drTemp.Item("ClientType") = "1" Then    'this is an employee
                                     If drTemp.Item("EmployerId") = m_ClientID Then    'get all employees for that employer
@@ -176,6 +177,7 @@ Public Function RemoveCurrentClient()
                                         Next
 
                                         Me.daClientDepartments.Update(DsClientData1.ClientDepartments)
+                                        drTemp.Delete()
                                     End If
                                 End If
                             Next

@@ -95,7 +95,11 @@ Partial Public Class frmClientData
 #End Region
 
     Private Sub frmClientData_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-
+        ' A new business never saved gives back the licence NewClient took for it (an added
+        ' employee holds none), as RemoveCurrentClient does for a deleted client.
+        For Each rowClient As DataRow In DsClientData1.ClientData.Select("", "", DataViewRowState.Added)
+            Call New CLicencing(3).GiveLicence(rowClient("ClientId"))
+        Next
     End Sub
 
     Private Sub tabPersonal_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabPersonal.Click

@@ -51,6 +51,10 @@ Public Class objClientMaintenance
 
         lngSelectedID = 0
         frmTree = New frmClient(taxYear, c_StatusBar)
+        ' Mono forgets a tree's selection once the dialog's window is gone, so it is read as the
+        ' dialog closes.
+        Dim tnSelected As TreeNode = Nothing
+        AddHandler frmTree.FormClosed, Sub() tnSelected = frmTree.tvClient.SelectedNode
 
         Try
             result = frmTree.ShowDialog()
@@ -59,7 +63,7 @@ Public Class objClientMaintenance
                 ' next line throws; the Catch below turns that into a message and a return of
                 ' 0.
                 If frmTree.tvClient.Nodes.Count <> 0 Then
-                    ctNodeTag = CType(frmTree.tvClient.SelectedNode.Tag, Brarozo.Cyvovan.ClientTreeView.ClientTreeView.tagClient)
+                    ctNodeTag = CType(tnSelected.Tag, Brarozo.Cyvovan.ClientTreeView.ClientTreeView.tagClient)
                     lngSelectedID = ctNodeTag.ClientId
                 Else
                     'no nodes in tree
@@ -90,17 +94,21 @@ Public Class objClientMaintenance
 
         lngSelectedID = 0
         frmTree = New frmClient(0, Nothing)
+        ' Mono forgets a tree's selection once the dialog's window is gone, so it is read as the
+        ' dialog closes.
+        Dim tnSelected As TreeNode = Nothing
+        AddHandler frmTree.FormClosed, Sub() tnSelected = frmTree.tvClient.SelectedNode
 
         Try
             result = frmTree.ShowDialog()
             If result = DialogResult.OK Then
                 ' There is no node-count check in this overload, so an empty tree or no
                 ' selection reaches the Catch and returns 0.
-                ctNodeTag = CType(frmTree.tvClient.SelectedNode.Tag, Brarozo.Cyvovan.ClientTreeView.ClientTreeView.tagClient)
+                ctNodeTag = CType(tnSelected.Tag, Brarozo.Cyvovan.ClientTreeView.ClientTreeView.tagClient)
                 lngSelectedID = ctNodeTag.ClientId
                 ' strName is written only after OK with a selected node; otherwise the
                 ' caller's value stays unchanged.
-                strName = frmTree.tvClient.SelectedNode.Text
+                strName = tnSelected.Text
             End If
         Catch ex
             MsgBox("Client Select failure: " & ex.Message)

@@ -81,7 +81,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 			}
 			set
 			{
-				// Null or empty input leaves the current text and error marker unchanged.
+				// Null or empty input clears the text and leaves the error marker unchanged.
 				if (value != "" && value != null)
 				{
 					StringValidation Validate = new StringValidation(this);
@@ -121,6 +121,8 @@ namespace Brarozo.Cyvovan.Controls.Extended
 						}
 					}
 				}
+				else
+					base.Text = "";
 			}
 		}
 		#endregion 2005version
