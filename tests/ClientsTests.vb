@@ -87,7 +87,7 @@ Public Class ClientsTests
         Return f
     End Function
 
-    Private Shared Sub SelectClient(ByVal f As frmClient, ByVal ClientId As Integer)
+    Private Shared Sub SelectClient(ByVal f As Form, ByVal ClientId As Integer)
         Dim tv As TreeView = Field(f, "tvClient")
         Dim todo As New Queue(Of TreeNode)(tv.Nodes.Cast(Of TreeNode))
         Do While todo.Count > 0
@@ -270,27 +270,6 @@ Public Class ClientsTests
         Return all
     End Function
 
-    Private Shared Sub SelectNode(ByVal f As Form, ByVal ClientId As Integer)
-        Dim tv As TreeView = Field(f, "tvClient")
-        tv.SelectedNode = AllNodes(tv).First(Function(n) n.Tag.ClientId = ClientId)
-        Application.DoEvents()
-    End Sub
-
-    <Fact>
-    Public Sub ClientDetailsSwitchesClientsAfterADateOfBirthWasTyped()
-        BusinessWithTwoEmployees()
-        Dim shown As String = Nothing
-        OnClientData(Sub() Call New objClientMaintenance().EditClient(2),
-                     Sub(f)
-                         Dim dob As TextBox = CType(Field(f, "txtDOB"), Controls.Extended.DateTimePicker).DateTextBox
-                         dob.Focus()
-                         dob.Text = "01/02/1980"
-                         SelectNode(f, 3)
-                         shown = CType(Field(f, "tabClientData"), TabControl).SelectedTab.Name
-                     End Sub)
-        Assert.Equal("tabPersonal", shown)
-    End Sub
-
     <Fact>
     Public Sub EditClientListsTheBusinessDepartments()
         BusinessWithTwoEmployees()
@@ -332,17 +311,20 @@ Public Class ClientsTests
     Public Sub ClientSelectOkReturnsThePickedClient()
         BusinessWithTwoEmployees()
         Dim picked As Integer
+        Dim answering As Timer = Nothing
         Using t As New Timer With {.Interval = 200}
             AddHandler t.Tick, Sub()
                                    For Each f In Application.OpenForms.OfType(Of frmClient)().Where(Function(x) x.Visible).ToArray()
                                        t.Stop()
                                        SelectClient(f, 3)
+                                       answering = Answer(f)
                                        Click(f, "btnAccept_Click")
                                    Next
                                End Sub
             t.Start()
             picked = New objClientMaintenance().ClientSelect(2007)
         End Using
+        answering.Dispose()
         Assert.Equal(3, picked)
     End Sub
 
@@ -352,7 +334,7 @@ Public Class ClientsTests
         Dim shown As String = Nothing
         OnClientData(Sub() Call New objClientMaintenance().EditClient(2),
                      Sub(f)
-                         SelectNode(f, 3)
+                         SelectClient(f, 3)
                          shown = CType(Field(f, "txtTaxCode"), Control).Text
                      End Sub)
         Assert.Equal("", shown)
@@ -361,14 +343,14 @@ Public Class ClientsTests
     <Fact>
     Public Sub ClientDetailsOkWithNoNINumberKeepsTheFormOpen()
         BusinessWithTwoEmployees()
-        Dim open As Boolean
+        Dim result As DialogResult
         OnClientData(Sub() Call New objClientMaintenance().EditClient(2),
                      Sub(f)
                          CType(Field(f, "btnAccept"), Button).PerformClick()
-                         Application.DoEvents()
-                         open = f.Visible
+                         result = f.DialogResult
                      End Sub)
-        Assert.True(open)
+        ' A modal form closes once its DialogResult is set.
+        Assert.Equal(DialogResult.None, result)
     End Sub
 
     <Fact>

@@ -764,6 +764,9 @@ Partial Public Class frmClient
                     m_objCCommon.GiveLicence(m_Business.ClientId)
                     cBusinesses.DeleteBusiness(Me, m_Business, cnP11d)
                     ClearFields()
+                    ' Hidden pages let the tree select another node as it drops this one (Mono
+                    ' does so through BeforeSelect, which would check the cleared fields).
+                    tabClientData.Visible = False
                     tvClient.RemoveClientNode(m_Business.ClientId, 0)
                     ' Once the last business is gone, the selection state is reset so later
                     ' actions do not refer to the removed business.
@@ -781,6 +784,7 @@ Partial Public Class frmClient
                 Case "1"
                     m_Business.DeleteEmployee(m_Employee, cnP11d)
                     ClearFields()
+                    tabClientData.Visible = False
                     ' m_Business and m_Employee are still set here, so their ids can locate the
                     ' node to remove.
                     tvClient.RemoveClientNode(m_Business.ClientId, m_Employee.ClientId)
