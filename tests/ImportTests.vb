@@ -31,13 +31,13 @@ Public Class ImportTests
         Globals.ConfigPath = dir
         Sql("CentralDb.mdb", File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../006_BrarozoCyvovanCommon/src/CentralDb.sql")))
         dta = Path.Combine(dir, "Harbour.dta")
-        Sql(dta, "CREATE TABLE COM (CoName TEXT, CoAddr1 TEXT, CoPCode TEXT, CoTaxRef TEXT, CoTaxDistrict TEXT);" &
+        Sql(dta, "CREATE TABLE COM (CoName TEXT, CoAddr1 TEXT, CoPCode TEXT, CoTaxRef TEXT, CoTaxDistrict TEXT, CoAddr2 TEXT, CoAddr3 TEXT, FBIContactPhone TEXT, FBIContactFax TEXT, FBIContactEMail TEXT, FBIContactName TEXT, Memo TEXT);" &
             "CREATE TABLE DEP (DeptNo INTEGER PRIMARY KEY, DeptName TEXT);" &
-            "CREATE TABLE EMP (EmpNo INTEGER PRIMARY KEY, Title TEXT, Forenames TEXT, Surname TEXT, Addr1 TEXT, BDate TEXT, Sex TEXT, NiNo TEXT, DeptNo INTEGER, LStatus TEXT);" &
+            "CREATE TABLE EMP (EmpNo INTEGER PRIMARY KEY, Title TEXT, Forenames TEXT, Surname TEXT, Addr1 TEXT, BDate TEXT, Sex TEXT, NiNo TEXT, DeptNo INTEGER, LStatus TEXT, Addr2 TEXT, Addr3 TEXT, Addr4 TEXT, Pcode TEXT, Tel TEXT, Director YESNO, TaxCode TEXT);" &
             "CREATE TABLE EMP2 (EmpID INTEGER PRIMARY KEY, MEMO TEXT);" &
-            "INSERT INTO COM VALUES ('Harbour Tools Ltd', '1 Quay St', 'BH15 1AA', '123/AB456', 'Poole');" &
+            "INSERT INTO COM (CoName, CoAddr1, CoPCode, CoTaxRef, CoTaxDistrict) VALUES ('Harbour Tools Ltd', '1 Quay St', 'BH15 1AA', '123/AB456', 'Poole');" &
             "INSERT INTO DEP VALUES (1, 'Sales'), (2, 'Works'), (3, 'UNUSED');" &
-            "INSERT INTO EMP VALUES (1, 'Mr', 'John Paul', 'Ward', '2 High St', '19700314', 'M', 'AB123456C', 1, '7'), (2, 'Ms', 'Kate', 'Lane', NULL, '19800101', 'F', NULL, 2, '7')," &
+            "INSERT INTO EMP (EmpNo, Title, Forenames, Surname, Addr1, BDate, Sex, NiNo, DeptNo, LStatus) VALUES (1, 'Mr', 'John Paul', 'Ward', '2 High St', '19700314', 'M', 'AB123456C', 1, '7'), (2, 'Ms', 'Kate', 'Lane', NULL, '19800101', 'F', NULL, 2, '7')," &
             " (3, 'Mr', 'Sam', 'Gone', NULL, '', 'M', NULL, 2, '8'), (4, 'Mr', 'Tom', 'Older', NULL, '', 'M', NULL, 2, '9');" &
             "INSERT INTO EMP2 VALUES (1, 'note one');")
         AddHandler driver.Tick, AddressOf Drive
@@ -82,7 +82,7 @@ Public Class ImportTests
                 Dim inFolder As Boolean = f.Controls.OfType(Of ComboBox).Any(Function(c) c.GetType().Name = "DirComboBox" AndAlso c.Text = Path.GetFileName(Path.GetDirectoryName(fileName)))
                 f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox)).Text = If(inFolder, fileName, Path.GetDirectoryName(fileName))
                 f.BeginInvoke(New MethodInvoker(AddressOf f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick))
-            ElseIf TypeOf f Is frmClient AndAlso button IsNot Nothing Then
+            ElseIf (TypeOf f Is frmClient OrElse TypeOf f Is frmClientData) AndAlso button IsNot Nothing Then
                 Dim b As String = button
                 button = Nothing
                 f.BeginInvoke(New MethodInvoker(Sub()
@@ -92,7 +92,7 @@ Public Class ImportTests
                                                         tree.Add(business.Text)
                                                         tree.AddRange(business.Nodes.Cast(Of TreeNode).Select(Function(n) business.Text & "/" & n.Text))
                                                     Next
-                                                    f.Close()
+                                                    If TypeOf f Is frmClientData Then Click(f, "btnCancel") Else f.Close()
                                                 End Sub))
             End If
         Next
@@ -109,6 +109,21 @@ Public Class ImportTests
 
     Private Shared Function Employees() As String
         Return String.Join(";", Sql("CentralDb.mdb", "SELECT c.FirstName || ' ' || TRIM(c.Inital) || ' ' || c.Surname || ' ' || c.PMWClientId || ' ' || IFNULL(d.DepartmentName, '-') FROM ClientData c LEFT JOIN ClientDepartments cd ON cd.ClientId = c.ClientId LEFT JOIN Departments d ON d.DepartmentId = cd.DepartmentId WHERE c.ClientType = '1' ORDER BY c.ClientId").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+    End Function
+
+    ''' <summary>Quay.mdb, a file of the payroll products: business Quay Bakery Ltd, departments Bakery and
+    ''' Shop, Bob (Bakery), Sue (Bakery, paid last in Shop) and a leaver.</summary>
+    Private Shared Function PayrollFile() As String
+        Dim mdb As String = Path.GetFullPath("Quay.mdb")
+        Sql(mdb, "CREATE TABLE Company (Name TEXT, Address1 TEXT, IROSEMail TEXT, TaxEmployerRef TEXT, PreferencesString TEXT);" &
+            "CREATE TABLE CompanyDepartments (DepartmentID INTEGER PRIMARY KEY, DepartmentName TEXT);" &
+            "CREATE TABLE Employees (EmployeeNo INTEGER PRIMARY KEY, ActiveStatus INTEGER, Forename1 TEXT, Forename2 TEXT, Surname TEXT, Male YESNO, DepartmentNo INTEGER);" &
+            "CREATE TABLE EmployeePayments (PayrollDate DATETIME, EmployeeNo INTEGER, DepartmentNo INTEGER);" &
+            "INSERT INTO Company VALUES ('Quay Bakery Ltd', '3 Quay St', 'pay@quay.example', 'AB456', '000000000000000000100000');" &
+            "INSERT INTO CompanyDepartments VALUES (10, 'Bakery'), (20, 'Shop');" &
+            "INSERT INTO Employees VALUES (1, 1, 'Bob', 'James', 'Baker', 1, 10), (2, 1, 'Sue', NULL, 'Till', 0, 10), (3, 3, 'Ex', NULL, 'Staff', 1, 10);" &
+            "INSERT INTO EmployeePayments VALUES ('2026-05-31 00:00:00', 2, 20), ('2026-04-30 00:00:00', 2, 10);")
+        Return mdb
     End Function
 
     <Fact>
@@ -142,18 +157,35 @@ Public Class ImportTests
     ''' the latest payment, a woman is marked Female, and a leaver (ActiveStatus 3) stays out.</summary>
     <Fact>
     Public Sub GetFromAPayrollFileTakesTheLatestPaymentsDepartmentAndTheGender()
-        Dim mdb As String = Path.GetFullPath("Quay.mdb")
-        Sql(mdb, "CREATE TABLE Company (Name TEXT, Address1 TEXT, IROSEMail TEXT, TaxEmployerRef TEXT, PreferencesString TEXT);" &
-            "CREATE TABLE CompanyDepartments (DepartmentID INTEGER PRIMARY KEY, DepartmentName TEXT);" &
-            "CREATE TABLE Employees (EmployeeNo INTEGER PRIMARY KEY, ActiveStatus INTEGER, Forename1 TEXT, Forename2 TEXT, Surname TEXT, Male YESNO, DepartmentNo INTEGER);" &
-            "CREATE TABLE EmployeePayments (PayrollDate DATETIME, EmployeeNo INTEGER, DepartmentNo INTEGER);" &
-            "INSERT INTO Company VALUES ('Quay Bakery Ltd', '3 Quay St', 'pay@quay.example', 'AB456', '000000000000000000100000');" &
-            "INSERT INTO CompanyDepartments VALUES (10, 'Bakery'), (20, 'Shop');" &
-            "INSERT INTO Employees VALUES (1, 1, 'Bob', 'James', 'Baker', 1, 10), (2, 1, 'Sue', NULL, 'Till', 0, 10), (3, 3, 'Ex', NULL, 'Staff', 1, 10);" &
-            "INSERT INTO EmployeePayments VALUES ('2026-05-31 00:00:00', 2, 20), ('2026-04-30 00:00:00', 2, 10);")
+        Dim mdb As String = PayrollFile()
         Run("btnGetPAYEdata", "RadioCurrent", "RadioIPB", mdb)
         Assert.Equal("Bob J Baker 1 Bakery;Sue  Till 2 Shop", Employees())
         Assert.Equal("True False;False True", String.Join(";", Sql("CentralDb.mdb", "SELECT Male || ' ' || Female FROM ClientData WHERE ClientType = '1' ORDER BY ClientId").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
+        Assert.Empty(messages)
+    End Sub
+
+    ''' <summary>EARNIE's file holds the payroll products' tables: Get imports it, and Refresh
+    ''' updates the employee changed in it.</summary>
+    <Fact>
+    Public Sub EarnieGetImportsItsFileAndRefreshUpdatesIt()
+        Dim mdb As String = PayrollFile()
+        Run("btnGetPAYEdata", "RadioCurrent", "RadioEarnie", mdb)
+        Sql(mdb, "UPDATE Employees SET Surname = 'Till-Jones' WHERE EmployeeNo = 2")
+        Run("btnRefreshPAYEdata", "RadioCurrent", "RadioEarnie", mdb)
+        Assert.Equal("Bob J Baker 1 Bakery;Sue  Till-Jones 2 Shop", Employees())
+        Assert.Empty(messages)
+    End Sub
+
+    ''' <summary>Client Details (here Edit Client on the business) > Refresh Data on a business
+    ''' imported through Client select: the changed employee and department are updated.</summary>
+    <Fact>
+    Public Sub ClientDetailsRefreshUpdatesAnImportedBusiness()
+        Run("btnGetPAYEdata", "RadioCurrent")
+        Sql(dta, "UPDATE EMP SET Surname = 'Lane-Hill' WHERE EmpNo = 2; UPDATE DEP SET DeptName = 'Workshop' WHERE DeptNo = 2; DELETE FROM EMP WHERE EmpNo > 2")
+        button = "btnRefreshPAYEdata"
+        Call New objClientMaintenance().EditClient(1)
+        Assert.Equal("Sales;Workshop", String.Join(";", Sql("CentralDb.mdb", "SELECT DepartmentName FROM Departments ORDER BY PMWId").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
+        Assert.Equal("John Paul P Ward 1 Sales;Kate  Lane-Hill 2 Workshop", Employees())
         Assert.Empty(messages)
     End Sub
 

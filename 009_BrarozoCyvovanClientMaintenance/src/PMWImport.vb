@@ -5,7 +5,7 @@ Imports Brarozo.Cyvovan.CCentralLicences
 
 ''' <summary>
 ''' Imports company, department and employee records from one or more data files into the business
-''' list. The payroll products (Ipp, PayPac and both payroll editions) use the Company,
+''' list. The payroll products (Earnie, PayPac and both payroll editions) use the Company,
 ''' CompanyDepartments and Employees tables. PayeMaster and HR Manager use COM, DEP, EMP and EMP2.
 ''' Product decides which set every method reads.
 ''' </summary>
@@ -79,7 +79,7 @@ Public Class PMWImport
         Cursor.Current = Cursors.WaitCursor
         strErrorMessage = ""
         Try
-            If Product = Products.Ipp Or Product = Products.PayPac Or Product = Products.BrarozoPayroll Or Product = Products.BrarozoBureauPayroll Then
+            If Product = Products.Earnie Or Product = Products.PayPac Or Product = Products.BrarozoPayroll Or Product = Products.BrarozoBureauPayroll Then
                 Try
                     ' open the PMW itself
 
@@ -200,7 +200,7 @@ Public Class PMWImport
         sErrorMessage = ""
         pgbInfo = Progress
         lblProgress = ProgressLabel
-        If Product = Products.Ipp Or Product = Products.PayPac Then
+        If Product = Products.Earnie Or Product = Products.PayPac Then
             ProductTypeString = Product.ToString
         ElseIf Product = Products.BrarozoPayroll Then
             ProductTypeString = "BRAROZO Payroll"
@@ -287,7 +287,7 @@ Public Class PMWImport
             Case Is = Products.HRManager
                 ofdFilename.Filter = "HR Manager Data (*.dta)|*.dta|All files (*.*)|*.*"
                 strBrarozoDefaultPath = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
-            Case Is = Products.Ipp
+            Case Is = Products.Earnie
                 ofdFilename.Filter = "Earnie Data (*.mdb)|*.mdb|All files (*.*)|*.*"
                 strBrarozoDefaultPath = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) & "\Earnie"
                 strOldDefault = Environment.ExpandEnvironmentVariables("%SystemDrive%") & "\Earnie"
@@ -388,7 +388,7 @@ Public Class PMWImport
         bNewBusiness = False
 
         If dsPMWData.Tables.Item(strCOMTable).Rows.Count > 0 Then
-            If Product = Products.Ipp Or Product = Products.PayPac Or Product = Products.BrarozoPayroll Or Product = Products.BrarozoBureauPayroll Then
+            If Product = Products.Earnie Or Product = Products.PayPac Or Product = Products.BrarozoPayroll Or Product = Products.BrarozoBureauPayroll Then
                 ' A null company name leaves m_Business as Nothing, so the file is treated as a
                 ' new business.
                 If Not dsPMWData.Tables(strCOMTable).Rows(0)("Name") Is DBNull.Value Then
@@ -477,7 +477,7 @@ Public Class PMWImport
         bImportEmployees = True
         bImportDepartments = True
         Try
-            If Product = Products.Ipp Or Product = Products.PayPac Or Product = Products.BrarozoPayroll Or Product = Products.BrarozoBureauPayroll Then
+            If Product = Products.Earnie Or Product = Products.PayPac Or Product = Products.BrarozoPayroll Or Product = Products.BrarozoBureauPayroll Then
                 For Each row In dsPMWData.Tables(IPP_COM_TABLE).Rows
                     m_Business.BusName = GetData(row, "Name")
                     pgbInfo.Parent.Text = "Importing: " & m_Business.BusName
@@ -580,7 +580,7 @@ Public Class PMWImport
         dtEmployeePayments = New DataTable
 
         bImportEmployees = True
-        If Product = Products.Ipp Or Product = Products.PayPac Or Product = Products.BrarozoPayroll Or Product = Products.BrarozoBureauPayroll Then
+        If Product = Products.Earnie Or Product = Products.PayPac Or Product = Products.BrarozoPayroll Or Product = Products.BrarozoBureauPayroll Then
             Try
                 pgbInfo.Minimum = 0
                 pgbInfo.Maximum = dsPMWData.Tables(IPP_EMP_TABLE).Rows.Count
@@ -797,7 +797,7 @@ Public Class PMWImport
         Dim id As Integer
         Dim bOK As Boolean
 
-        If Product = Products.Ipp Or Product = Products.PayPac Or Product = Products.BrarozoPayroll Or Product = Products.BrarozoBureauPayroll Then
+        If Product = Products.Earnie Or Product = Products.PayPac Or Product = Products.BrarozoPayroll Or Product = Products.BrarozoBureauPayroll Then
             pgbInfo.Minimum = 0
             pgbInfo.Maximum = dsPMWData.Tables(IPP_DEP_TABLE).Rows.Count
             pgbInfo.Value = pgbInfo.Minimum

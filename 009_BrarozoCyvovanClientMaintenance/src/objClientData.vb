@@ -394,7 +394,7 @@ Public Class objClientData
 
       For Each drEmployee In objPMW.EMPDataTable.Rows
         ' Find uses EMP2DataTable's primary key. If no row matches it returns Nothing, and that
-        ' employee then fails in SetEmployeeData with a message while the loop goes on.
+        ' employee gets no memo.
         drEmployee2 = objPMW.EMP2DataTable.Rows.Find(drEmployee.Item("EmpNo"))
         SetEmployeeData(drEmployee, drEmployee2)
       Next
@@ -449,8 +449,8 @@ Public Class objClientData
       End If
 
       With drNewEmployee
-        If Not drEmployee.Item("FirstName") Is DBNull.Value Then
-          .Item("FirstName") = drEmployee.Item("FirstName")
+        If Not drEmployee.Item("Forenames") Is DBNull.Value Then
+          .Item("FirstName") = drEmployee.Item("Forenames")
         End If
         If Not drEmployee.Item("Surname") Is DBNull.Value Then
           .Item("Surname") = drEmployee.Item("Surname")
@@ -500,7 +500,7 @@ Public Class objClientData
           End If
         End If
         ' A line break is added after the memo text.
-        If Not drEmployee2.Item("Memo") Is DBNull.Value Then
+        If Not drEmployee2 Is Nothing AndAlso Not drEmployee2.Item("Memo") Is DBNull.Value Then
           .Item("Memo") = drEmployee2.Item("Memo") & Chr(13) & Chr(10)
         End If
         'Director?
@@ -552,7 +552,7 @@ Public Class objClientData
 
   ''' <summary>
   ''' Adds every payroll department as a new Departments row under the current business, except
-  ''' those named "Unused" or "Company Totals".
+  ''' those named "Unused" or "Company Totals" (any case).
   ''' </summary>
   Public Sub AddDepartments(ByRef objPMW As objPMWData)
     Dim drDepartment As DataRow
@@ -560,8 +560,8 @@ Public Class objClientData
     Try
       For Each drDepartment In objPMW.DEPDataTable.Rows
         ' Departments with these two names are never imported.
-        If drDepartment.Item("DeptName") <> "Unused" And _
-           drDepartment.Item("DeptName") <> "Company Totals" Then
+        If drDepartment.Item("DeptName").ToUpper <> "UNUSED" And _
+           drDepartment.Item("DeptName").ToUpper <> "COMPANY TOTALS" Then
           SetDepartmentData(drDepartment)
         End If
       Next
@@ -578,8 +578,8 @@ Public Class objClientData
 
     Try
       For Each drDepartment In objPMW.DEPDataTable.Rows
-        If drDepartment.Item("DeptName") <> "Unused" And _
-           drDepartment.Item("DeptName") <> "Company Totals" Then
+        If drDepartment.Item("DeptName").ToUpper <> "UNUSED" And _
+           drDepartment.Item("DeptName").ToUpper <> "COMPANY TOTALS" Then
           SetDepartmentData(drDepartment, True)
         End If
       Next
@@ -801,7 +801,7 @@ Public Class objClientData
     Me.cmClientInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("Contact", System.Data.OleDb.OleDbType.VarWChar, 50, "Contact"))
     Me.cmClientInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("DateOfBirth", System.Data.OleDb.OleDbType.VarWChar, 50, "DateOfBirth"))
     Me.cmClientInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("Email", System.Data.OleDb.OleDbType.VarWChar, 50, "Email"))
-    Me.cmClientInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("EmployerId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "EmployerId", System.Data.DataRowVersion.Proposed, Nothing))
+    Me.cmClientInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("EmployerId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "EmployerId", System.Data.DataRowVersion.Current, Nothing))
     Me.cmClientInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("Fax", System.Data.OleDb.OleDbType.VarWChar, 50, "Fax"))
     Me.cmClientInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("Female", System.Data.OleDb.OleDbType.VarWChar, 50, "Female"))
     Me.cmClientInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("FirstName", System.Data.OleDb.OleDbType.VarWChar, 50, "FirstName"))
@@ -815,10 +815,10 @@ Public Class objClientData
     Me.cmClientInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("Telephone", System.Data.OleDb.OleDbType.VarWChar, 50, "Telephone"))
     Me.cmClientInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("Title", System.Data.OleDb.OleDbType.VarWChar, 50, "Title"))
     Me.cmClientInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("Director", System.Data.OleDb.OleDbType.[Boolean], 2, "Director"))
-    Me.cmClientInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("PAYEReference", System.Data.OleDb.OleDbType.VarWChar, 20, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "PAYEReference", System.Data.DataRowVersion.Proposed, Nothing))
+    Me.cmClientInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("PAYEReference", System.Data.OleDb.OleDbType.VarWChar, 20, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "PAYEReference", System.Data.DataRowVersion.Current, Nothing))
     Me.cmClientInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("WorkNumber", System.Data.OleDb.OleDbType.VarWChar, 50, "WorkNumber"))
     Me.cmClientInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("NINO", System.Data.OleDb.OleDbType.VarWChar, 50, "NINO"))
-    Me.cmClientInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("PMWClientId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "PMWClientId", System.Data.DataRowVersion.Proposed, Nothing))
+    Me.cmClientInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("PMWClientId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "PMWClientId", System.Data.DataRowVersion.Current, Nothing))
     Me.cmClientInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("TaxCode", System.Data.OleDb.OleDbType.VarWChar, 50, "TaxCode"))
     Me.cmClientInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("TaxDistrict", System.Data.OleDb.OleDbType.VarWChar, 50, "TaxDistrict"))
     Me.cmClientInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("TaxReference", System.Data.OleDb.OleDbType.VarWChar, 50, "TaxReference"))
@@ -938,7 +938,7 @@ Public Class objClientData
     Me.cmClientUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("Contact", System.Data.OleDb.OleDbType.VarWChar, 50, "Contact"))
     Me.cmClientUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("DateOfBirth", System.Data.OleDb.OleDbType.VarWChar, 50, "DateOfBirth"))
     Me.cmClientUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("Email", System.Data.OleDb.OleDbType.VarWChar, 50, "Email"))
-    Me.cmClientUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("EmployerId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "EmployerId", System.Data.DataRowVersion.Proposed, Nothing))
+    Me.cmClientUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("EmployerId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "EmployerId", System.Data.DataRowVersion.Current, Nothing))
     Me.cmClientUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("Fax", System.Data.OleDb.OleDbType.VarWChar, 50, "Fax"))
     Me.cmClientUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("Female", System.Data.OleDb.OleDbType.VarWChar, 50, "Female"))
     Me.cmClientUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("FirstName", System.Data.OleDb.OleDbType.VarWChar, 50, "FirstName"))
@@ -950,10 +950,10 @@ Public Class objClientData
     Me.cmClientUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("Telephone", System.Data.OleDb.OleDbType.VarWChar, 50, "Telephone"))
     Me.cmClientUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("Title", System.Data.OleDb.OleDbType.VarWChar, 50, "Title"))
     Me.cmClientUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("Director", System.Data.OleDb.OleDbType.[Boolean], 2, "Director"))
-    Me.cmClientUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("PAYEReference", System.Data.OleDb.OleDbType.VarWChar, 20, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "PAYEReference", System.Data.DataRowVersion.Proposed, Nothing))
+    Me.cmClientUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("PAYEReference", System.Data.OleDb.OleDbType.VarWChar, 20, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "PAYEReference", System.Data.DataRowVersion.Current, Nothing))
     Me.cmClientUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("WorkNumber", System.Data.OleDb.OleDbType.VarWChar, 50, "WorkNumber"))
     Me.cmClientUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("NINO", System.Data.OleDb.OleDbType.VarWChar, 50, "NINO"))
-    Me.cmClientUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("PMWClientId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "PMWClientId", System.Data.DataRowVersion.Proposed, Nothing))
+    Me.cmClientUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("PMWClientId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "PMWClientId", System.Data.DataRowVersion.Current, Nothing))
     Me.cmClientUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("TaxCode", System.Data.OleDb.OleDbType.VarWChar, 50, "TaxCode"))
     Me.cmClientUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("TaxDistrict", System.Data.OleDb.OleDbType.VarWChar, 50, "TaxDistrict"))
     Me.cmClientUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("TaxReference", System.Data.OleDb.OleDbType.VarWChar, 50, "TaxReference"))
@@ -1019,8 +1019,8 @@ Public Class objClientData
                                         "PMWId) VALUES (?, ?, ?)"
     Me.cmDepartmentInsert.Connection = Me.cnClients
     Me.cmDepartmentInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("DepartmentName", System.Data.OleDb.OleDbType.VarWChar, 50, "DepartmentName"))
-    Me.cmDepartmentInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("EmployerId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "EmployerId", System.Data.DataRowVersion.Proposed, Nothing))
-    Me.cmDepartmentInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("PMWId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "PMWId", System.Data.DataRowVersion.Proposed, Nothing))
+    Me.cmDepartmentInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("EmployerId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "EmployerId", System.Data.DataRowVersion.Current, Nothing))
+    Me.cmDepartmentInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("PMWId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "PMWId", System.Data.DataRowVersion.Current, Nothing))
 
     '
     ' Delete command definition for the department table
@@ -1046,8 +1046,8 @@ Public Class objClientData
                                         ")"
     Me.cmDepartmentUpdate.Connection = Me.cnClients
     Me.cmDepartmentUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("DepartmentName", System.Data.OleDb.OleDbType.VarWChar, 50, "DepartmentName"))
-    Me.cmDepartmentUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("EmployerId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "EmployerId", System.Data.DataRowVersion.Proposed, Nothing))
-    Me.cmDepartmentUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("PMWId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "PMWId", System.Data.DataRowVersion.Proposed, Nothing))
+    Me.cmDepartmentUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("EmployerId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "EmployerId", System.Data.DataRowVersion.Current, Nothing))
+    Me.cmDepartmentUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("PMWId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "PMWId", System.Data.DataRowVersion.Current, Nothing))
     Me.cmDepartmentUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("Original_DepartmentId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "DepartmentId", System.Data.DataRowVersion.Original, Nothing))
     Me.cmDepartmentUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("Original_DepartmentName", System.Data.OleDb.OleDbType.VarWChar, 50, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "DepartmentName", System.Data.DataRowVersion.Original, Nothing))
     Me.cmDepartmentUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("Original_DepartmentName1", System.Data.OleDb.OleDbType.VarWChar, 50, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "DepartmentName", System.Data.DataRowVersion.Original, Nothing))
@@ -1066,8 +1066,8 @@ Public Class objClientData
     Me.cmClientDeptInsert.CommandText = "INSERT INTO ClientDepartments(" & _
                                         "ClientId, DepartmentId) VALUES (?, ?)"
     Me.cmClientDeptInsert.Connection = Me.cnClients
-    Me.cmClientDeptInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("ClientId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "ClientId", System.Data.DataRowVersion.Proposed, Nothing))
-    Me.cmClientDeptInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("DepartmentId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "DepartmentId", System.Data.DataRowVersion.Proposed, Nothing))
+    Me.cmClientDeptInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("ClientId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "ClientId", System.Data.DataRowVersion.Current, Nothing))
+    Me.cmClientDeptInsert.Parameters.Add(New System.Data.OleDb.OleDbParameter("DepartmentId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "DepartmentId", System.Data.DataRowVersion.Current, Nothing))
 
     '
     ' Delete command definition for the client department
@@ -1089,8 +1089,8 @@ Public Class objClientData
                                         " = ?, DepartmentId = ? WHERE (ClientId = ?) AND (Depart" & _
                                         "mentId = ?)"
     Me.cmClientDeptUpdate.Connection = Me.cnClients
-    Me.cmClientDeptUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("ClientId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "ClientId", System.Data.DataRowVersion.Proposed, Nothing))
-    Me.cmClientDeptUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("DepartmentId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "DepartmentId", System.Data.DataRowVersion.Proposed, Nothing))
+    Me.cmClientDeptUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("ClientId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "ClientId", System.Data.DataRowVersion.Current, Nothing))
+    Me.cmClientDeptUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("DepartmentId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "DepartmentId", System.Data.DataRowVersion.Current, Nothing))
     Me.cmClientDeptUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("Original_ClientId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "ClientId", System.Data.DataRowVersion.Original, Nothing))
     Me.cmClientDeptUpdate.Parameters.Add(New System.Data.OleDb.OleDbParameter("Original_DepartmentId", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "DepartmentId", System.Data.DataRowVersion.Original, Nothing))
 
