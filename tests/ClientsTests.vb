@@ -214,17 +214,22 @@ Public Class ClientsTests
         Assert.Equal({"0", "Acme Ltd", "123A456"}, {business.Rows(0)("ClientType"), business.Rows(0)("BusName"), business.Rows(0)("PAYEReference")})
     End Sub
 
+    ''' <summary>Deletes the client as frmMain's Delete does, through the Client Details form, answering its question.</summary>
+    Private Shared Sub DeleteThroughClientData(ByVal ClientId As Integer)
+        Using Answer(Nothing)
+            Call New objClientMaintenance().DeleteClient(ClientId)
+        End Using
+        For Each f In Application.OpenForms.OfType(Of frmClientData)().ToArray()
+            f.Close()
+        Next
+    End Sub
+
     <Fact>
     Public Sub DeleteClientRemovesTheEmployeeThroughTheClientDataForm()
         NewDataFolder()
         Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, BusName, PAYEReference, EmployerId) VALUES ('0', 'Acme Ltd', '123/A456', 0)")
         Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, FirstName, Surname, EmployerId) VALUES ('1', 'John', 'Smith', 1)")
-        Using Answer(Nothing)
-            Call New objClientMaintenance().DeleteClient(2)
-        End Using
-        For Each f In Application.OpenForms.OfType(Of frmClientData)().ToArray()
-            f.Close()
-        Next
+        DeleteThroughClientData(2)
         Assert.Equal({"1"}, Query("CentralDb.mdb", "SELECT ClientId FROM ClientData").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
     End Sub
 
@@ -298,12 +303,7 @@ Public Class ClientsTests
     <Fact>
     Public Sub DeletingABusinessDeletesItsEmployees()
         BusinessWithTwoEmployees()
-        Using Answer(Nothing)
-            Call New objClientMaintenance().DeleteClient(1)
-        End Using
-        For Each f In Application.OpenForms.OfType(Of frmClientData)().ToArray()
-            f.Close()
-        Next
+        DeleteThroughClientData(1)
         Assert.Equal(0, Query("CentralDb.mdb", "SELECT * FROM ClientData").Rows.Count)
     End Sub
 
