@@ -108,7 +108,7 @@ Public Class ImportTests
     End Sub
 
     Private Shared Function Employees() As String
-        Return String.Join(";", Sql("CentralDb.mdb", "SELECT c.FirstName || ' ' || TRIM(c.Inital) || ' ' || c.Surname || ' ' || c.PMWClientId || ' ' || IFNULL(d.DepartmentName, '-') FROM ClientData c LEFT JOIN ClientDepartments cd ON cd.ClientId = c.ClientId LEFT JOIN Departments d ON d.DepartmentId = cd.DepartmentId WHERE c.ClientType = '1' ORDER BY c.ClientId").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+        Return String.Join(";", Sql("CentralDb.mdb", "SELECT c.FirstName || ' ' || IFNULL(TRIM(c.Inital), '') || ' ' || c.Surname || ' ' || c.PMWClientId || ' ' || IFNULL(d.DepartmentName, '-') FROM ClientData c LEFT JOIN ClientDepartments cd ON cd.ClientId = c.ClientId LEFT JOIN Departments d ON d.DepartmentId = cd.DepartmentId WHERE c.ClientType = '1' ORDER BY c.ClientId").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
     End Function
 
     ''' <summary>Quay.mdb, a file of the payroll products: business Quay Bakery Ltd, departments Bakery and
@@ -176,17 +176,46 @@ Public Class ImportTests
         Assert.Empty(messages)
     End Sub
 
-    ''' <summary>Client Details (here Edit Client on the business) > Refresh Data on a business
-    ''' imported through Client select: the changed employee and department are updated.</summary>
-    <Fact>
-    Public Sub ClientDetailsRefreshUpdatesAnImportedBusiness()
+    ''' <summary>Imports Harbour.dta through Client select, runs the SQL given on CentralDb.mdb, drops
+    ''' the file's leavers and runs the SQL given on it, then Client Details (here Edit Client on the
+    ''' business) > Refresh Data with the file.</summary>
+    Private Sub RefreshThroughClientDetails(centralSql As String, fileSql As String)
         Run("btnGetPAYEdata", "RadioCurrent")
-        Sql(dta, "UPDATE EMP SET Surname = 'Lane-Hill' WHERE EmpNo = 2; UPDATE DEP SET DeptName = 'Workshop' WHERE DeptNo = 2; DELETE FROM EMP WHERE EmpNo > 2")
+        If centralSql IsNot Nothing Then Sql("CentralDb.mdb", centralSql)
+        Sql(dta, "DELETE FROM EMP WHERE EmpNo > 2; " & fileSql)
         button = "btnRefreshPAYEdata"
         Call New objClientMaintenance().EditClient(1)
+        Assert.Empty(messages)
+    End Sub
+
+    ''' <summary>Refresh Data on a business imported through Client select: the changed employee and
+    ''' department are updated.</summary>
+    <Fact>
+    Public Sub ClientDetailsRefreshUpdatesAnImportedBusiness()
+        RefreshThroughClientDetails(Nothing, "UPDATE EMP SET Surname = 'Lane-Hill' WHERE EmpNo = 2; UPDATE DEP SET DeptName = 'Workshop' WHERE DeptNo = 2")
         Assert.Equal("Sales;Workshop", String.Join(";", Sql("CentralDb.mdb", "SELECT DepartmentName FROM Departments ORDER BY PMWId").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
         Assert.Equal("John Paul P Ward 1 Sales;Kate  Lane-Hill 2 Workshop", Employees())
-        Assert.Empty(messages)
+    End Sub
+
+    ''' <summary>Refresh Data matches employees and departments within the business refreshed: Wharf
+    ''' Ltd, entered later with the same payroll and department numbers, keeps its own.</summary>
+    <Fact>
+    Public Sub ClientDetailsRefreshLeavesAnotherBusinessWithTheSameNumbers()
+        RefreshThroughClientDetails("INSERT INTO ClientData (ClientId, EmployerId, ClientType, BusName, PAYEReference) VALUES (10, 0, '0', 'Wharf Ltd', '999/ZZ1');" &
+            "INSERT INTO ClientData (ClientId, EmployerId, ClientType, FirstName, Surname, PMWClientId) VALUES (11, 10, '1', 'Ann', 'Wharf', 2);" &
+            "INSERT INTO Departments VALUES (10, 'Quay', 10, 2); INSERT INTO ClientDepartments VALUES (11, 10)",
+            "UPDATE EMP SET Surname = 'Lane-Hill' WHERE EmpNo = 2")
+        Assert.Equal("John Paul P Ward 1 Sales;Kate  Lane-Hill 2 Works;Ann  Wharf 2 Quay", Employees())
+    End Sub
+
+    ''' <summary>After a client and a department were deleted, the database's next ids are ahead of
+    ''' the data set's: a new employee in a new department is still saved under it.</summary>
+    <Fact>
+    Public Sub ClientDetailsRefreshLinksANewEmployeeToItsNewDepartmentAfterDeletes()
+        RefreshThroughClientDetails("INSERT INTO ClientData (ClientId) VALUES (9); DELETE FROM ClientData WHERE ClientId = 9;" &
+            "INSERT INTO Departments (DepartmentId) VALUES (9); DELETE FROM Departments WHERE DepartmentId = 9",
+            "INSERT INTO DEP VALUES (4, 'Stores'); INSERT INTO EMP (EmpNo, Forenames, Surname, DeptNo, LStatus) VALUES (5, 'Amy', 'New', 4, '7')")
+        Assert.Equal("John Paul P Ward 1 Sales;Kate  Lane 2 Works;Amy  New 5 Stores", Employees())
     End Sub
 
 End Class

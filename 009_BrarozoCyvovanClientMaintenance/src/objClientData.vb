@@ -423,7 +423,8 @@ Public Class objClientData
 
   ''' <summary>
   ''' Copies one payroll employee into a ClientData row and links it to its department. Null source
-  ''' fields leave the target as it is. Nothing is saved to the database until UpdateDataSet.
+  ''' fields leave the target as it is. A new employee is saved at once; other changes wait for
+  ''' UpdateDataSet.
   ''' </summary>
   Private Sub SetEmployeeData(ByVal drEmployee As DataRow, ByVal drEmployee2 As DataRow, Optional ByVal bUpdate As Boolean = False)
     Dim bIsNewRow As Boolean = True
@@ -435,9 +436,9 @@ Public Class objClientData
 
     Try
       If bUpdate Then
-        ' Matching is on PMWClientId = EmpNo. If no match is found, a new row is created even in
-        ' update mode.
-        drNewEmployee = Me.GetDataRow(drEmployee.Item("EmpNo"), "PMWClientId", Me.dsClients.ClientData)
+        ' Matching is on PMWClientId = EmpNo under the current business. If no match is found, a
+        ' new row is created even in update mode.
+        drNewEmployee = Me.GetDataRow(drEmployee.Item("EmpNo"), "PMWClientId", Me.dsClients.ClientData, drCompany("ClientId"))
 
         If drNewEmployee Is Nothing Then
           drNewEmployee = Me.dsClients.ClientData.NewClientDataRow
@@ -527,11 +528,12 @@ Public Class objClientData
       End With
 
       Try
-        ' For a new row, ClientId is still the dataset's local auto-increment value when it is
-        ' passed to UpdateClientDepartment. It is not yet a database id.
+        ' A new row is saved at once, so the ClientId passed to UpdateClientDepartment is the
+        ' database id rather than the dataset's local auto-increment value.
         If bIsNewRow Then
           'add to table only when it is a new row, otherwise we couldn't update it
           Me.dsClients.ClientData.Rows.Add(drNewEmployee)
+          Me.daClients.Update(New DataRow() {drNewEmployee})
         End If
 
         'Add to client departments
@@ -589,8 +591,8 @@ Public Class objClientData
   End Sub
 
   ''' <summary>
-  ''' Copies one payroll department into a Departments row tied to drCompany. Nothing is saved until
-  ''' UpdateDataSet.
+  ''' Copies one payroll department into a Departments row tied to drCompany. A new department is
+  ''' saved at once; other changes wait for UpdateDataSet.
   ''' </summary>
   Private Sub SetDepartmentData(ByVal drDepartment As DataRow, Optional ByVal bUpdate As Boolean = False)
     Dim bIsNewRow As Boolean = True
@@ -600,9 +602,9 @@ Public Class objClientData
 
     Try
       If bUpdate Then
-        ' Matching is on PMWId = DeptNo. If no match is found, a new row is created even in update
-        ' mode.
-        drNewDepartment = Me.GetDataRow(drDepartment.Item("DeptNo"), "PMWId", Me.dsClients.Departments)
+        ' Matching is on PMWId = DeptNo under the current business. If no match is found, a new row
+        ' is created even in update mode.
+        drNewDepartment = Me.GetDataRow(drDepartment.Item("DeptNo"), "PMWId", Me.dsClients.Departments, drCompany.Item("ClientId"))
 
         If drNewDepartment Is Nothing Then
           drNewDepartment = Me.dsClients.Departments.NewDepartmentsRow
@@ -629,6 +631,8 @@ Public Class objClientData
         If bIsNewRow Then
           'add to table only when it is a new row, otherwise we couldn't update it
           Me.dsClients.Departments.Rows.Add(drNewDepartment)
+          ' Saved at once, so employees are linked to its database DepartmentId.
+          Me.daDepartment.Update(New DataRow() {drNewDepartment})
         End If
       Catch e As Exception
         MsgBox("Adding the new department row failed :" & e.Message)
@@ -744,10 +748,11 @@ Public Class objClientData
 
   ''' <summary>
   ''' Returns the row whose strField value equals strData, comparing loosely because Option Strict
-  ''' is off. It returns Nothing when no row matches.
+  ''' is off, and whose EmployerId is oEmployerId where one is given. It returns Nothing when no
+  ''' row matches.
   ''' </summary>
   Private Function GetDataRow(ByRef strData As String, ByRef strField As String, _
-                              ByRef dtDataTable As DataTable) As DataRow
+                              ByRef dtDataTable As DataTable, Optional ByVal oEmployerId As Object = Nothing) As DataRow
     Dim drRow As DataRow
     Dim i As Integer
     Dim bFound As Boolean = False
@@ -756,7 +761,8 @@ Public Class objClientData
       For i = 0 To dtDataTable.Rows.Count - 1 And Not bFound
         ' Null values are skipped so they are never compared with strData.
         If Not dtDataTable.Rows(i).Item(strField) Is DBNull.Value Then
-          If dtDataTable.Rows(i).Item(strField) = strData Then
+          If dtDataTable.Rows(i).Item(strField) = strData AndAlso _
+             (oEmployerId Is Nothing OrElse dtDataTable.Rows(i).Item("EmployerId").Equals(oEmployerId)) Then
             bFound = True
             drRow = dtDataTable.Rows(i)
           End If
