@@ -87,15 +87,21 @@ Public Class ClientsTests
         Return f
     End Function
 
-    Private Shared Sub SelectClient(ByVal f As Form, ByVal ClientId As Integer)
-        Dim tv As TreeView = Field(f, "tvClient")
+    Private Shared Function AllNodes(ByVal tv As TreeView) As List(Of TreeNode)
+        Dim all As New List(Of TreeNode)
         Dim todo As New Queue(Of TreeNode)(tv.Nodes.Cast(Of TreeNode))
         Do While todo.Count > 0
-            Dim n As TreeNode = todo.Dequeue()
-            If n.Tag.ClientId = ClientId Then tv.SelectedNode = n : Application.DoEvents() : Return
-            For Each c As TreeNode In n.Nodes : todo.Enqueue(c) : Next
+            all.Add(todo.Peek())
+            For Each c As TreeNode In todo.Dequeue().Nodes : todo.Enqueue(c) : Next
         Loop
-        Throw New Exception("no tree node for client " & ClientId)
+        Return all
+    End Function
+
+    Private Shared Sub SelectClient(ByVal f As Form, ByVal ClientId As Integer)
+        Dim tv As TreeView = Field(f, "tvClient")
+        Dim n As TreeNode = AllNodes(tv).FirstOrDefault(Function(x) x.Tag.ClientId = ClientId)
+        If n Is Nothing Then Throw New Exception("no tree node for client " & ClientId)
+        tv.SelectedNode = n : Application.DoEvents()
     End Sub
 
     ''' <summary>Types into a field and leaves it, so a bound field writes to its data.</summary>
@@ -264,16 +270,6 @@ Public Class ClientsTests
         Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, BusName, PAYEReference, EmployerId) VALUES ('0', 'Acme Ltd', '123/A456', 0)")
         Exec("CentralDb.mdb", "INSERT INTO ClientData (ClientType, FirstName, Surname, EmployerId, TaxCode, NINO) VALUES ('1', 'John', 'Smith', 1, '1257L', NULL), ('1', 'Ann', 'Jones', 1, NULL, 'AB123456C')")
     End Sub
-
-    Private Shared Function AllNodes(ByVal tv As TreeView) As List(Of TreeNode)
-        Dim all As New List(Of TreeNode)
-        Dim todo As New Queue(Of TreeNode)(tv.Nodes.Cast(Of TreeNode))
-        Do While todo.Count > 0
-            all.Add(todo.Peek())
-            For Each c As TreeNode In todo.Dequeue().Nodes : todo.Enqueue(c) : Next
-        Loop
-        Return all
-    End Function
 
     <Fact>
     Public Sub EditClientListsTheBusinessDepartments()

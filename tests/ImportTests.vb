@@ -107,8 +107,13 @@ Public Class ImportTests
         Call New objClientMaintenance().ClientSelect()
     End Sub
 
+    ''' <summary>The first column of the query's rows on CentralDb.mdb, joined with ";".</summary>
+    Private Shared Function Joined(query As String) As String
+        Return String.Join(";", Sql("CentralDb.mdb", query).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+    End Function
+
     Private Shared Function Employees() As String
-        Return String.Join(";", Sql("CentralDb.mdb", "SELECT c.FirstName || ' ' || IFNULL(TRIM(c.Inital), '') || ' ' || c.Surname || ' ' || c.PMWClientId || ' ' || IFNULL(d.DepartmentName, '-') FROM ClientData c LEFT JOIN ClientDepartments cd ON cd.ClientId = c.ClientId LEFT JOIN Departments d ON d.DepartmentId = cd.DepartmentId WHERE c.ClientType = '1' ORDER BY c.ClientId").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+        Return Joined("SELECT c.FirstName || ' ' || IFNULL(TRIM(c.Inital), '') || ' ' || c.Surname || ' ' || c.PMWClientId || ' ' || IFNULL(d.DepartmentName, '-') FROM ClientData c LEFT JOIN ClientDepartments cd ON cd.ClientId = c.ClientId LEFT JOIN Departments d ON d.DepartmentId = cd.DepartmentId WHERE c.ClientType = '1' ORDER BY c.ClientId")
     End Function
 
     ''' <summary>Quay.mdb, a file of the payroll products: business Quay Bakery Ltd, departments Bakery and
@@ -131,7 +136,7 @@ Public Class ImportTests
         Run("btnGetPAYEdata", "RadioCurrent")
         Dim business As DataRow = Sql("CentralDb.mdb", "SELECT * FROM ClientData WHERE ClientType = '0'").Rows(0)
         Assert.Equal("Harbour Tools Ltd|Harbour.dta|BH15 1AA", business("BusName") & "|" & business("PMWDataFile") & "|" & business("Postcode"))
-        Assert.Equal("Sales;Works", String.Join(";", Sql("CentralDb.mdb", "SELECT DepartmentName FROM Departments ORDER BY PMWId").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
+        Assert.Equal("Sales;Works", Joined("SELECT DepartmentName FROM Departments ORDER BY PMWId"))
         Assert.Equal("John P Ward 1 Sales;Kate  Lane 2 Works", Employees())
         Assert.Equal({"Harbour Tools Ltd", "Harbour Tools Ltd/Lane, Kate", "Harbour Tools Ltd/Ward, John"}, tree)
         Assert.Empty(messages)
@@ -160,7 +165,7 @@ Public Class ImportTests
         Dim mdb As String = PayrollFile()
         Run("btnGetPAYEdata", "RadioCurrent", "RadioIPB", mdb)
         Assert.Equal("Bob J Baker 1 Bakery;Sue  Till 2 Shop", Employees())
-        Assert.Equal("True False;False True", String.Join(";", Sql("CentralDb.mdb", "SELECT Male || ' ' || Female FROM ClientData WHERE ClientType = '1' ORDER BY ClientId").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
+        Assert.Equal("True False;False True", Joined("SELECT Male || ' ' || Female FROM ClientData WHERE ClientType = '1' ORDER BY ClientId"))
         Assert.Empty(messages)
     End Sub
 
@@ -193,7 +198,7 @@ Public Class ImportTests
     <Fact>
     Public Sub ClientDetailsRefreshUpdatesAnImportedBusiness()
         RefreshThroughClientDetails(Nothing, "UPDATE EMP SET Surname = 'Lane-Hill' WHERE EmpNo = 2; UPDATE DEP SET DeptName = 'Workshop' WHERE DeptNo = 2")
-        Assert.Equal("Sales;Workshop", String.Join(";", Sql("CentralDb.mdb", "SELECT DepartmentName FROM Departments ORDER BY PMWId").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
+        Assert.Equal("Sales;Workshop", Joined("SELECT DepartmentName FROM Departments ORDER BY PMWId"))
         Assert.Equal("John Paul P Ward 1 Sales;Kate  Lane-Hill 2 Workshop", Employees())
     End Sub
 
