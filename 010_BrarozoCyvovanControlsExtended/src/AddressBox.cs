@@ -144,6 +144,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
     {
       // Selecting everything on entry makes the first typed key replace the whole line.
       this.SelectAll();
+      base.OnEnter(e);
     }
 
     /// <summary>
