@@ -116,7 +116,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
     Browsable(true),
     DescriptionAttribute("Does the select move to the next control on 'Enter'?"),
     CategoryAttribute("Action"),
-    DefaultValue(false),
+    DefaultValue(true),
     ]
     public bool MoveToNext  
     {
@@ -207,6 +207,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
     {
       // Selecting all on entry makes the first key typed replace the whole value.
       this.SelectAll();
+      base.OnEnter(e);
     }
 
     /// <summary>
