@@ -154,7 +154,8 @@ namespace Brarozo.Cyvovan.Controls.Extended
       // enter
       if (e.KeyChar == 13)
       {
-        this.Parent.SelectNextControl( this, true, false, true, true );
+        if (bMoveToNext)
+          this.Parent.SelectNextControl( this, true, false, true, true );
         e.Handled = true;
         return;
       }
@@ -225,6 +226,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
     {
       // Selecting all on entry lets the first key replace the value.
       this.SelectAll();
+      base.OnEnter(e);
     }
 
     /// <summary>
