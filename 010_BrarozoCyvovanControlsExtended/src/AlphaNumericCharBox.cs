@@ -146,6 +146,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
     {
       // Selecting all on entry lets the first key replace the value.
       this.SelectAll();
+      base.OnEnter(e);
     }
 
     /// <summary>
