@@ -68,8 +68,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
             get { return base.Text; }
             set
             {
-                // Null or empty is ignored entirely, so assigning "" leaves the old text in place
-                // and cannot clear the box.
+                // Null or empty clears the box without validation.
                 if (value != "" && value != null)
                 {
                     StringValidation oValidate = new StringValidation(this);
@@ -86,6 +85,11 @@ namespace Brarozo.Cyvovan.Controls.Extended
                         base.Text = value;
                         this.Focus();
                     }
+                }
+                else
+                {
+                    base.Text = "";
+                    this.ErrorMessage.SetError(this, "");
                 }
             }
         }
