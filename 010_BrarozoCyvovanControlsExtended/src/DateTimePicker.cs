@@ -326,7 +326,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
                 if (!this.ReadOnly)
                 {
                     base.ShowUpDown = value;
-                    txtDateTime.Text = "carclear";
+                    DateTimePicker_Resize(this, null);
                 }
             }
         }
@@ -1192,9 +1192,9 @@ namespace Brarozo.Cyvovan.Controls.Extended
                     break;
                 case dtpCustomExtensions.dtpShort:
                     base.Value = System.DateTime.Parse(txtDateTime.Text);
-                    // The box is rewritten as dd/MM/yyyy, where "/" is the current culture's date
-                    // separator. For 3 Feb 2003 with "/" as separator this gives "03/02/2003".
-                    txtDateTime.Text = this.FormatShortDate(txtDateTime.Text);
+                    // The box is rewritten in the current culture's short date pattern, so it
+                    // parses back to the same date under that culture.
+                    txtDateTime.Text = this.Value.ToShortDateString();
                     break;
                 case dtpCustomExtensions.dtpTime:
                     base.Value = System.DateTime.Parse(txtDateTime.Text);
