@@ -82,11 +82,10 @@ namespace Brarozo.Cyvovan.Controls.Extended
 			//reset error provider
 			this.ErrorMessage.SetError(this,"");
 
-			// Backspace passes through. Enter (13) moves focus to the next control instead of
-			// being typed.
-			if (e.KeyChar==(char)8)
+			// Backspace and the copy, paste and cut keys pass through. Enter (13) moves focus to
+			// the next control instead of being typed.
+			if (e.KeyChar==(char)8 || e.KeyChar==(char)3 || e.KeyChar==(char)22 || e.KeyChar==(char)24)
 			{
-				//backspace
 				base.OnKeyPress(e);
 			}
 			else if (e.KeyChar==(char)13)
