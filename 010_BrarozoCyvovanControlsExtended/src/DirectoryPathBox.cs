@@ -182,8 +182,17 @@ namespace Brarozo.Cyvovan.Controls.Extended
 						//create directory if it doesn't currently exist
 						if (System.IO.Directory.Exists(this.Text)==false)
 						{
-							System.IO.Directory.CreateDirectory(this.Text);
-							m_directoryExists=true;
+							try
+							{
+								System.IO.Directory.CreateDirectory(this.Text);
+								m_directoryExists=true;
+							}
+							catch (Exception)
+							{
+								this.ErrorMessage.SetError(this,"Could not create directory '"+this.Text+"'");
+								base.OnLeave (e);
+								return;
+							}
 						}
 
 						//Append backslash?
@@ -194,8 +203,8 @@ namespace Brarozo.Cyvovan.Controls.Extended
 							// and the backslash rule applied there as well.
 							this.Text = this.Text + '\\';
 						}
-						// This path returns without base.OnLeave, so the Leave event is raised
-						// only on the other branches.
+						// The Leave event is raised on this path as on the other branches.
+						base.OnLeave (e);
 						return;
 					}
 					else
