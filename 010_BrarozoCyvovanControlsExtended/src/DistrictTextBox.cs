@@ -100,6 +100,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 		{
 			// Selecting all on entry makes typing replace the whole name.
 			base.SelectAll();
+			base.OnEnter(e);
 		}
 
 		protected override void OnLeave(EventArgs e)
