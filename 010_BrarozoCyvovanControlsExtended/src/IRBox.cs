@@ -118,6 +118,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 		{
 			// Selecting all on entry makes typing replace the whole value.
 			base.SelectAll();
+			base.OnEnter(e);
 		}
 
 		protected override void OnLeave(EventArgs e)
