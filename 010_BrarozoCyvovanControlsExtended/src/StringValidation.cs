@@ -308,9 +308,8 @@ namespace Brarozo.Cyvovan.Controls.Extended
         }
       }
 
-      // A multiplier of 0 marks the SA numbers starting 3, 5, 7 or 9, which can never validate
-      // here; bValid stays false.
-      if (nMultiplier > 0)
+      // A multiplier of 0 marks the SA numbers starting 3, 5, 7 or 9, which add no type bias.
+      if (nMultiplier >= 0)
       {
         // Must be 7 digits, else something very wrong, so return false
         if (sValue.Length == 7)
@@ -550,15 +549,15 @@ namespace Brarozo.Cyvovan.Controls.Extended
       // Ensure error message is cleared.
       ErrorMessage.SetError( oParent, "" );
 
-      // Both branches set bValid to true, so any non-empty string returns true; the loop only
-      // decides when it stops. Null throws on Length.
+      // Any character other than a digit or dash makes bValid false and stops the loop. Null
+      // throws on Length.
       for (int i = 0; i < sValue.Length; i++)
       {
         if (Char.IsNumber( sValue[i] ) || sValue[i] == '-')
           bValid = true;
         else
         {
-          bValid = true;
+          bValid = false;
           break;
         }
       }
@@ -570,7 +569,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 
     /// <summary>
     /// Checks the characters of a building society account number
-    /// (letters, digits and &amp;'*,.-()).
+    /// (letters, digits, spaces and &amp;'*,.-()).
     /// </summary>
     /// <param name="sValue">The string to check</param>
     /// <returns></returns>
@@ -581,11 +580,12 @@ namespace Brarozo.Cyvovan.Controls.Extended
       // Ensure error message is cleared.
       ErrorMessage.SetError( oParent, "" );
 
-      // Both branches set bValid to true, so any non-empty string returns true. Null throws on
-      // Length.
+      // Any character outside the allowed set makes bValid false and stops the loop. Null throws
+      // on Length.
       for (int i = 0; i < sValue.Length; i++)
         if (Char.IsLetter( sValue[i] ) ||
           Char.IsNumber( sValue[i] ) ||
+          sValue[i] == ' ' ||
           sValue[i] == '&' ||
           sValue[i].ToString() == "'" ||
           sValue[i] == '*' ||
@@ -597,7 +597,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
           bValid = true;
         else
         {
-          bValid = true;
+          bValid = false;
           break;
         }
 
