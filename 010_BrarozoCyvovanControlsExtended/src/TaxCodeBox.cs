@@ -215,6 +215,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 		protected override void OnEnter(EventArgs e)
 		{
 			this.SelectAll();
+			base.OnEnter(e);
 		}
 
 		protected override void OnLeave(EventArgs e)
@@ -253,6 +254,10 @@ namespace Brarozo.Cyvovan.Controls.Extended
 					}
 				}
 #endregion 2005 version
+			}
+			else
+			{
+				base.OnLeave(e);
 			}
 		}
 		#endregion
