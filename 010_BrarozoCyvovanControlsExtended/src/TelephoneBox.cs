@@ -182,6 +182,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 		{
 			// Selecting all on entry lets a new number overwrite the old one.
 			this.SelectAll();
+			base.OnEnter(e);
 		}
 
 		protected override void OnLeave(EventArgs e)
