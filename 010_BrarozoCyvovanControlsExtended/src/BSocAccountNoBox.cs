@@ -165,6 +165,10 @@ namespace Brarozo.Cyvovan.Controls.Extended
           base.OnLeave(e);
         }
       }
+      else
+      {
+        base.OnLeave(e);
+      }
     }
 
 	}

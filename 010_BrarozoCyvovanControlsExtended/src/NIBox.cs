@@ -176,8 +176,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 			if (this.Text != "")
 			{
 				StringValidation Validation = new StringValidation(this);
-				// On an invalid number, focus is pulled back and Leave is not raised; an empty box
-				// also skips Leave.
+				// On an invalid number, focus is pulled back and Leave is not raised.
 				if (!Validation.IsNINumber(this.Text))
 				{
 					this.Focus();
@@ -188,6 +187,10 @@ namespace Brarozo.Cyvovan.Controls.Extended
 					this.ErrorMessage.SetError(this, "");
 					base.OnLeave (e);
 				}
+			}
+			else
+			{
+				base.OnLeave (e);
 			}
 		}
 	}

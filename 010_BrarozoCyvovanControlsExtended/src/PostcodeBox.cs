@@ -144,7 +144,7 @@ namespace Brarozo.Cyvovan.Controls.Extended
 			{
 				StringValidation Validation = new StringValidation(this);				
 				// An invalid postcode shows the icon but does not pull focus back; Leave is raised
-				// only for a valid, non-empty value.
+				// for a valid or empty value.
 				if (!Validation.IsPostCode(this.Text))
 				{
 					ErrorMessage.SetError(this, ERROR_MESSAGE);
@@ -154,6 +154,10 @@ namespace Brarozo.Cyvovan.Controls.Extended
 					ErrorMessage.SetError(this, "");
 					base.OnLeave (e);
 				}
+			}
+			else
+			{
+				base.OnLeave (e);
 			}
 		}
 	}
