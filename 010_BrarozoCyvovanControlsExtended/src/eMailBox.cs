@@ -151,11 +151,11 @@ namespace Brarozo.Cyvovan.Controls.Extended
 
 		}
 		/// <summary>
-		/// This is left empty, so text is not selected on entry and Enter handlers on this box are
-		/// not raised.
+		/// Text is not selected on entry; Enter handlers on this box are raised.
 		/// </summary>
 		protected override void OnEnter(EventArgs e)
 		{
+			base.OnEnter(e);
 		}
 
 	}
