@@ -123,10 +123,9 @@ namespace Brarozo.Cyvovan.Controls.Extended
 			this.ErrorMessage.SetError(this, "");
 
 			// Check the incoming keychar, only allow numbers and decimal place char
-			if (e.KeyChar == (char)8)
+			if (e.KeyChar == (char)8 || e.KeyChar == (char)3 || e.KeyChar == (char)22 || e.KeyChar == (char)24)
 			{
-				// Only backspace skips the checks; Ctrl+C, Ctrl+V and Ctrl+X go through the same
-				// tests as any other non-digit.
+				// Backspace, Ctrl+C, Ctrl+V and Ctrl+X skip the checks.
 				base.OnKeyPress(e);
 			}
 			else if (e.KeyChar == '\r')
