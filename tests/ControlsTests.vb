@@ -33,6 +33,29 @@ Public Class ControlsTests
         End Using
     End Sub
 
+    ''' <summary>A works number or building society account with a stray character is refused;
+    ''' an SA contracted-out number whose digits start with 3 checks like any other.</summary>
+    <Fact>
+    Public Sub ValidationRefusesStrayCharactersAndChecksSANumbersStartingWith3()
+        Using box As New TextBox()
+            Dim check As New StringValidation(box)
+            Assert.False(check.IsWorkNumber("12A"))
+            Assert.False(check.IsBSocAccountNo("12/34"))
+            Assert.True(check.IsBSocAccountNo("AB 1234"))
+            Assert.True(check.IsCONType("S3000000F", "S"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DatePickerKeepsItsDateWhenMadeReadOnly()
+        Using form As New Form(), picker As New DateTimePicker()
+            form.Controls.Add(picker)
+            picker.Text = "03/02/2003"
+            picker.ReadOnly = True
+            Assert.Equal("03/02/2003", picker.DateTextBox.Text)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub PasswordBoxMasksWhatIsTyped()
         Using box As New PasswordBox()
