@@ -55,7 +55,7 @@ Public Class AccommodationMileageRelocationTests
     Private Shared Sub Type(form As Form, name As String, text As String)
         Dim c = Box(form, name)
         GetType(Control).GetMethod("OnKeyDown", Flags).Invoke(c, {New KeyEventArgs(Keys.D0)})
-        CObj(c).Text = text ' late bound, so the 010 DateTimePicker takes its own Text
+        CObj(c).Text = text ' late bound, so the Controls.Extended DateTimePicker takes its own Text
         GetType(Control).GetMethod("OnLeave", Flags).Invoke(c, {EventArgs.Empty})
         GetType(Control).GetMethod("OnValidating", Flags).Invoke(c, {New CancelEventArgs()})
     End Sub

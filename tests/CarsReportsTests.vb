@@ -14,7 +14,7 @@ Public Class CarsReportsTests
     Private Const P11d As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=P11d.mdb"
 
     ''' <summary>A new current folder (DataPath unset, as Database reads it) holding the P11d.mdb the
-    ''' program makes and a CentralDb.mdb from 006's script. A message box shown is noted and
+    ''' program makes and a CentralDb.mdb from Common's script. A message box shown is noted and
     ''' answered with its first button (Yes, OK).</summary>
     Public Sub New()
         Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "cars-" & Guid.NewGuid().ToString("N"))
@@ -22,7 +22,7 @@ Public Class CarsReportsTests
         Environment.CurrentDirectory = dir
         Globals.DataPath = ""
         Globals.ConfigPath = dir
-        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=CentralDb.mdb"), cmd As New Mono.Data.Sqlite.SqliteCommand(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../006_BrarozoCyvovanCommon/src/CentralDb.sql")), cn)
+        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=CentralDb.mdb"), cmd As New Mono.Data.Sqlite.SqliteCommand(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../src/Brarozo.Cyvovan.Common/CentralDb.sql")), cn)
             cn.Open()
             cmd.ExecuteNonQuery()
         End Using

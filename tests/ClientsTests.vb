@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports Brarozo.Cyvovan.ClientMaintenance
 Imports Brarozo.Cyvovan.Common
 
-''' <summary>The client jobs of frmClient (009) against a CentralDb made from 006's script.</summary>
+''' <summary>The client jobs of frmClient (ClientMaintenance) against a CentralDb made from Common's script.</summary>
 Public Class ClientsTests
 
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
@@ -13,12 +13,12 @@ Public Class ClientsTests
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "clients-" & Guid.NewGuid().ToString("N")) & "/"
         IO.Directory.CreateDirectory(folder)
         Dim root As New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        Do Until IO.Directory.Exists(IO.Path.Combine(root.FullName, "006_BrarozoCyvovanCommon"))
+        Do Until IO.Directory.Exists(IO.Path.Combine(root.FullName, "src/Brarozo.Cyvovan.Common"))
             root = root.Parent
         Loop
         Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & folder & "CentralDb.mdb")
             cn.Open()
-            Using cmd As New Mono.Data.Sqlite.SqliteCommand(IO.File.ReadAllText(IO.Path.Combine(root.FullName, "006_BrarozoCyvovanCommon/src/CentralDb.sql")), cn)
+            Using cmd As New Mono.Data.Sqlite.SqliteCommand(IO.File.ReadAllText(IO.Path.Combine(root.FullName, "src/Brarozo.Cyvovan.Common/CentralDb.sql")), cn)
                 cmd.ExecuteNonQuery()
             End Using
         End Using

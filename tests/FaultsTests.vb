@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports Brarozo.Cyvovan.Common
 Imports Brarozo.Cyvovan.Reports
 
-''' <summary>Faults the comments told of (issue 12), each run on data the program keeps.</summary>
+''' <summary>Faults the comments told of, each run on data the program keeps.</summary>
 Public Class FaultsTests
     Implements IDisposable
 
@@ -23,7 +23,7 @@ Public Class FaultsTests
         Environment.CurrentDirectory = dir
         Globals.DataPath = ""
         Globals.ConfigPath = dir
-        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=CentralDb.mdb"), cmd As New Mono.Data.Sqlite.SqliteCommand(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../006_BrarozoCyvovanCommon/src/CentralDb.sql")) &
+        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=CentralDb.mdb"), cmd As New Mono.Data.Sqlite.SqliteCommand(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../src/Brarozo.Cyvovan.Common/CentralDb.sql")) &
             "INSERT INTO ClientData (ClientType, BusName, TaxDistrict, PAYEReference, AccountsOffice) VALUES ('0', 'Acme Ltd', '123', 'AB456', '123PA00012345');" &
             "INSERT INTO ClientData (ClientId, EmployerId, ClientType, FirstName, Surname, Male, NINO) VALUES (2, 1, '1', 'Ann', 'Smith', 'False', 'AB123456C'), (3, 1, '1', 'Cy', 'Brown', 'True', 'AB123456D'), (40000, 1, '1', 'Bob', 'Jones', 'True', 'AB123456E')", cn)
             cn.Open()

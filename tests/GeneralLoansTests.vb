@@ -16,7 +16,7 @@ Public Class GeneralLoansTests
         Globals.DataPath = dataPath
     End Sub
 
-    ''' <summary>A new folder as DataPath, holding a P11d.mdb with the tables 011 and 012 use as
+    ''' <summary>A new folder as DataPath, holding a P11d.mdb with the tables General and Loans use as
     ''' DataFile.XSD defines them (and the ADOX stand-in lays them out), and the rows given.</summary>
     Private Shared Sub NewDataFile(ParamArray rows As String())
         Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N")) & IO.Path.DirectorySeparatorChar
@@ -81,7 +81,7 @@ Public Class GeneralLoansTests
     Private Const Medical As String = "INSERT INTO BenefitDescription VALUES (11, 'Medical')"
     Private Const SavedMedical As String = "INSERT INTO [General] (ClientID, BenefitID, BenefitDescription, Cost, AmountGood, Total, [YesNo], Trading, S198Claim, TaxYear) VALUES (7, 11, 'Medical', 100, 30, 70, 0, 0, 0, 2005)"
 
-    ''' <summary>The employee's name for an edit comes from 009's client data in CentralDb.mdb.</summary>
+    ''' <summary>The employee's name for an edit comes from ClientMaintenance's client data in CentralDb.mdb.</summary>
     Private Shared Sub Employee()
         Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Globals.DataPath & "CentralDb.mdb")
             cn.Open()

@@ -20,7 +20,7 @@ Public Class ImportTests
     Private ReadOnly dta As String
     Private button, product, leavers, fileName As String
 
-    ''' <summary>A new current folder holding CentralDb.mdb from 006's script and Harbour.dta: a
+    ''' <summary>A new current folder holding CentralDb.mdb from Common's script and Harbour.dta: a
     ''' business, departments Sales, Works and UNUSED, two current employees (LStatus 7), one who
     ''' left this period (8) and one who left this year (9).</summary>
     Public Sub New()
@@ -29,7 +29,7 @@ Public Class ImportTests
         Environment.CurrentDirectory = dir
         Globals.DataPath = ""
         Globals.ConfigPath = dir
-        Sql("CentralDb.mdb", File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../006_BrarozoCyvovanCommon/src/CentralDb.sql")))
+        Sql("CentralDb.mdb", File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../src/Brarozo.Cyvovan.Common/CentralDb.sql")))
         dta = Path.Combine(dir, "Harbour.dta")
         Sql(dta, "CREATE TABLE COM (CoName TEXT, CoAddr1 TEXT, CoPCode TEXT, CoTaxRef TEXT, CoTaxDistrict TEXT, CoAddr2 TEXT, CoAddr3 TEXT, FBIContactPhone TEXT, FBIContactFax TEXT, FBIContactEMail TEXT, FBIContactName TEXT, Memo TEXT);" &
             "CREATE TABLE DEP (DeptNo INTEGER PRIMARY KEY, DeptName TEXT);" &

@@ -3,10 +3,10 @@ Imports Brarozo.Cyvovan.Common
 Imports Brarozo.Cyvovan.Reports
 Imports Brarozo.Cyvovan.Management.Run
 
-''' <summary>The report jobs: 013 computes a form's figures from the benefits entered and 003's
+''' <summary>The report jobs: Reports computes a form's figures from the benefits entered and the program's
 ''' Reports form shows them through the report definitions the build copies to Reports/. frmMain's
 ''' report menus stand behind the licence (a business must be registered for the product), so
-''' these tests drive 013 and the Reports form directly, as frmMain's CallReport joins them.</summary>
+''' these tests drive Reports and the Reports form directly, as frmMain's CallReport joins them.</summary>
 Public Class ReportsTests
     Implements IDisposable
 
@@ -25,7 +25,7 @@ Public Class ReportsTests
         Globals.DataPath = ""
         Globals.ConfigPath = dir
         Globals.ReportsPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Reports") & IO.Path.DirectorySeparatorChar
-        Sql("CentralDb.mdb", IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../006_BrarozoCyvovanCommon/src/CentralDb.sql")),
+        Sql("CentralDb.mdb", IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../src/Brarozo.Cyvovan.Common/CentralDb.sql")),
             "INSERT INTO ClientData (ClientType, BusName, PAYEReference) VALUES ('0', 'Acme Ltd', '123/A456')",
             "INSERT INTO ClientData (EmployerId, ClientType, Title, FirstName, Surname, NINO, TaxCode, Address, Male) VALUES (1, '1', 'Ms', 'Ann', 'Smith', 'AB123456C', '810L', '1 High St', 'False')")
         AddHandler closer.Tick, Sub()

@@ -9,7 +9,7 @@ Imports Brarozo.Cyvovan.Management.Run
 Public Class StartTests
 
     ''' <summary>
-    ''' A fresh install (CentralDb from 006's script, one business with one employee, no P11d.mdb):
+    ''' A fresh install (CentralDb from Common's script, one business with one employee, no P11d.mdb):
     ''' Sub Main shows the splash and the licence check, makes P11d.mdb, asks for the password (the
     ''' shipped data holds none) and opens frmMain with the client tree from CentralDb.
     ''' </summary>
@@ -104,7 +104,7 @@ Public Class StartTests
     End Sub
 
     ''' <summary>
-    ''' Runs Sub Main in a new data folder whose CentralDb is made from 006's script plus a business,
+    ''' Runs Sub Main in a new data folder whose CentralDb is made from Common's script plus a business,
     ''' its employee and sExtraSql; message boxes are closed, the password form is sent an empty
     ''' password, and frmMain is closed once its tree is read (and onMain has run on it); beforeMain
     ''' runs in the data folder just before Sub Main. Returns what was seen, in order.
@@ -117,7 +117,7 @@ Public Class StartTests
         Brarozo.Cyvovan.Common.Globals.DataPath = ""
         Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=CentralDb.mdb")
             cn.Open()
-            Dim cmd As New Mono.Data.Sqlite.SqliteCommand(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../006_BrarozoCyvovanCommon/src/CentralDb.sql")), cn)
+            Dim cmd As New Mono.Data.Sqlite.SqliteCommand(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../src/Brarozo.Cyvovan.Common/CentralDb.sql")), cn)
             cmd.ExecuteNonQuery()
             cmd.CommandText = "INSERT INTO ClientData (ClientType, BusName) VALUES ('0', 'Acme Ltd'); INSERT INTO ClientData (EmployerId, ClientType, Title, FirstName, Surname) VALUES (1, '1', 'Ms', 'Anna', 'Smith');" & sExtraSql
             cmd.ExecuteNonQuery()

@@ -6,7 +6,7 @@ Imports Brarozo.Cyvovan.Common
 Imports Brarozo.Cyvovan.Management.Run
 
 ''' <summary>frmMain's utility menus, each run from Sub Main on a fresh install (CentralDb from
-''' 006's script with Acme Ltd and its employee Anna Smith, client 2).</summary>
+''' Common's script with Acme Ltd and its employee Anna Smith, client 2).</summary>
 Public Class UtilitiesTests
     Implements IDisposable
 
@@ -21,7 +21,7 @@ Public Class UtilitiesTests
         Environment.CurrentDirectory = dir
         Globals.ConfigPath = dir
         Globals.DataPath = dir & "/"
-        Sql("CentralDb.mdb", File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../006_BrarozoCyvovanCommon/src/CentralDb.sql")) &
+        Sql("CentralDb.mdb", File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../src/Brarozo.Cyvovan.Common/CentralDb.sql")) &
             "INSERT INTO ClientData (ClientType, BusName) VALUES ('0', 'Acme Ltd'); INSERT INTO ClientData (EmployerId, ClientType, Title, FirstName, Surname) VALUES (1, '1', 'Ms', 'Anna', 'Smith');")
     End Sub
 

@@ -1,4 +1,4 @@
-' Stands for ADOX (Microsoft ADO Ext. for DDL and Security) over a Jet file, as 006 Database.vb
+' Stands for ADOX (Microsoft ADO Ext. for DDL and Security) over a Jet file, as Common's Database.vb
 ' uses it typed (Catalog/CatalogClass, Table/TableClass, Column, Key, Index) and late-bound
 ' (CreateObject("ADOX.Table"/"ADOX.Column")). The file is a SQLite database (..\OleDb\JetFile.vb):
 ' Catalog.Create makes it, Tables/Columns/Keys/Indexes read its schema, Append creates tables,

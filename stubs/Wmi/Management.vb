@@ -1,5 +1,5 @@
 ' Stands for WMI (System.Management), a Windows service Mono does not implement. Compiled as
-' source into the part that uses it (003 frmAbout). Answers the Win32_ParallelPort,
+' source into the part that uses it (the program's frmAbout). Answers the Win32_ParallelPort,
 ' Win32_SerialPort and Win32_FloppyDrive queries from this machine's devices.
 Imports System.IO
 
