@@ -1302,23 +1302,6 @@ namespace Brarozo.Cyvovan.Controls.Extended
             RunDate = dtpShort,
             dtpCustomExtensions = dtpShort
         }
-
-        /// <summary>
-        /// Reformats any parseable text as dd/MM/yyyy. Text that does not parse is returned
-        /// unchanged rather than throwing.
-        /// </summary>
-        private string FormatShortDate(string shortDate)
-        {
-            string sRtn;
-            try {
-                sRtn = System.DateTime.Parse(shortDate).ToString("dd/MM/yyyy");
-            }
-            catch
-            {
-                sRtn = shortDate;
-            }
-            return sRtn;
-        }
         #endregion
     }
 }
