@@ -3,6 +3,7 @@ Public Class frmAccommodation
     Dim dtTaxYearEnd As Date = #4/5/2003#
 
     Dim m_bDelete As Boolean = False
+    Dim m_bSaveFailed As Boolean = False
     Dim bAddNew As Boolean
     Dim iEdit As Short = -1
     Dim m_TaxYear As Int32
@@ -119,6 +120,8 @@ Public Class frmAccommodation
         End If
 
         SaveChanges()
+
+        If m_bSaveFailed Then Exit Sub
 
         Close()
     End Sub
@@ -403,12 +406,14 @@ Public Class frmAccommodation
     End Sub
 
     Private Sub SaveChanges()
+        m_bSaveFailed = False
         Try
             ' Pending edits to bound controls must be committed before Update, or the adapter
             ' sends the row's old values. Update errors are shown and not rethrown.
             Me.BindingContext.Item(Me.DsAccommodationRecords1, "AccommodationRecords").EndCurrentEdit()
             Me.OleDbDataAdapter1.Update(Me.DsAccommodationRecords1)
         Catch ex As Exception
+            m_bSaveFailed = True
             MsgBox(ex.Message)
         End Try
     End Sub
