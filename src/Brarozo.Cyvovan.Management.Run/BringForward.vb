@@ -91,6 +91,7 @@ Public Class BringForward
         ' name, so two steps must never use the same table name.
         Dim dsBenefits As DataSet = New DataSet
         Dim cnConnection As New OleDbConnection(sConnectionString)
+        Try
 
         pgbInfo.Minimum = 0
         ' Five categories. The five increments below take Value from 0 to exactly 5. Adding a
@@ -135,6 +136,9 @@ Public Class BringForward
 
         ' This stores "TRUE" or "FALSE", the text BroughtForward compares against.
         cfgP11d.WriteConfigFile("Update", "BroughtForward" & m_TaxYear, CStr(bBroughtForward.ToString).ToUpper)
+        Finally
+            cnConnection.Dispose()
+        End Try
 
     End Sub
 
