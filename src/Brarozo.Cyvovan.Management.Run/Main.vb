@@ -80,6 +80,8 @@ Public Module Main
             oConn = Nothing
             Return sPassword
         Catch
+            If Not oRs Is Nothing Then oRs.Close()
+            If Not oConn Is Nothing Then oConn.Close()
             Return ""
         End Try
 
@@ -108,6 +110,7 @@ Public Module Main
             oConn = Nothing
             WritePassword = True
         Catch ex As Exception
+            If Not oConn Is Nothing Then oConn.Close()
             WritePassword = False
         End Try
 
