@@ -44,8 +44,8 @@ Partial Public Class Reports
         'Check to see if car report
         If strReport = "CompanyCarReport.rpt" Then
             ' The value is wrapped in single quotes so the formula evaluates to a string literal.
-            oRpt.DataDefinition.FormulaFields.Item("fCompanyName").Text = "'" & StrClientName & "'"
-            oRpt.DataDefinition.FormulaFields.Item("fClientID").Text = "'" & strClientID & "'"
+            oRpt.DataDefinition.FormulaFields.Item("fCompanyName").Text = "'" & Replace(StrClientName, "'", "''") & "'"
+            oRpt.DataDefinition.FormulaFields.Item("fClientID").Text = "'" & Replace(strClientID, "'", "''") & "'"
         End If
 
         SetLogon(oRpt)
@@ -53,6 +53,13 @@ Partial Public Class Reports
     End Sub
 
     Private oRpt As ReportDocument
+
+    Private Sub Reports_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        If oRpt IsNot Nothing Then
+            oRpt.Close()
+            oRpt.Dispose()
+        End If
+    End Sub
 
     Private Sub Reports_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 

@@ -12,6 +12,7 @@ Imports CrystalDecisions.Shared
 Namespace CrystalDecisions.CrystalReports.Engine
 
     Public Class ReportDocument
+        Implements IDisposable
         Private m_FileName As String
         Private ReadOnly m_Database As New Database
         Private ReadOnly m_DataDefinition As New DataDefinition
@@ -87,7 +88,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
                         ' A record selection gets the values of the formula fields it names as parameters, in order.
                         If tTable.Selection <> "" Then da.SelectCommand.CommandText &= " WHERE " & Regex.Replace(tTable.Selection, "\{@\w+\}", "?")
                         For Each mField As Match In Regex.Matches(tTable.Selection, "\{@(\w+)\}")
-                            da.SelectCommand.Parameters.AddWithValue(mField.Groups(1).Value, m_DataDefinition.FormulaFields.Item(mField.Groups(1).Value).Text.Trim("'"c))
+                            da.SelectCommand.Parameters.AddWithValue(mField.Groups(1).Value, m_DataDefinition.FormulaFields.Item(mField.Groups(1).Value).Text.Trim("'"c).Replace("''", "'"))
                         Next
                         da.Fill(dt)
                     End Using
@@ -138,6 +139,16 @@ Namespace CrystalDecisions.CrystalReports.Engine
             For iCopy As Integer = 1 To nCopies
                 File.WriteAllText(Path.Combine(sFolder, Path.GetFileNameWithoutExtension(m_FileName) & "-" & DateTime.Now.ToString("yyyyMMddHHmmssfff") & "-" & iCopy & ".txt"), sText)
             Next
+        End Sub
+
+        ' Unloads the definition. Nothing else is held, as the tables are read afresh each time.
+        Public Sub Close()
+            m_Database.Tables.Clear()
+            m_Subreports.Clear()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Close()
         End Sub
     End Class
 
