@@ -75,7 +75,7 @@ Public Class frmAbout
             Try
                 ' Try to retrieve full path information...
                 Dim loFileInfo As New FileInfo( _
-                        System.Environment.CommandLine.Replace("""", String.Empty))
+                        System.Windows.Forms.Application.ExecutablePath)
 
                 ' Set up program file name.
                 Me.txtProgramFile.Text = loFileInfo.Name
@@ -123,10 +123,16 @@ Public Class frmAbout
         Dim loParallelPortsFound As New ManagementObjectSearcher("SELECT * FROM Win32_ParallelPort")
         Dim liCount As Integer
 
-        loParallelPorts = loParallelPortsFound.Get
-        For Each loParallelPort In loParallelPorts
-            liCount += 1
-        Next loParallelPort
+        Try
+            loParallelPorts = loParallelPortsFound.Get
+            For Each loParallelPort In loParallelPorts
+                liCount += 1
+                loParallelPort.Dispose()
+            Next loParallelPort
+        Finally
+            If loParallelPorts IsNot Nothing Then loParallelPorts.Dispose()
+            loParallelPortsFound.Dispose()
+        End Try
 
         Return liCount
 
@@ -143,10 +149,16 @@ Public Class frmAbout
         Dim loSerialPortsFound As New ManagementObjectSearcher("SELECT * FROM Win32_SerialPort")
         Dim liCount As Integer
 
-        loSerialPorts = loSerialPortsFound.Get
-        For Each loSerialPort In loSerialPorts
-            liCount += 1
-        Next loSerialPort
+        Try
+            loSerialPorts = loSerialPortsFound.Get
+            For Each loSerialPort In loSerialPorts
+                liCount += 1
+                loSerialPort.Dispose()
+            Next loSerialPort
+        Finally
+            If loSerialPorts IsNot Nothing Then loSerialPorts.Dispose()
+            loSerialPortsFound.Dispose()
+        End Try
 
         Return liCount
 
@@ -161,12 +173,16 @@ Public Class frmAbout
         Dim liFloppyDrives As Integer = 0
 
         Try
-            Dim loManagementObjectSearcher As New ManagementObjectSearcher( _
+            Using loManagementObjectSearcher As New ManagementObjectSearcher( _
                 "root\CIMV2", _
                 "SELECT * FROM Win32_FloppyDrive")
-            For Each loManagementObject As ManagementObject In loManagementObjectSearcher.Get
-                liFloppyDrives += 1
-            Next
+                Using loManagementObjects As ManagementObjectCollection = loManagementObjectSearcher.Get
+                    For Each loManagementObject As ManagementObject In loManagementObjects
+                        liFloppyDrives += 1
+                        loManagementObject.Dispose()
+                    Next
+                End Using
+            End Using
 
             Return liFloppyDrives
         Catch oException As ManagementException

@@ -12,10 +12,14 @@ Namespace Global.System.Management
         End Sub
     End Class
 
+    ' The stand-in holds nothing that needs releasing, so Dispose has nothing to do.
     Public Class ManagementBaseObject
+        Implements IDisposable
         Public ReadOnly Path As String
         Public Sub New(ByVal path As String)
             Me.Path = path
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
     End Class
 
@@ -27,7 +31,7 @@ Namespace Global.System.Management
     End Class
 
     Public Class ManagementObjectCollection
-        Implements IEnumerable
+        Implements IEnumerable, IDisposable
         Private ReadOnly m_Items As New List(Of ManagementBaseObject)
         Friend Sub New(ByVal devices As IEnumerable(Of String))
             For Each sDevice As String In devices
@@ -45,6 +49,8 @@ Namespace Global.System.Management
         Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
             Return m_Items.GetEnumerator()
         End Function
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
 
         Public Class ManagementObjectEnumerator
             Private ReadOnly m_Items As List(Of ManagementBaseObject)
@@ -65,6 +71,7 @@ Namespace Global.System.Management
     End Class
 
     Public Class ManagementObjectSearcher
+        Implements IDisposable
         Private ReadOnly m_Query As String
 
         Public Sub New(ByVal queryString As String)
@@ -106,6 +113,9 @@ Namespace Global.System.Management
             End If
             Return lPorts
         End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
     End Class
 
 End Namespace
