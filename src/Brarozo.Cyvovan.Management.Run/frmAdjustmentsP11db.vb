@@ -169,13 +169,13 @@ Public Class frmAdjustmentsP11db
             ' Update and delete match every column against its original value. If the row changed
             ' since Fill, zero rows match and Update throws, which is reported below.
             Me.daAdjustments.Update(Me.DsAdjustments1.NICAdjustments)
+            Me.Close()
 
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-        ' The form closes even when saving fails, so the entered values are lost after the
+        ' The form stays open when saving fails, so the entered values are kept after the
         ' message.
-        Me.Close()
 
     End Sub
 
@@ -264,7 +264,7 @@ Public Class frmAdjustmentsP11db
             txtBox.Text = ""
             Exit Sub
 
-        ElseIf txtBox.Text.Length = 10 And txtBox.SelectionLength > 0 Then
+        ElseIf txtBox.Text.Length = 10 And txtBox.SelectionLength > 0 And e.KeyChar <> vbBack Then
 
             'replace selected with char
             Dim pos As Integer = txtBox.SelectionStart
