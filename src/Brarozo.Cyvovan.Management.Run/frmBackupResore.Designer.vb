@@ -103,7 +103,7 @@ Partial Class frmBackupResore
         'btnBackup
         '
         Me.btnBackup.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnBackup.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnBackup.DialogResult = System.Windows.Forms.DialogResult.None
         Me.btnBackup.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnBackup.Location = New System.Drawing.Point(516, 36)
         Me.btnBackup.Name = "btnBackup"
