@@ -190,7 +190,9 @@ Public Class frmBackupResore
                 LocationFile = New StreamWriter(BackupLocationFile)
 
                 For Each LocationStored In BackupLocations
-                    LocationFile.WriteLine(LocationStored)
+                    If LocationStored <> Common.Globals.DataPath Then
+                        LocationFile.WriteLine(LocationStored)
+                    End If
                 Next
 
                 LocationFile.Close()
@@ -226,7 +228,7 @@ Public Class frmBackupResore
             ' With no backslash in the destination, intLastBackSlash is -1 and the "C" is put at
             ' the very start.
             strCentralDBDestination = destinationFile.Substring(0, intLastBackSlash + 1) + "C" + destinationFile.Substring(intLastBackSlash + 1)
-            strCentralDBDestination = strCentralDBDestination.Replace(".P11", ".DTA")
+            strCentralDBDestination = Path.ChangeExtension(strCentralDBDestination, ".DTA")
 
             strTemporaryCentralDBLocation = CreateTemporaryFile(DataFileName(Common.Globals.DataPath + "CentralDB.MDB"))
 
@@ -332,11 +334,13 @@ Public Class frmBackupResore
         End If
 
         For Each astr In BackupLocations
-            astrFiles = Directory.GetFiles(astr, "*.P11")
+            If Directory.Exists(astr) Then
+                astrFiles = Directory.GetFiles(astr, "*.P11")
 
-            For Each strBackupFile As String In astrFiles
-                aFiles.Add(New FileInfo(strBackupFile))
-            Next
+                For Each strBackupFile As String In astrFiles
+                    aFiles.Add(New FileInfo(strBackupFile))
+                Next
+            End If
         Next
 
 
@@ -399,14 +403,19 @@ Public Class frmBackupResore
                         intLastBackSlash = str1.LastIndexOfAny("\/".ToCharArray()) + 1
 
                         strCentralFile = str1.Substring(0, intLastBackSlash) + "C" + str1.Substring(intLastBackSlash)
-                        strCentralFile = strCentralFile.Replace(".P11", ".DTA")
+                        strCentralFile = Path.ChangeExtension(strCentralFile, ".DTA")
 
                         Try
 
-                            blnError = RestoreCompany(str1, strCentralFile)
+                            If File.Exists(strCentralFile) Then
+                                blnError = RestoreCompany(str1, strCentralFile)
+                            Else
+                                MessageBox.Show("The file you have selected cannot be restored as it is only a partial backup.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            End If
 
                         Catch ex As Exception
-
+                            Cursor.Current = Cursors.Default
+                            MessageBox.Show("Unable to restore this datafile." & ControlChars.NewLine & ControlChars.NewLine & ex.Message, "Restore Backup", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Try
                     Else
                         MessageBox.Show("The file " & openRestore.FileName & " you are trying to access is located in a protected area." + ControlChars.NewLine + _
@@ -432,7 +441,7 @@ Public Class frmBackupResore
         Dim strPath As String = lvBackupFiles.SelectedItems(0).SubItems(2).Text
         Dim strP11File As String = strPath & "\" & lvBackupFiles.SelectedItems(0).Text
         Dim strCentralFile As String = strPath & "\C" & lvBackupFiles.SelectedItems(0).Text
-        strCentralFile = strCentralFile.Replace(".P11", ".DTA")
+        strCentralFile = Path.ChangeExtension(strCentralFile, ".DTA")
         Dim p11BackupFile As New FileInfo(strP11File)
         Dim CentralBackupFile As New FileInfo(strCentralFile)
 
@@ -671,7 +680,7 @@ Public Class frmBackupResore
                 Dim strP11Path As String = lvBackupFiles.SelectedItems(0).SubItems(2).Text
                 Dim strP11File As String = strP11Path & "\" & lvBackupFiles.SelectedItems(0).Text
                 Dim strCentralFile As String = strP11Path & "\C" & lvBackupFiles.SelectedItems(0).Text
-                strCentralFile = strCentralFile.Replace(".P11", ".DTA")
+                strCentralFile = Path.ChangeExtension(strCentralFile, ".DTA")
 
                 File.Delete(strP11File)
                 File.Delete(strCentralFile)
