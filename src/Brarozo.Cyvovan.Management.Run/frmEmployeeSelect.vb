@@ -125,6 +125,8 @@ Public Function CreateEmployeeList() As Boolean
                     End If
                 End If
             Next
+            Dim aAssigned(dtEmployees.Rows.Count - 1) As Boolean
+            Dim intIndex As Integer
             ' This second pass runs after every item is added because the list is sorted, so an
             ' item's index is only final once the list is complete.
             For Each drEmployee In dtEmployees.Rows
@@ -140,7 +142,12 @@ Public Function CreateEmployeeList() As Boolean
                 End If
                 ' aClientIds is indexed by list position, not by row order, so a checked index
                 ' maps straight back to a ClientId.
-                aClientIds(chkListEmployees.Items.IndexOf(sName)) = CInt(drEmployee.Item("ClientId"))
+                intIndex = chkListEmployees.Items.IndexOf(sName)
+                Do While aAssigned(intIndex) OrElse CStr(chkListEmployees.Items(intIndex)) <> sName
+                    intIndex += 1
+                Loop
+                aAssigned(intIndex) = True
+                aClientIds(intIndex) = CInt(drEmployee.Item("ClientId"))
             Next
         Else
             MsgBox("This company has no employees", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "No Employees")
