@@ -70,7 +70,7 @@ Partial Public Class frmMain
         Dim strDataPath As String = Globals.DataPath
 
         sP11dConnection = "Provider=Microsoft.Jet.OleDb.4.0;Data Source=" & strDataPath & "P11d.mdb"
-        sCentralConnection = "Provider=Microsoft.Jet.OleDb.4.0;Data Source=" & strDataPath & "P11d.mdb"
+        sCentralConnection = "Provider=Microsoft.Jet.OleDb.4.0;Data Source=" & strDataPath & "CentralDB.mdb"
 
         ' The Jet OLE DB 4.0 provider exists only for 32-bit processes, so this program must run
         ' as 32-bit for these connections to open.
