@@ -454,8 +454,8 @@ Partial Public Class frmMain
             Catch ex As Exception
                 Me.Cursor = Cursors.Default
                 MessageBox.Show("Unable to load Report.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                ' On failure the progress window is hidden rather than closed.
-                frmPrintReport.Hide()
+                ' On failure the progress window is closed.
+                frmPrintReport.Close()
             End Try
             statusPanel1.Text = "Ready..."
         Else
