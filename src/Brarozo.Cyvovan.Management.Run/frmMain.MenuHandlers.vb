@@ -60,8 +60,10 @@ Partial Public Class frmMain
             ' strNINo starts empty, so it counts as missing unless GetClientField fills it.
             ' Without an NI number nothing is printed and only the message is shown.
             If strNINo.Length > 0 Then
+                Dim alCars As New ArrayList()
                 For Each drowCar As DataRow In DsBenefits1.Cars
-                    If Not drowCar("RecordType") Is "6" Then
+                    If drowCar("RecordType").ToString() <> "6" AndAlso Not alCars.Contains(drowCar("CarsId")) Then
+                        alCars.Add(drowCar("CarsId"))
                         Dim bNoCars As Boolean = False
                         If P11dRep.GenerateP46Cars(m_ClientId, drowCar("CarsId"), m_taxYear, bNoCars) Then
                             CallReport(sP46Report)
@@ -212,7 +214,7 @@ Partial Public Class frmMain
         If strNINo.Length > 0 Then
             Me.Cursor = Cursors.WaitCursor
             For Each drowCar In DsBenefits1.Cars
-                If Not drowCar("RecordType") Is "6" Then
+                If drowCar("RecordType").ToString() <> "6" Then
                     ' Several Cars rows can share a CarsId. Collecting the ids first means each
                     ' car is printed once.
                     If Not al.Contains(drowCar("CarsId")) Then
@@ -225,13 +227,11 @@ Partial Public Class frmMain
                 ' is False after a failed call.
                 blnNoCars = True
 
-                If Not drowCar("RecordType") Is "6" Then
-                    If P11dRep.GenerateP46Cars(m_ClientId, sCars, m_taxYear, blnNoCars) Then
-                        CallReport(sP46Report)
-                    Else
-                        If Not blnNoCars Then
-                            MessageBox.Show("There is no information", "P46 Report", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                        End If
+                If P11dRep.GenerateP46Cars(m_ClientId, sCars, m_taxYear, blnNoCars) Then
+                    CallReport(sP46Report)
+                Else
+                    If Not blnNoCars Then
+                        MessageBox.Show("There is no information", "P46 Report", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     End If
                 End If
             Next
