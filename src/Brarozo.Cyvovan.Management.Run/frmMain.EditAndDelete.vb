@@ -30,10 +30,10 @@ Partial Public Class frmMain
                 If Not bAdd Then
                     If Me.BindingContext(DsBenefits1, "Cars").Count > 0 Then
                         iCurrRow = Me.dgridCars.CurrentCell.RowNumber
-                        ' CShort only accepts -32768 to 32767. A value outside that range throws,
-                        ' and the Catch shows it as a failed edit.
-                        clientCarsID = CShort(DsBenefits1.Tables("cars").Rows(iCurrRow)("clientcarsID"))
-                        carsId = CShort(DsBenefits1.Cars.Rows(iCurrRow)("carsID"))
+                        ' CInt accepts the full Integer range. A value that cannot be converted
+                        ' throws, and the Catch shows it as a failed edit.
+                        clientCarsID = CInt(DsBenefits1.Tables("cars").Rows(iCurrRow)("clientcarsID"))
+                        carsId = CInt(DsBenefits1.Cars.Rows(iCurrRow)("carsID"))
                         If bEditAllocate Then
                             ' A zero ClientCarsID means there is no allocation to open, so no form
                             ' is shown.
@@ -278,10 +278,14 @@ Partial Public Class frmMain
                         ' parameters must be added in the same order as the placeholders.
                         commandString = "DELETE FROM ClientCars WHERE ClientCarsId = ?"
                         Me.OleDbConnectionP11d.Open()
-                        Dim oleCom As New OleDbCommand(commandString, Me.OleDbConnectionP11d)
-                        oleCom.Parameters.AddWithValue("ClientCarsId", clientCarsId)
-                        oleCom.ExecuteNonQuery()
-                        Me.OleDbConnectionP11d.Close()
+                        Try
+                            Using oleCom As New OleDbCommand(commandString, Me.OleDbConnectionP11d)
+                                oleCom.Parameters.AddWithValue("ClientCarsId", clientCarsId)
+                                oleCom.ExecuteNonQuery()
+                            End Using
+                        Finally
+                            Me.OleDbConnectionP11d.Close()
+                        End Try
                         RefreshCarsTable(m_ClientId)
                     End If
                 End If
