@@ -204,8 +204,13 @@ Public Class frmMileageRates
 
                     Me.BindingContext(DsMileageRates1.MileageRates).EndCurrentEdit()
 
-                    Me.daMileageRates.Update(DsMileageRates1.MileageRates)
-                    bChanged = False
+                    Try
+                        Me.daMileageRates.Update(DsMileageRates1.MileageRates)
+                        bChanged = False
+                    Catch ex As Exception
+                        MsgBox(ex.Message)
+                        e.Cancel = True
+                    End Try
                 Else
                     ' If the user chose to save but a rate is missing, the form stays open.
                     ' Choosing No closes without saving.
