@@ -178,6 +178,7 @@ Partial Public Class frmPrintReport
                     lblReportDetails.Text = strReportDetails & " " & Title & " " & FirstName & " " & Surname
                 End If
             End If
+            objfrmEmployeeSelect.Dispose()
         End If
     End Function
 
