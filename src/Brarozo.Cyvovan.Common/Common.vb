@@ -51,8 +51,12 @@ Public Class Common
         A = Reflection.Assembly.GetExecutingAssembly
         FS = A.GetManifestResourceStream(A.GetName.Name.ToString & "." & SchemaName)
         If Not FS Is Nothing Then
-            Dim LoadedSchema As Xml.Schema.XmlSchema = Xml.Schema.XmlSchema.Read(FS, AddressOf valEventHandler)
-            If LoadedSchema IsNot Nothing Then Sc = LoadedSchema
+            Try
+                Dim LoadedSchema As Xml.Schema.XmlSchema = Xml.Schema.XmlSchema.Read(FS, AddressOf valEventHandler)
+                If LoadedSchema IsNot Nothing Then Sc = LoadedSchema
+            Finally
+                FS.Dispose()
+            End Try
         End If
 
         Return Sc
@@ -68,7 +72,13 @@ Public Class Common
         ' This name carries an extra "Brarozo.Cyvovan." prefix that GetStream and LoadSchema do
         ' not use. A missing resource returns an empty document.
         FS = A.GetManifestResourceStream("Brarozo.Cyvovan." & A.GetName.Name.ToString & "." & XMLName)
-        If Not FS Is Nothing Then Doc.Load(FS)
+        If Not FS Is Nothing Then
+            Try
+                Doc.Load(FS)
+            Finally
+                FS.Dispose()
+            End Try
+        End If
 
         Return Doc
     End Function
