@@ -449,6 +449,9 @@ Public Class Database
         Catch ex As Exception
             MessageBox.Show("Cannot update P11Ddb: " & ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             bSuccess = False
+        Finally
+            If objAccessConn IsNot Nothing Then objAccessConn.Close()
+            If cnc1 IsNot Nothing AndAlso cnc1.State <> 0 Then cnc1.Close()
         End Try
 
         Return bSuccess
@@ -510,6 +513,9 @@ Public Class Database
         Catch ex As Exception
             MsgBox("Cannot update CentralDb: " & ex.Message, MsgBoxStyle.OkOnly, Application.ProductName)
             bSuccess = False
+        Finally
+            If odcConnection IsNot Nothing Then odcConnection.Close()
+            If cnc1 IsNot Nothing AndAlso cnc1.State <> 0 Then cnc1.Close()
         End Try
 
         Return bSuccess
@@ -788,8 +794,8 @@ Public Class Database
             Case Type.GetType("System.Single").ToString : Return ADOX.DataTypeEnum.adSingle
             Case Type.GetType("System.String").ToString : Return ADOX.DataTypeEnum.adVarWChar
             Case Type.GetType("System.TimeSpan").ToString : Return ADOX.DataTypeEnum.adDBTime
-            Case Type.GetType("System.UInt16").ToString : Return ADOX.DataTypeEnum.adUnsignedInt
-            Case Type.GetType("System.UInt32").ToString : Return ADOX.DataTypeEnum.adUnsignedSmallInt
+            Case Type.GetType("System.UInt16").ToString : Return ADOX.DataTypeEnum.adUnsignedSmallInt
+            Case Type.GetType("System.UInt32").ToString : Return ADOX.DataTypeEnum.adUnsignedInt
             Case Type.GetType("System.UInt64").ToString : Return ADOX.DataTypeEnum.adUnsignedBigInt
         End Select
     End Function
@@ -862,7 +868,7 @@ Public Class Database
             If dcBuilder.DataType Is Type.GetType("System.String") And dcBuilder.MaxLength > 255 Then
                 bFound = True
                 For Each drRow In Data.Rows
-                    If drRow(dcBuilder.ColumnName) = "" Then
+                    If drRow(dcBuilder.ColumnName) IsNot DBNull.Value AndAlso drRow(dcBuilder.ColumnName) = "" Then
                         drRow(dcBuilder.ColumnName) = " "
                     End If
                 Next drRow
