@@ -231,7 +231,7 @@ Public Class CarsCollection
             For Each drClientCar In dsCars.Tables("ClientCars").Rows
                 ' Allocations attach to a car by CarsId, in ClientCars row order. Current
                 ' relies on that order.
-                If (drClientCar("CarsId") = drCar("CarsId")) Then
+                If drClientCar("CarsId") IsNot DBNull.Value AndAlso (drClientCar("CarsId") = drCar("CarsId")) Then
                     cAllocation = New Allocation
 
                     If drClientCar("CapitalContribution") IsNot DBNull.Value Then
@@ -350,7 +350,10 @@ Public Class CarsCollection
         If cnConn.State <> ConnectionState.Open Then
             cnConn.Open()
         End If
+        Try
 
+        ' Rows from earlier loads or saves are dropped so the fills below read current rows.
+        dsCars.Clear()
         daCars.Fill(dsCars, "Cars")
         daClientCars.Fill(dsCars, "ClientCars")
 
@@ -434,7 +437,9 @@ Public Class CarsCollection
         ' refer to them are inserted.
         daCars.Update(dsCars, "Cars")
         daClientCars.Update(dsCars, "ClientCars")
-        cnConn.Close()
+        Finally
+            cnConn.Close()
+        End Try
     End Sub
 
     ''' <summary>
