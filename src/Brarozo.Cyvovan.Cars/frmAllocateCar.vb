@@ -157,8 +157,8 @@ Public Class frmAllocateCar
             If drClientCars.Length > 0 Then
                 ' The existing period's date and contribution prefill the usage page. When
                 ' iClientCarsId is -1 both stay blank.
-                txtDateAvail.Text = drClientCars(0)("DateAvailable")
-                txtContribution.Text = drClientCars(0)("CapitalContribution")
+                If Not IsDBNull(drClientCars(0)("DateAvailable")) Then txtDateAvail.Text = drClientCars(0)("DateAvailable")
+                If Not IsDBNull(drClientCars(0)("CapitalContribution")) Then txtContribution.Text = drClientCars(0)("CapitalContribution")
             End If
         End If
     End Sub
@@ -208,7 +208,7 @@ Public Class frmAllocateCar
 #Region " miscFormFunctions "
     ''' <summary>
     ''' This runs when either the reg number or txtClientId changes. Nothing happens until iClientId
-    ''' is above 0 and a car is selected, and iClientId comes from ShowForm or btnClient_Click.
+    ''' is above 0 and a car is selected, and iClientId is read from txtClientId each time.
     ''' There are four outcomes: the car is open for this client (withdraw or earnings only), the
     ''' car is open for someone else (rejected), the client has other open cars (replace or second
     ''' car), or otherwise a new allocation without the reason page.
@@ -224,6 +224,7 @@ Public Class frmAllocateCar
         Dim sRegNo As String
         Dim iTabIndex As Integer
         'first check that both the client and car are now selected 
+        Integer.TryParse(txtClientId.Text.Trim(), iClientId)
         If iClientId > 0 And cboRegNo.SelectedIndex >= 0 Then
             ' so get the vehicle registration number
             iCarsID = GetCarsId(cboRegNo.Text.Trim())
@@ -733,9 +734,8 @@ Public Class frmAllocateCar
                                         & """ WHERE clientCarsID = " & iClientCarPeriodId
             Else
 
-                'grab the replacement date . this is because replacing the car is not differenciated between turning the current car private
-                'being the same as when it is actually replaced
-                dtTmp = dtpReplaced.Value
+                'grab the withdrawal date from the withdrawal date picker
+                dtTmp = dtpDateWithdraw.Value
                 sDateAvailable = dtTmp.ToShortDateString()
                 ' If no row matches, GetClientCarsId gives -1 and the UPDATE matches no row.
                 iClientCarPeriodId = GetClientCarsId(iClient, iCarId)
@@ -863,10 +863,10 @@ Public Class frmAllocateCar
         Dim sFilter As String
         Dim drCars() As DataRow
 
-        ' This returns the first ClientCars row for the pair, withdrawn or not, or -1 when there
-        ' is none. ClientCars is loaded without ORDER BY, so with several periods the row chosen
+        ' This returns the first open ClientCars row for the pair (dateWithdrawn null), or -1 when
+        ' there is none. ClientCars is loaded without ORDER BY, so with several periods the row chosen
         ' follows load order.
-        sFilter = "ClientID = " & _iClientId & " AND CarsId = " & _iCarsId
+        sFilter = "ClientID = " & _iClientId & " AND CarsId = " & _iCarsId & " AND dateWithdrawn IS NULL"
         drCars = dsCars.Tables("ClientCars").Select(sFilter)
         If drCars.Length = 0 Then
             GetClientCarsId = -1
@@ -947,12 +947,14 @@ Public Class frmAllocateCar
     End Sub
 
     Private Sub ShowPanel3(Optional ByVal bSetTab As Boolean = True)
+        Dim iTmp As Integer
         If bSetTab Then tabAllocate.SelectedTab = tabUsage
         iCurrentPanel = 3
         btnNext.Enabled = False
         btnPrevious.Enabled = True
-        ' Finish needs a chosen car, since InsertClientCars resolves the car from cboRegNo.
-        If cboRegNo.SelectedIndex >= 0 Then
+        ' Finish needs a chosen car and a numeric client id, since InsertClientCars resolves them
+        ' from cboRegNo and txtClientId.
+        If cboRegNo.SelectedIndex >= 0 AndAlso Integer.TryParse(txtClientId.Text.Trim(), iTmp) Then
             btnFinish.Enabled = True
         Else
             btnFinish.Enabled = False
@@ -964,8 +966,8 @@ Public Class frmAllocateCar
 
     Public Sub ShowForm(Optional ByRef _iClientCarsId As Integer = -1, Optional ByRef _iClientId As Integer = -1, Optional ByRef _iCarsId As Integer = -1, Optional ByRef _iBusinessId As Integer = -1, Optional ByRef _iTaxYear As Integer = -1)
 
-        ' iClientId must be set before txtClientId.Text is assigned further down, because the
-        ' selection check reads this field and not the text box.
+        ' iClientId is set here, and the selection check refreshes it from txtClientId.Text when
+        ' that is assigned further down.
         iClientId = _iClientId
         iBusinessId = _iBusinessId
         iClientCarsId = _iClientCarsId
@@ -990,7 +992,7 @@ Public Class frmAllocateCar
             End If
         End If
         If _iCarsId <> -1 Then
-            Dim sRegNo As String = GetCarsRegNo(-1, _iCarsId)
+            Dim sRegNo As String = GetCarsRegNo(_iCarsId)
             If sRegNo <> "" Then cboRegNo.SelectedItem = sRegNo
         End If
         'fianlly show the form
@@ -1058,15 +1060,18 @@ Public Class frmAllocateCar
         Dim sSurname As String
         Dim sInitials As String
         Dim sPostCode As String
+        Dim iId As Integer
 
         If Me.txtClientId.Text <> "" Then
             oClients = New Brarozo.Cyvovan.ClientMaintenance.objClientMaintenance()
 
-            oClients.GetClientDetails(CType(txtClientId.Text.ToString, Integer), sSurname, sInitials, sAddress1, _
-                                      sClientName, sAddress2, sPostCode)
+            If Integer.TryParse(txtClientId.Text.Trim(), iId) Then
+                oClients.GetClientDetails(iId, sSurname, sInitials, sAddress1, _
+                                          sClientName, sAddress2, sPostCode)
+            End If
 
             ' Comparing a String with Nothing is also true for an empty string, so a blank name
-            ' counts as not found. CType above throws on a non-numeric id.
+            ' counts as not found. A non-numeric id is also reported as not found.
             If sClientName <> Nothing Then
                 Me.txtClient.Text = sClientName
             Else
