@@ -336,7 +336,7 @@ Public Class frmAllocation
 
         If IsCInt(txtClientId.Text, "Client ID") Then
 
-            If txtContribution.Text = "" OrElse IsCDec(txtContribution.Text, "Capital Contribution") Then
+            If (txtContribution.Text = "" OrElse IsCDec(txtContribution.Text, "Capital Contribution")) AndAlso (txtSumPrivate.Text = "" OrElse IsCDec(txtSumPrivate.Text, "Private Use Sum")) AndAlso (txtAccessories.Text = "" OrElse IsCDec(txtAccessories.Text, "Accessories")) AndAlso (txtAdditionalDays.Text = "" OrElse IsCInt(txtAdditionalDays.Text, "Additional Days")) Then
                 'dates
                 If IsCDate(dtpDateWithdraw.Value, "Date Withdrawn") AndAlso IsCDate(dtpReplaced.Value, "Date Replaced") Then
                     If txtFuelWithdrawn.Text = "" OrElse IsCDate(txtFuelWithdrawn.Text, "Date Replaced") Then
@@ -384,7 +384,7 @@ Public Class frmAllocation
         ' The fuel combo is disabled when private use is "No", and then fuel payment is always
         ' stored as False.
         If cboPayForFuel.Enabled Then
-            cAllocation.PrivateUseFuel = CBool(cboPayForFuel.SelectedIndex)
+            cAllocation.PrivateUseFuel = (cboPayForFuel.SelectedIndex = 1)
         Else
             cAllocation.PrivateUseFuel = False
         End If
@@ -441,7 +441,7 @@ Public Class frmAllocation
                     cRepAllocation.DateWithdrawn = dtpReplaced.Text
                     cRepAllocation.RecordType = 5
                     Exit For
-                ElseIf cRepAllocation.DateWithdrawn = sCarDate Then
+                ElseIf sCarDate <> "" AndAlso cRepAllocation.DateWithdrawn = sCarDate Then
                     'set the date withdrawn on the record we are replacing
                     cRepAllocation.DateWithdrawn = dtpReplaced.Text
                     cRepAllocation.RecordType = 5
