@@ -580,6 +580,7 @@ Public Class Business
 
         Dim bNew As Boolean
         Dim dtRow As DataRow
+        Dim UnsavedEmployees As New System.Collections.Generic.List(Of Employee)
         For Each ClientEmployee As Employee In cEmployees
             ' Only employees marked Changed are written, but every employee, changed or not,
             ' ends up with Saved set to True.
@@ -627,14 +628,18 @@ Public Class Business
                 End If
                 If bNew Then dsEmployees.Tables("ClientData").Rows.Add(dtRow)
             End If
+            If Not ClientEmployee.Saved Then UnsavedEmployees.Add(ClientEmployee)
             ClientEmployee.Saved = True
         Next
-        ' A failed update only shows a message. The Saved flags set above stay True, and
-        ' nothing is retried.
+        ' A failed update only shows a message. Employees that were not saved before have
+        ' their Saved flag set back to False, and nothing is retried.
         Try
             dtAdapter.Update(dsEmployees, "ClientData")
         Catch err As Exception
             MsgBox("Unable to update Employees: " & err.Message)
+            For Each UnsavedEmployee As Employee In UnsavedEmployees
+                UnsavedEmployee.Saved = False
+            Next
         End Try
 
         cnConn.Close()
@@ -689,6 +694,7 @@ Public Class Business
 
         Dim bNew As Boolean
         Dim dtRow As DataRow
+        Dim UnsavedDepartments As New System.Collections.Generic.List(Of Department)
         ' Every department is written whether changed or not. A department flagged Delete has
         ' its row removed.
         For Each ClientDepartment As Department In cDepartments
@@ -710,12 +716,16 @@ Public Class Business
                 dtRow.Item("PMWId") = ClientDepartment.PMWId
             End If
             If bNew Then dsDepartments.Tables("Departments").Rows.Add(dtRow)
+            If Not ClientDepartment.Saved Then UnsavedDepartments.Add(ClientDepartment)
             ClientDepartment.Saved = True
         Next
         Try
             dtAdapter.Update(dsDepartments, "Departments")
         Catch err As Exception
             MsgBox("Unable to update Departments: " & err.Message)
+            For Each UnsavedDepartment As Department In UnsavedDepartments
+                UnsavedDepartment.Saved = False
+            Next
         End Try
 
         cnConn.Close()
@@ -750,9 +760,10 @@ Public Class Business
             Table.Rows.Add(NewRow)
             Adapter.Update(Table)
             Id = cmdId.ExecuteScalar
-            cnConn.Close()
         Catch err As Exception
             MsgBox("Unable to add new business: " & err.Message)
+        Finally
+            cnConn.Close()
         End Try
         Return Id
     End Function
@@ -888,12 +899,12 @@ Public Class Business
             Next
             dtAdapter.Update(dsEmployees, "ClientData")
             cnConn.Close()
+            ' The employee leaves the list only once the database delete above has succeeded.
+            Employees.Remove(EmployeeDelete)
 
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-        ' The employee leaves the list even if the database delete above failed.
-        Employees.Remove(EmployeeDelete)
 
     End Sub
 
