@@ -2,6 +2,7 @@ Option Strict Off
 Option Explicit On 
 Imports Brarozo.Cyvovan.Common
 Imports System.Data.OleDb
+Imports System.Collections.Generic
 ''' <summary>
 ''' Collection of the businesses in one data file. Each business carries its own employees and
 ''' departments, all sharing the one connection given to the constructor.
@@ -251,6 +252,7 @@ Public Class Businesses
         Dim ClientType As String = "0"
         Dim CmdText As String
         Dim Ex As Exception
+        Dim SavedList As New List(Of Business)
 
         ' A fresh DataSet replaces the one filled at load. Only business rows ('0') are
         ' fetched, so the generated commands touch no employee rows.
@@ -287,7 +289,7 @@ Public Class Businesses
                     AddMode = False
                 End If
                 If Business.Delete Then
-                    AdoRec.Delete()
+                    If Not AddMode Then AdoRec.Delete()
                 Else
                     AdoRec("AccountsOffice") = Business.AccountsOffice
                     AdoRec("Address") = Business.Address
@@ -313,18 +315,23 @@ Public Class Businesses
                     Business.SaveEmployees()
                     Business.SaveDepartments()
                 End If
-                Business.Saved = True
+                SavedList.Add(Business)
                 ' A new row is attached to the table only after all its fields are set.
-                If AddMode Then
+                If AddMode And Not Business.Delete Then
                     dsBusinesses.Tables("ClientData").Rows.Add(AdoRec)
                 End If
             End If
-            ' Changed is cleared for every business, changed or not, before Update runs.
-            Business.Changed = False
         Next
 
         Try
             AdoAdapter.Update(dsBusinesses, "ClientData")
+            ' Changed is cleared for every business, changed or not, once Update succeeds.
+            For Each Business In Me.InnerList
+                Business.Changed = False
+            Next
+            For Each Business In SavedList
+                Business.Saved = True
+            Next
         Catch ex
             MsgBox("Unable to update Businesses: " & ex.Message)
         End Try
