@@ -110,10 +110,11 @@ Public Class Department
 
             ' Get the new Id and return it
             Id = oComm.ExecuteScalar
-            cnConn.Close()
         Catch exp As Exception
             ' After a failure Id stays 0, so the department gets DepartmentId 0.
             MsgBox("Unable to add new departments: " & exp.Message)
+        Finally
+            cnConn.Close()
         End Try
         GetNewId = Id
     End Function
