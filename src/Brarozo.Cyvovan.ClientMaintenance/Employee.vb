@@ -519,6 +519,7 @@ Public Class Employee
             cnConn.Open()
         End If
 
+        Try
         'fill dataset
         da.Fill(dsDepartments, "ClientDepartments")
 
@@ -546,7 +547,7 @@ Public Class Employee
             End If
 
             'add new row
-            If NewRecord Then
+            If NewRecord And Not Depart.Delete Then
                 dsDepartments.Tables("ClientDepartments").Rows.Add(drDepartment)
             End If
         Next
@@ -554,8 +555,10 @@ Public Class Employee
         'update database
         da.Update(dsDepartments, "ClientDepartments")
 
+        Finally
         'close connection to database
         cnConn.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Adds the department to the collection only. It reaches the database on the next
@@ -737,10 +740,11 @@ Public Class Employee
             'get last inserted Id
             EmployeeId = cmdGetId.ExecuteScalar()
 
-            'close connection
-            cnConn.Close()
         Catch ex As Exception
             MsgBox("Unable to add new employee: " & ex.Message)
+        Finally
+            'close connection
+            cnConn.Close()
         End Try
 
         ' Still 0 when the insert or identity read failed.
@@ -819,11 +823,12 @@ Public Class Employee
             DeleteReceiptsTable("Mileage", ReceiptsConnection)
             DeleteReceiptsTable("Relocation", ReceiptsConnection)
 
-            'close connection to database
-            ReceiptsConnection.Close()
         Catch ex As Exception
             'throw exception
             Throw New Exception("Unable to delete reciepts for employee: " & Me.FirstName & " " & Me.Surname & vbCrLf & ex.Message)
+        Finally
+            'close connection to database
+            ReceiptsConnection.Close()
         End Try
     End Sub
     ''' <summary>
