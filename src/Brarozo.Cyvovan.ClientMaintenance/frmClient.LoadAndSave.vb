@@ -453,9 +453,9 @@ Partial Public Class frmClient
         If bChanged Then
             Select Case m_ClientType
                 Case "0"
-                    UpdateBusiness(m_Business)
+                    If Not UpdateBusiness(m_Business) Then Exit Sub
                 Case "1"
-                    UpdateEmployee(m_Employee)
+                    If Not UpdateEmployee(m_Employee) Then Exit Sub
             End Select
         End If
 
@@ -478,9 +478,9 @@ Partial Public Class frmClient
         If bChanged Then
             Select Case m_ClientType
                 Case "0"
-                    UpdateBusiness(m_Business)
+                    If Not UpdateBusiness(m_Business) Then Exit Sub
                 Case "1"
-                    UpdateEmployee(m_Employee)
+                    If Not UpdateEmployee(m_Employee) Then Exit Sub
             End Select
         End If
 
