@@ -255,7 +255,7 @@ Partial Public Class frmClient
                 lvwTemp.Tag = dep.DepartmentId
                 If m_ClientType = "1" Then
                     ' An item is checked when the employee has a department with the same id.
-                    If Not m_Employee.Departments.GetDepartment(dep.DepartmentId) Is Nothing Then
+                    If Not m_Employee.Departments.GetDepartment(dep.DepartmentId) Is Nothing AndAlso Not m_Employee.Departments.GetDepartment(dep.DepartmentId).Delete Then
                         lvwTemp.Checked = True
                     End If
                     Me.lvDepartments.Items.Add(lvwTemp)
@@ -311,6 +311,8 @@ Partial Public Class frmClient
             End If
 
         End If
+        vScreen.Dispose()
+        ScreenOptions.Dispose()
         vScreen = Nothing
         ScreenOptions = Nothing
 
@@ -362,6 +364,8 @@ Partial Public Class frmClient
             End If
         End If
 
+        vScreen.Dispose()
+        ScreenOptions.Dispose()
         vScreen = Nothing
         ScreenOptions = Nothing
 
@@ -455,10 +459,10 @@ Partial Public Class frmClient
 
         If ValidateNINumber(txtNINO.Text, sValue) = False Then
             sNINO = Mid(txtNINO.Text, 1, 2)
-            ' The temporary-number message applies only to a TN prefix in the one tax year tested
-            ' here, and only then is the field cleared; other invalid numbers keep their text so
+            ' The temporary-number message applies only to a TN prefix in tax years from 2006 on,
+            ' and only then is the field cleared; other invalid numbers keep their text so
             ' the user can correct it.
-            If sNINO = "TN" And m_taxYear = 2006 Then
+            If sNINO = "TN" And m_taxYear >= 2006 Then
                 MessageBox.Show("Temporary NI Numbers are no longer valid." + ControlChars.CrLf + _
                                 "If the NI Number is unknown please leave as blank and complete form CA6855 NI Number Trace to obtain it." + ControlChars.CrLf + _
                                 "Please contact your tax office for further details.", "Invalid NI Number...", MessageBoxButtons.OK, _
