@@ -288,6 +288,8 @@ Partial Public Class frmClientData
 				daDepartments.Update(DsClientData1)
 			Catch exError
 				MsgBox("Update Departments: " & exError.Message)
+				rowDepartment.RejectChanges()
+				Exit Sub
 			End Try
 
 			Try
