@@ -517,7 +517,7 @@ Public Function RemoveCurrentClient()
         tb = CType(sender, TextBox)
 
         If Not tb.Text = "" Then
-            If Char.IsNumber(tb.Text) = False Then
+            If Char.IsNumber(tb.Text) = False OrElse Not Double.TryParse(tb.Text, numtext) Then
                 tb.Focus()
             Else
                 numtext = tb.Text
