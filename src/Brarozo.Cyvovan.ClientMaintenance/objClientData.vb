@@ -205,7 +205,7 @@ Public Class objClientData
     Dim drBusiness As DataRow
 
     Try
-      If Not strBusTaxRef Is Nothing Or strBusTaxRef <> " " Then
+      If Not strBusTaxRef Is Nothing AndAlso strBusTaxRef.Trim() <> "" Then
         drBusiness = GetDataRow(strBusTaxRef, "PAYEReference", Me.dtClients)
         If Not drBusiness Is Nothing Then blnReturn = True
       End If
@@ -223,7 +223,7 @@ Public Class objClientData
   ''' </summary>
   Public Function AddBusiness(ByRef objPMW As objPMWData) As Boolean
     Try
-      If IsBusinessPresent(objPMW.BusinessAccounts) = True Then
+      If IsBusinessPresent(objPMW.BusinessTaxRef) = True Then
         Dim msgResult As DialogResult
 
         msgResult = MessageBox.Show("There is a business already added with the same Tax Reference" & Chr(13) & Chr(10) & _
@@ -1135,7 +1135,7 @@ Public Class objClientData
       sReturn = sMonth & "/" & sDay & "/" & sYear
 
       Try
-        IsDate(sReturn)
+        If Not IsDate(sReturn) Then sReturn = ""
       Catch
         sReturn = ""
       End Try
