@@ -186,7 +186,7 @@ Public Class objPMWData
 
                     ' Both the tax ref and the accounts value are read from CoTaxRef. When it is
                     ' null, both keep their previous values.
-                    If drCOM("CoTaxRef") Is DBNull.Value = False Then
+                    If drCOM IsNot Nothing AndAlso drCOM("CoTaxRef") Is DBNull.Value = False Then
                         strBusinessTaxRef = drCOM("CoTaxRef")
                         strBusinessAccounts = drCOM("CoTaxRef")
                     End If
