@@ -300,6 +300,7 @@ Public Class Records
                 txtCost.Text = "0"
             End If
         End If
+        benefit.Dispose()
 
     End Sub
 
@@ -406,22 +407,22 @@ Public Class Records
     '
     '#########################################################################################
     Private Sub CalculateTotal()
-        ' Empty boxes count as 0. Non-numeric text makes CType throw.
+        ' Empty or non-numeric boxes count as 0.
         Dim dTotal As Double
         Dim dCost As Double
         Dim dMadeGood As Double
         Dim dFuelCharge As Double
 
-        If txtCost.Text <> "" Then
+        If IsNumeric(txtCost.Text) Then
             dCost = CType(txtCost.Text, Double)
         End If
 
 
-        If txtAmountGood.Text <> "" Then
+        If IsNumeric(txtAmountGood.Text) Then
             dMadeGood = CType(txtAmountGood.Text, Double)
         End If
 
-        If txtFuelCharge.Text <> "" Then
+        If IsNumeric(txtFuelCharge.Text) Then
             dFuelCharge = CType(txtFuelCharge.Text, Double)
         End If
         ' Worked examples. Type 3 with cost 100 and tax 20 gives 120. Type 19 with tax 20
@@ -1010,6 +1011,7 @@ Public Class Records
         ' before Update.
         If bAddNew Then
             DsBenefitRecords.General.AddGeneralRow(drCurrent)
+            bAddNew = False
         End If
 
     End Sub
