@@ -472,26 +472,26 @@ Public Class frmRecords
             TextDate = Me.txtDateMade.Text
             If IsDate(TextDate) Then
                 Me.txtDateMade.Text = TextDate
-                Me.DsRecords1.Loans.Rows(Position)("DateMade") = System.Convert.ToDateTime(TextDate)
+                CType(Me.BindingContext(Me.DsRecords1, "Loans").Current, DataRowView).Row("DateMade") = System.Convert.ToDateTime(TextDate)
             Else
                 Me.txtDateMade.Focus()
                 Exit Sub
             End If
         Else
-            Me.DsRecords1.Loans.Rows(Position)("DateMade") = System.DBNull.Value
+            CType(Me.BindingContext(Me.DsRecords1, "Loans").Current, DataRowView).Row("DateMade") = System.DBNull.Value
         End If
 
         If Me.txtDateDischarged.Text <> "" Then
             TextDate = Me.txtDateDischarged.Text
             If IsDate(TextDate) Then
                 Me.txtDateDischarged.Text = TextDate
-                Me.DsRecords1.Loans.Rows(Position)("DateDischarged") = System.Convert.ToDateTime(TextDate)
+                CType(Me.BindingContext(Me.DsRecords1, "Loans").Current, DataRowView).Row("DateDischarged") = System.Convert.ToDateTime(TextDate)
             Else
                 Me.txtDateDischarged.Focus()
                 Exit Sub
             End If
         Else
-            Me.DsRecords1.Loans.Rows(Position)("DateDischarged") = System.DBNull.Value
+            CType(Me.BindingContext(Me.DsRecords1, "Loans").Current, DataRowView).Row("DateDischarged") = System.DBNull.Value
         End If
 
         Me.CalculateCashEquivilent()
@@ -503,7 +503,7 @@ Public Class frmRecords
         If txtCode.Text <> "" Then
             ' Only a code starting with a digit is looked up in LoanTypes. A found code copies its
             ' description into the purpose box.
-            If Char.IsDigit(CChar(txtCode.Text)) Then
+            If Char.IsDigit(CChar(txtCode.Text)) AndAlso IsNumeric(txtCode.Text) Then
 
                 Dim lgth As Integer = CInt(txtCode.Text)
                 Dim ID As String = CStr(lgth)
@@ -537,7 +537,7 @@ Public Class frmRecords
         ' A value that is negative or does not start with a digit keeps focus in the box. The same
         ' Leave events also run Multiple_Leave.
         If sender2.Text <> "" Then
-            If Char.IsNumber(CChar(sender2.Text)) Then
+            If Char.IsNumber(CChar(sender2.Text)) AndAlso IsNumeric(sender2.Text) Then
                 TextVal = CDbl(sender2.Text)
                 If TextVal < 0 Then
                     sender2.Focus()
@@ -572,7 +572,7 @@ Public Class frmRecords
             ' Handle over write when box is full and mouse is selected 
             txtBox.Text = ""
 
-        ElseIf Text_Length = 10 And Sel_Length > 0 Then
+        ElseIf Text_Length = 10 And Sel_Length > 0 And e.KeyChar <> ControlChars.Back Then
             'Handle over write for when some make but not all text is selectd
             start = txtBox.SelectionStart
             length = txtBox.SelectionLength
