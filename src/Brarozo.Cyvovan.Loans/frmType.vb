@@ -89,7 +89,7 @@ Public Class frmType
     End Sub
 
     Private Sub grdTypes_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdTypes.DoubleClick
-        bTypeSelected = True
+        bTypeSelected = Me.BindingContext(DsTypes1, "LoanTypes").Count > 0
         Me.Close()
     End Sub
 
