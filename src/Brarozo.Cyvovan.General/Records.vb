@@ -703,7 +703,7 @@ Public Class Records
         ' so the typed character becomes the new text.
         If txt.Text.Length = 10 And txt.SelectionLength = 10 Then
             txt.Text = ""
-        ElseIf txt.Text.Length = 10 And txt.SelectionLength > 0 Then
+        ElseIf txt.Text.Length = 10 And txt.SelectionLength > 0 And e.KeyChar <> Chr(8) Then
             iStart = txt.SelectionStart
             iLen = txt.SelectionLength
             txt.Text = txt.Text.Substring(0, iStart) + e.KeyChar.ToString + txt.Text.Substring(iStart + iLen)

@@ -537,7 +537,7 @@ Public Class frmMileageAllowance
         ' normally.
         If oTXT.Text.Length = 10 And oTXT.SelectionLength = 10 Then
             oTXT.Text = ""
-        ElseIf oTXT.Text.Length = 10 And oTXT.SelectionLength > 0 Then
+        ElseIf oTXT.Text.Length = 10 And oTXT.SelectionLength > 0 And e.KeyChar <> vbBack Then
             Dim StartPos As Integer = oTXT.SelectionStart
             Dim RemChars As Integer = oTXT.SelectionLength
             ' When the box is full, the typed key replaces the selection manually, because the

@@ -271,7 +271,7 @@ Public Class frmRelocation
             txtBox.Text = ""
 
 
-        ElseIf txtBox.Text.Length = 10 And txtBox.SelectionLength > 0 Then
+        ElseIf txtBox.Text.Length = 10 And txtBox.SelectionLength > 0 And e.KeyChar <> vbBack Then
 
             ' At 10 characters a partial selection is replaced by hand, because the length rule
             ' below would otherwise reject the key; Handled stops the box from inserting it a
