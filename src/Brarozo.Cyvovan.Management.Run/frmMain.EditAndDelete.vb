@@ -70,7 +70,7 @@ Partial Public Class frmMain
                     If Not bAdd Then
                         If Me.BindingContext(DsBenefits1, "BusinessCars").Count > 0 Then
                             iCurrRow = Me.dgridBusinessCars.CurrentCell.RowNumber
-                            carsId = CShort(DsBenefits1.BusinessCars.Rows(iCurrRow)("carsID"))
+                            carsId = CInt(DsBenefits1.BusinessCars.Rows(iCurrRow)("carsID"))
                             If carsId <> 0 Then
                                 Dim fCars As New frmCars
                                 fCars.ShowForm(carsId, m_ClientId, False)
@@ -99,7 +99,7 @@ Partial Public Class frmMain
                 If Not bAdd Then
                     If Me.BindingContext(DsBenefits1, "Mileage").Count > 0 Then
                         Dim row As Integer = Me.dgridMileage.CurrentCell.RowNumber
-                        mileageId = CShort(DsBenefits1.Mileage.Rows(row)("mileageId"))
+                        mileageId = CInt(DsBenefits1.Mileage.Rows(row)("mileageId"))
                         ' Editing passes the existing mileageId, while adding passes -1.
                         fMileage.ShowForm(m_taxYear, mileageId, m_ClientId, False, m_EmployerId)
                         RefreshMileageTable(m_ClientId)
@@ -311,7 +311,7 @@ Partial Public Class frmMain
                 Dim Mileage As New frmMileageAllowance(Nothing)
                 If Me.BindingContext(DsBenefits1, "Mileage").Count > 0 Then
                     Dim row As Integer = Me.dgridMileage.CurrentCell.RowNumber
-                    mileageId = CShort(DsBenefits1.Mileage.Rows(row)("mileageId"))
+                    mileageId = CInt(DsBenefits1.Mileage.Rows(row)("mileageId"))
                     ' This is the same call as editing, but with the delete flag set to True and
                     ' -1 as the employer id.
                     Mileage.ShowForm(m_taxYear, mileageId, m_ClientId, True, -1)
