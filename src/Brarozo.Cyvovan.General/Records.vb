@@ -837,6 +837,7 @@ Public Class Records
                     If benefit.bTypeSelected Then
                         benefit.GetBenefitType(txtTypeDescription.Text, txtTypeID.Text)
                     End If
+                    benefit.Dispose()
                 End If
             Else
                 Dim benefit As New Brarozo.Cyvovan.General.BenefitTypes(m_TaxYear)
@@ -844,6 +845,7 @@ Public Class Records
                 If benefit.bTypeSelected Then
                     benefit.GetBenefitType(txtTypeDescription.Text, txtTypeID.Text)
                 End If
+                benefit.Dispose()
 
             End If
         End If

@@ -190,6 +190,7 @@ Public Class frmRecords
         If typeForm.bTypeSelected Then
             typeForm.GetBenefitType(txtPurpose.Text, txtCode.Text)
         End If
+        typeForm.Dispose()
         Me.BindingContext(Me.DsRecords1, "Loans").EndCurrentEdit()
     End Sub
 
