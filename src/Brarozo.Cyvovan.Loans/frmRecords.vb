@@ -143,14 +143,14 @@ Public Class frmRecords
     End Sub
 
     ''' <summary>
-    ''' The form closes after the attempt whether or not it succeeded. Failures are only reported by
-    ''' message box.
+    ''' The form closes after the attempt, unless saving failed. Failures are reported by message
+    ''' box.
     ''' </summary>
     Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
         If bDelete Then
             DeleteRecord()
         Else
-            SaveChanges()
+            If Not SaveChanges() Then Exit Sub
         End If
         Me.Close()
     End Sub
@@ -403,16 +403,18 @@ Public Class frmRecords
         Me.txtTotInterestpaid.ReadOnly = bool
     End Sub
 
-    Private Sub SaveChanges()
+    Private Function SaveChanges() As Boolean
         Try
             ' Update any changes to the database.
             Me.daLoans.Update(Me.DsRecords1)
         Catch ex As Exception
 
             MsgBox(ex.Message)
+            Return False
 
         End Try
-    End Sub
+        Return True
+    End Function
 
     Private Sub NewRecord()
         ' Commits any pending edit on the current row before AddNew moves the position.
