@@ -631,7 +631,7 @@ Public Class frmAllocation
     ''' </summary>
     Private Sub cboPayForFuel_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboPayForFuel.EnabledChanged, cboPayForFuel.SelectedIndexChanged
         If cboPayForFuel.Enabled Then
-            SetPrivatePayOptions(CBool(sender.SelectedIndex * -1))
+            SetPrivatePayOptions(sender.SelectedIndex = 1)
         Else
             SetPrivatePayOptions(False)
         End If
