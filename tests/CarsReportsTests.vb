@@ -130,6 +130,14 @@ Public Class CarsReportsTests
         Assert.Equal(4200D, CDec(Rows("SELECT * FROM WS2")(0)("5U")))
     End Sub
 
+    ''' <summary>Private use Yes, with the fuel question left unanswered: no private fuel is stored.</summary>
+    <Fact>
+    Public Sub FuelLeftUnansweredIsNotStoredAsPrivateFuel()
+        AddCar("AB12CDE", "01/01/2011", "20000", "150")
+        Allocate(0, 0, True, Sub(f) Pick(f, "cboRegNo", 0), Nothing, Sub(f) Pick(f, "cboPrivateUse", 1))
+        Assert.False(CBool(Rows("SELECT PrivateUseFuel FROM ClientCars")(0)(0)))
+    End Sub
+
     <Fact>
     Public Sub TheP11dbChargesClass1ANicOnTheCarBenefitOfEachEmployee()
         Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=CentralDb.mdb"), cmd As New Mono.Data.Sqlite.SqliteCommand("INSERT INTO ClientData (ClientType, BusName) VALUES ('0', 'Acme Ltd'); INSERT INTO ClientData (EmployerId, ClientType, FirstName, Surname, Male) VALUES (1, '1', 'Ann', 'Smith', 'False')", cn)

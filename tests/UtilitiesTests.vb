@@ -197,6 +197,33 @@ Public Class UtilitiesTests
         Assert.Equal({"Smith, Anna"}, names)
     End Sub
 
+    ''' <summary>Restore by browsing to a backup whose central file (C*.DTA) is gone: refused as
+    ''' partial, and the data file keeps what was added after the backup.</summary>
+    <Fact>
+    Public Sub ABrowsedBackupWithoutItsCentralFileIsRefusedAndLeavesTheDataAlone()
+        Dim seen = Run("", Sub(f) Click(f, "MenuIBackup"),
+                       Sub(d)
+                           If d.GetType().DeclaringType Is GetType(CommonDialog) Then
+                               Press(d, If(FindButton(d, "Save") Is Nothing, "Open", "Save"))
+                           ElseIf TypeOf d Is frmBackupResore Then
+                               Press(d, "btnBackup")
+                               Dim backup As String = Directory.GetFiles(Globals.DataPath, "P11D_*.P11")(0)
+                               File.Delete(Directory.GetFiles(Globals.DataPath, "CP11D_*.DTA")(0))
+                               Using cn As New OleDbConnection(P11d)
+                                   cn.Open()
+                                   Call New OleDbCommand("INSERT INTO [General] (ClientID, TaxYear) VALUES (2, 2013)", cn).ExecuteNonQuery()
+                               End Using
+                               CType(Member(d, "openRestore"), OpenFileDialog).FileName = Path.GetFileName(backup)
+                               Press(d, "btnBrowse")
+                               Press(d, "btnFinish")
+                           End If
+                       End Sub)
+        Assert.Contains("The file you have selected cannot be restored as it is only a partial backup.", seen)
+        Dim dt As New DataTable
+        Call New OleDbDataAdapter("SELECT * FROM [General]", P11d).Fill(dt)
+        Assert.Equal(1, dt.Rows.Count)
+    End Sub
+
     <Fact>
     Public Sub MileageRatesAreSavedForTheEmployeeAndYear()
         Run("", Sub(f)
