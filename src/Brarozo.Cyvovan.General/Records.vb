@@ -300,6 +300,7 @@ Public Class Records
                 txtCost.Text = "0"
             End If
         End If
+        benefit.Dispose()
 
     End Sub
 
@@ -406,22 +407,22 @@ Public Class Records
     '
     '#########################################################################################
     Private Sub CalculateTotal()
-        ' Empty boxes count as 0. Non-numeric text makes CType throw.
+        ' Empty or non-numeric boxes count as 0.
         Dim dTotal As Double
         Dim dCost As Double
         Dim dMadeGood As Double
         Dim dFuelCharge As Double
 
-        If txtCost.Text <> "" Then
+        If IsNumeric(txtCost.Text) Then
             dCost = CType(txtCost.Text, Double)
         End If
 
 
-        If txtAmountGood.Text <> "" Then
+        If IsNumeric(txtAmountGood.Text) Then
             dMadeGood = CType(txtAmountGood.Text, Double)
         End If
 
-        If txtFuelCharge.Text <> "" Then
+        If IsNumeric(txtFuelCharge.Text) Then
             dFuelCharge = CType(txtFuelCharge.Text, Double)
         End If
         ' Worked examples. Type 3 with cost 100 and tax 20 gives 120. Type 19 with tax 20
@@ -702,7 +703,7 @@ Public Class Records
         ' so the typed character becomes the new text.
         If txt.Text.Length = 10 And txt.SelectionLength = 10 Then
             txt.Text = ""
-        ElseIf txt.Text.Length = 10 And txt.SelectionLength > 0 Then
+        ElseIf txt.Text.Length = 10 And txt.SelectionLength > 0 And e.KeyChar <> Chr(8) Then
             iStart = txt.SelectionStart
             iLen = txt.SelectionLength
             txt.Text = txt.Text.Substring(0, iStart) + e.KeyChar.ToString + txt.Text.Substring(iStart + iLen)
@@ -836,6 +837,7 @@ Public Class Records
                     If benefit.bTypeSelected Then
                         benefit.GetBenefitType(txtTypeDescription.Text, txtTypeID.Text)
                     End If
+                    benefit.Dispose()
                 End If
             Else
                 Dim benefit As New Brarozo.Cyvovan.General.BenefitTypes(m_TaxYear)
@@ -843,6 +845,7 @@ Public Class Records
                 If benefit.bTypeSelected Then
                     benefit.GetBenefitType(txtTypeDescription.Text, txtTypeID.Text)
                 End If
+                benefit.Dispose()
 
             End If
         End If
@@ -1010,6 +1013,7 @@ Public Class Records
         ' before Update.
         If bAddNew Then
             DsBenefitRecords.General.AddGeneralRow(drCurrent)
+            bAddNew = False
         End If
 
     End Sub

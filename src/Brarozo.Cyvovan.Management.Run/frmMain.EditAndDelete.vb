@@ -30,10 +30,10 @@ Partial Public Class frmMain
                 If Not bAdd Then
                     If Me.BindingContext(DsBenefits1, "Cars").Count > 0 Then
                         iCurrRow = Me.dgridCars.CurrentCell.RowNumber
-                        ' CShort only accepts -32768 to 32767. A value outside that range throws,
-                        ' and the Catch shows it as a failed edit.
-                        clientCarsID = CShort(DsBenefits1.Tables("cars").Rows(iCurrRow)("clientcarsID"))
-                        carsId = CShort(DsBenefits1.Cars.Rows(iCurrRow)("carsID"))
+                        ' CInt accepts the full Integer range. A value that cannot be converted
+                        ' throws, and the Catch shows it as a failed edit.
+                        clientCarsID = CInt(DsBenefits1.Tables("cars").Rows(iCurrRow)("clientcarsID"))
+                        carsId = CInt(DsBenefits1.Cars.Rows(iCurrRow)("carsID"))
                         If bEditAllocate Then
                             ' A zero ClientCarsID means there is no allocation to open, so no form
                             ' is shown.
@@ -70,7 +70,7 @@ Partial Public Class frmMain
                     If Not bAdd Then
                         If Me.BindingContext(DsBenefits1, "BusinessCars").Count > 0 Then
                             iCurrRow = Me.dgridBusinessCars.CurrentCell.RowNumber
-                            carsId = CShort(DsBenefits1.BusinessCars.Rows(iCurrRow)("carsID"))
+                            carsId = CInt(DsBenefits1.BusinessCars.Rows(iCurrRow)("carsID"))
                             If carsId <> 0 Then
                                 Dim fCars As New frmCars
                                 fCars.ShowForm(carsId, m_ClientId, False)
@@ -99,7 +99,7 @@ Partial Public Class frmMain
                 If Not bAdd Then
                     If Me.BindingContext(DsBenefits1, "Mileage").Count > 0 Then
                         Dim row As Integer = Me.dgridMileage.CurrentCell.RowNumber
-                        mileageId = CShort(DsBenefits1.Mileage.Rows(row)("mileageId"))
+                        mileageId = CInt(DsBenefits1.Mileage.Rows(row)("mileageId"))
                         ' Editing passes the existing mileageId, while adding passes -1.
                         fMileage.ShowForm(m_taxYear, mileageId, m_ClientId, False, m_EmployerId)
                         RefreshMileageTable(m_ClientId)
@@ -278,10 +278,14 @@ Partial Public Class frmMain
                         ' parameters must be added in the same order as the placeholders.
                         commandString = "DELETE FROM ClientCars WHERE ClientCarsId = ?"
                         Me.OleDbConnectionP11d.Open()
-                        Dim oleCom As New OleDbCommand(commandString, Me.OleDbConnectionP11d)
-                        oleCom.Parameters.AddWithValue("ClientCarsId", clientCarsId)
-                        oleCom.ExecuteNonQuery()
-                        Me.OleDbConnectionP11d.Close()
+                        Try
+                            Using oleCom As New OleDbCommand(commandString, Me.OleDbConnectionP11d)
+                                oleCom.Parameters.AddWithValue("ClientCarsId", clientCarsId)
+                                oleCom.ExecuteNonQuery()
+                            End Using
+                        Finally
+                            Me.OleDbConnectionP11d.Close()
+                        End Try
                         RefreshCarsTable(m_ClientId)
                     End If
                 End If
@@ -307,7 +311,7 @@ Partial Public Class frmMain
                 Dim Mileage As New frmMileageAllowance(Nothing)
                 If Me.BindingContext(DsBenefits1, "Mileage").Count > 0 Then
                     Dim row As Integer = Me.dgridMileage.CurrentCell.RowNumber
-                    mileageId = CShort(DsBenefits1.Mileage.Rows(row)("mileageId"))
+                    mileageId = CInt(DsBenefits1.Mileage.Rows(row)("mileageId"))
                     ' This is the same call as editing, but with the delete flag set to True and
                     ' -1 as the employer id.
                     Mileage.ShowForm(m_taxYear, mileageId, m_ClientId, True, -1)
