@@ -273,8 +273,8 @@ Partial Public Class frmClientData
 				   "This will also remove the department for all employees.", "Remove Client", _
 				   MessageBoxButtons.OKCancel, MessageBoxIcon.Question)
 
-			' The value 2 is DialogResult.Cancel, so only OK goes on to delete.
-			If retVal = 2 Then
+			' Only OK goes on to delete.
+			If retVal = DialogResult.Cancel Then
 				Exit Sub
 			End If
 
@@ -399,8 +399,7 @@ Partial Public Class frmClientData
 			If rowClientDepartment Is Nothing Then
 				retVal = MessageBox.Show("Are you sure you want to add this client to this department?", "Add Client", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
-				' The value 6 is DialogResult.Yes.
-				If retVal = 6 Then
+				If retVal = DialogResult.Yes Then
 					'We can add this client to this department
 					rowClientDepartment = DsClientData1.ClientDepartments.NewClientDepartmentsRow()
 					rowClientDepartment.ClientId = m_ClientID
@@ -417,7 +416,7 @@ Partial Public Class frmClientData
 		ElseIf e.CurrentValue = CheckState.Checked Then
 			retVal = MessageBox.Show("Are you sure you want to remove this employee from this department?", "Remove Client", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 			'we are removing this person from this department
-			If retVal = 6 Then
+			If retVal = DialogResult.Yes Then
 
 				rowClientDepartment = CType(FindByClientIdDepartmentId(DsClientData1.ClientDepartments, m_ClientID, nItemTag), DsClientData.ClientDepartmentsRow)
 				If Not rowClientDepartment Is Nothing Then
@@ -533,9 +532,9 @@ Partial Public Class frmClientData
 		' Needs at least one client type row; with none, Item(0) throws.
 		frmClientType.lvClientType.Items.Item(0).Selected = True
 
-		' The value 1 is DialogResult.OK. Item 0 is preselected above, so SelectedItems(0) has a
+		' Item 0 is preselected above, so SelectedItems(0) has a
 		' row unless the user cleared the selection.
-		If frmClientType.ShowDialog = 1 Then
+		If frmClientType.ShowDialog = DialogResult.OK Then
 			NewClient((CInt(frmClientType.lvClientType.SelectedItems.Item(0).Text)))
 		End If
 

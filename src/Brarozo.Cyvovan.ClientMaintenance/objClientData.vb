@@ -229,8 +229,7 @@ Public Class objClientData
         msgResult = MessageBox.Show("There is a business already added with the same Tax Reference" & Chr(13) & Chr(10) & _
                                           "Do you still want to add this business as a new one?", _
                                           "Business already present", MessageBoxButtons.YesNo)
-        ' 6 is DialogResult.Yes.
-        If msgResult <> 6 Then
+        If msgResult <> DialogResult.Yes Then
           Exit Function
         End If
       End If
@@ -258,7 +257,7 @@ Public Class objClientData
         msgResult = MessageBox.Show("There is no business with this Tax Reference" & Chr(13) & Chr(10) & _
                                     "Do you want to insert this business?", _
                                           "Business not present", MessageBoxButtons.YesNo)
-        If msgResult = 6 Then
+        If msgResult = DialogResult.Yes Then
 
           ' This is only needed on the insert path, where a new business would use up a licence.
           Dim CentralLics As New Cyvovan.CCentralLicences.CLicencing(3)
