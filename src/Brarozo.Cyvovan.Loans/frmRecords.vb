@@ -463,11 +463,13 @@ Public Class frmRecords
     Private Sub dates_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDateMade.Leave, txtDateDischarged.Leave
         Dim Position As Int16
         Dim TextDate As String
+        Dim drLoan As DataRow
 
         Position = Me.BindingContext(Me.DsRecords1, "Loans").Position
         If Position < 0 Then
             Exit Sub
         End If
+        drLoan = CType(Me.BindingContext(Me.DsRecords1, "Loans").Current, DataRowView).Row
 
         ' Parsed dates are written straight into the row at the current position. Blank stores
         ' DBNull. An unparseable date refocuses the box and skips recalculation.
@@ -475,26 +477,26 @@ Public Class frmRecords
             TextDate = Me.txtDateMade.Text
             If IsDate(TextDate) Then
                 Me.txtDateMade.Text = TextDate
-                CType(Me.BindingContext(Me.DsRecords1, "Loans").Current, DataRowView).Row("DateMade") = System.Convert.ToDateTime(TextDate)
+                drLoan("DateMade") = System.Convert.ToDateTime(TextDate)
             Else
                 Me.txtDateMade.Focus()
                 Exit Sub
             End If
         Else
-            CType(Me.BindingContext(Me.DsRecords1, "Loans").Current, DataRowView).Row("DateMade") = System.DBNull.Value
+            drLoan("DateMade") = System.DBNull.Value
         End If
 
         If Me.txtDateDischarged.Text <> "" Then
             TextDate = Me.txtDateDischarged.Text
             If IsDate(TextDate) Then
                 Me.txtDateDischarged.Text = TextDate
-                CType(Me.BindingContext(Me.DsRecords1, "Loans").Current, DataRowView).Row("DateDischarged") = System.Convert.ToDateTime(TextDate)
+                drLoan("DateDischarged") = System.Convert.ToDateTime(TextDate)
             Else
                 Me.txtDateDischarged.Focus()
                 Exit Sub
             End If
         Else
-            CType(Me.BindingContext(Me.DsRecords1, "Loans").Current, DataRowView).Row("DateDischarged") = System.DBNull.Value
+            drLoan("DateDischarged") = System.DBNull.Value
         End If
 
         Me.CalculateCashEquivilent()
