@@ -104,8 +104,11 @@ Public Class ReportsTests
     Public Sub P11dbChargesClass1AOnTheBenefitsWithTheAdjustments()
         Sql("P11d.mdb", "INSERT INTO [General] (ClientID, BenefitID, BenefitDescription, Cost, AmountGood, Total, TaxYear) VALUES (2, 11, 'Medical', 500, 100, 400, 2013)",
             "INSERT INTO NICAdjustments (ClientID, NoPayments, AllPayments, AlreadySent, NICAdjustmentAddedDesc, NICAdjustmentAddedAmount, NICAdjustmentRemovedAmount) VALUES (1, 0, 0, 0, 'Bonus', 100, 0)")
+        Dim report As New cP11d(2013)
+        ' Cancel pressed in an earlier run of the report stops that run alone.
+        GetType(cP11d).GetMethod("ProgressBarCancel", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(report, Nothing)
         Using parent As New Form
-            Assert.True(New cP11d(2013).GenerateP11db(parent, 1, New ClientMaintenance.objClientMaintenance().GetClientTable(3, 1), 2013))
+            Assert.True(report.GenerateP11db(parent, 1, New ClientMaintenance.objClientMaintenance().GetClientTable(3, 1), 2013))
         End Using
         Dim row = Shown("P11Db-2013.rpt", "P11db")
         Assert.Equal(500D, CDec(row("TotalBenefitsDue")))

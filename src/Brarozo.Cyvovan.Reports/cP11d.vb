@@ -74,7 +74,6 @@ Public Class cP11d
         Dim sSentTo As String
         Dim dGeneratedOn As Date
         Dim bGenerated As Boolean
-        Dim bCancel As Boolean
         Dim frmProg As frmProgress
         Dim oClient As ClientMaintenance.objClientMaintenance
 
@@ -1466,12 +1465,13 @@ Public Class cP11d
                         FuelReinstatedBool = True
                     End If
 
-                    ' Dates Fuel Withdrawn
+                    ' Dates Fuel Withdrawn: the latest in the year over all cars; a car's date
+                    ' outside the year leaves Date.MinValue only where no car had one inside it.
                     If (oDbReader2.Item("dateFuelWithdrawn") >= dtTaxYearStart) And (oDbReader2.Item("dateFuelWithdrawn") <= dtTaxYearEnd) Then
                         If CDate(oDbReader2.Item("dateFuelWithdrawn")) > DateFuelWithdrawn Then
                             DateFuelWithdrawn = oDbReader2.Item("dateFuelWithdrawn")
                         End If
-                    Else
+                    ElseIf DateFuelWithdrawn < dtTaxYearStart Then
                         DateFuelWithdrawn = Date.MinValue
                     End If
                 End If

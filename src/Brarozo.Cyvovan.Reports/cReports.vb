@@ -187,6 +187,8 @@ Public Class cReports
                 For iCounter = 0 To iRecords - 1
                     'Get details from the current row in the table. 
                     drAccommodation = dsAccommodation.Tables("AccommodationRecords").Rows(iCounter)
+                    ' Each record's flags and description start clear, not as the record before left them.
+                    Expenses = False : Heating = False : Lighting = False : Repairs = False : Other = False : FurnitureVal = False : FurnitureBen = False : sDescription = ""
 
                     ' The client details are the same on every pass; they are fetched again
                     ' for each record.
@@ -2125,7 +2127,7 @@ Public Class cReports
                                 dtTempDateUsedTo = dtTaxYearEnd
                             End If
 
-                            iTempDays3 = iTempDays3 + DateDiff(DateInterval.Day, dtTempDateUsedTo, dtTempDateUsedFrom)
+                            iTempDays3 = iTempDays3 + DateDiff(DateInterval.Day, dtTempDateUsedFrom, dtTempDateUsedTo)
 
                         End While
 
@@ -2354,7 +2356,7 @@ Public Class cReports
                 Catch oError3 As System.Exception
                     MsgBox("Calculating WS3 failed: " & oError3.Message)
                 Finally
-                    drShared.Close()
+                    If Not drShared Is Nothing Then drShared.Close()
                 End Try
 
                 'Populate the details fields of the row
