@@ -314,8 +314,9 @@ Public Class frmMileageAllowance
 
             End If
 
-            ' Added only now so that cancelling a new record leaves the table untouched.
-            If bNew Then
+            ' Added only now so that cancelling a new record leaves the table untouched, and only
+            ' once, as a failed save leaves the row in the table for the next OK.
+            If bNew And drCurrent.RowState = DataRowState.Detached Then
                 DsAllowance1.Mileage.AddMileageRow(drCurrent)
             End If
 
