@@ -356,4 +356,36 @@ Public Class ClientsTests
         Assert.Equal(0, Query("CentralDb.mdb", "SELECT * FROM Registration").Rows.Count)
     End Sub
 
+    ''' <summary>Makes CentralDb refuse every change to ClientData, as a locked table does, or
+    ''' take them again.</summary>
+    Private Shared Sub Refuse(ByVal Refused As Boolean)
+        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Globals.DataPath & "CentralDb.mdb")
+            cn.Open()
+            Call New Mono.Data.Sqlite.SqliteCommand(If(Refused, "CREATE TRIGGER NoEdit BEFORE UPDATE ON ClientData BEGIN SELECT RAISE(ABORT, 'locked'); END; CREATE TRIGGER NoDelete BEFORE DELETE ON ClientData BEGIN SELECT RAISE(ABORT, 'locked'); END",
+                                                      "DROP TRIGGER NoEdit; DROP TRIGGER NoDelete"), cn).ExecuteNonQuery()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AClientDetailsSaveThatFailsIsNotTakenAsSaved()
+        BusinessWithTwoEmployees()
+        Dim shown As String = Nothing
+        OnClientData(Sub() Call New objClientMaintenance().EditClient(3),
+                     Sub(f)
+                         Refuse(True)
+                         Type(f, "txtSurname", "Jonas")
+                         Click(f, "btnApply_Click")
+                         Refuse(False)
+                         Click(f, "btnApply_Click")
+                         ' A delete that fails leaves its row unsaved; another client still shows its own details.
+                         Refuse(True)
+                         Run(f, "DeleteClient", 2)
+                         Refuse(False)
+                         SelectClient(f, 3)
+                         shown = CType(Field(f, "txtSurname"), Control).Text
+                     End Sub)
+        Assert.Equal("Jonas", Query("CentralDb.mdb", "SELECT Surname FROM ClientData WHERE ClientId = 3").Rows(0)(0))
+        Assert.Equal("Jonas", shown)
+    End Sub
+
 End Class

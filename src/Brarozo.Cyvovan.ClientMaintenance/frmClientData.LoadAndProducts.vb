@@ -145,8 +145,8 @@ Partial Public Class frmClientData
 			Try
 				UpdateDataSource(dsTempData)
 				DsClientData1.Merge(dsTempData)
-				' Setting the new row
-				DsClientData1.AcceptChanges()
+				' Setting the new row, unless the update failed and left changes unsent
+				If Not dsTempData.HasChanges Then DsClientData1.AcceptChanges()
 			Catch ex As Exception
 				Throw ex
 			End Try
@@ -156,8 +156,8 @@ Partial Public Class frmClientData
 	''' <summary>
 	''' Tables are written parent first, ClientData then Departments then ClientDepartments, so
 	''' inserted child rows find their parent already in the database. Errors are shown here and
-	''' not rethrown, so the callers' Catch blocks never see them and the callers go on to merge
-	''' and accept.
+	''' not rethrown, so the callers' Catch blocks never see them and the callers go on to merge;
+	''' they accept only when the rows were all sent, as a failed update leaves them changed.
 	''' </summary>
 	Public Sub UpdateDataSource(ByVal ChangedRows As dsClientData)
 		'Update the database, starting with the parent row and then the child rows
@@ -202,7 +202,7 @@ Partial Public Class frmClientData
 			Try
 				UpdateDataSource(dsTempData)
 				DsClientData1.Merge(dsTempData)
-				DsClientData1.AcceptChanges()
+				If Not dsTempData.HasChanges Then DsClientData1.AcceptChanges()
 			Catch ex As Exception
 				Throw ex
 			End Try
@@ -226,7 +226,7 @@ Partial Public Class frmClientData
 			Try
 				UpdateDataSource(dsTempData)
 				DsClientData1.Merge(dsTempData)
-				DsClientData1.AcceptChanges()
+				If Not dsTempData.HasChanges Then DsClientData1.AcceptChanges()
 			Catch ex As Exception
 				Throw ex
 			End Try
@@ -514,15 +514,15 @@ Partial Public Class frmClientData
 	End Sub
 
 	''' <summary>
-	''' Walks the rows one by one, skipping rows marked Deleted, and stops at the matching
-	''' ClientId. If none matches, the position is left on the last row tried.
+	''' Walks the rows the binding shows one by one, skipping rows marked Deleted, and stops at the
+	''' matching ClientId. If none matches, the position is left on the last row tried.
 	''' </summary>
 	Private Function SetPosition(ByVal ClientID As Integer)
 		BindingContext(DsClientData1, "ClientData").Position = 0
 
 		For i As Integer = 0 To Me.BindingContext(DsClientData1, "ClientData").Count - 1
 
-			If DsClientData1.ClientData.Item(i).RowState <> DataRowState.Deleted Then
+			If CType(Me.BindingContext(DsClientData1, "ClientData"), CurrencyManager).List(i).Row.RowState <> DataRowState.Deleted Then
 				Try
 					Me.BindingContext(DsClientData1, "ClientData").Position = i
 					If Me.BindingContext(DsClientData1, "ClientData").Current.item("ClientId") = ClientID Then
