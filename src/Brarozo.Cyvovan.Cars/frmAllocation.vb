@@ -678,7 +678,7 @@ Public Class frmAllocation
 
     Private Sub cboReplacing_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboReplacing.SelectedIndexChanged
         Dim tAllocation As Allocation
-        Dim sCarInfo As String = CStr(cboReplacing.SelectedItem)
+        Dim sCarInfo As String = Convert.ToString(cboReplacing.SelectedItem)
         Dim sRegNo As String = ReplacingRegNo(sCarInfo)
         Dim sDateWithdrawn As String
 

@@ -50,6 +50,8 @@ Public Class PMWImport
     Private lblProgress As Label
     Private Product As Common.Common.Products
     Private LeaverStatus As EmployeeStatus
+    ' Files imported by the last ImportPMW run, which ImportPAYEMASTERInfo reports.
+    Private iSuccess As Integer
 
     Public Sub New(ByVal Parent As Form, ByVal AllBusinesses As Businesses)
         m_Parent = Parent
@@ -178,6 +180,7 @@ Public Class PMWImport
                 frmPMW.btnCancel.Visible = False
                 ' Cancel is hidden because ImportPMW never checks for cancellation.
                 frmPMW.ShowProgressBarWithCallback(m_Parent, New Brarozo.Cyvovan.Common.frmProgress.ProgressBarCallback(AddressOf ImportPMW))
+                bResult = iSuccess > 0
             End If
             m_Parent.Refresh()
         Catch ex As Exception
@@ -192,7 +195,7 @@ Public Class PMWImport
     ''' that fails to load stops the loop, but businesses already imported are still saved below.
     ''' </summary>
     Public Sub ImportPMW(ByVal Progress As ProgressBar, ByVal ProgressLabel As Label)
-        Dim iSuccess As Integer
+        iSuccess = 0
         Dim sFile As String
         Dim sErrorMessage As String
         Dim ProductTypeString As String = "PMW"

@@ -272,6 +272,8 @@ Public Class ClientTreeView
             LoadTreeView(New ProgressBar, New Label)
         Catch exLoad As Exception
             MsgBox("Loading the tree view failed: " & exLoad.Message)
+            ' The load stopped before its own EndUpdate, so painting is resumed here.
+            Me.EndUpdate()
         End Try
     End Sub
 
