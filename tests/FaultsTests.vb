@@ -106,11 +106,13 @@ Public Class FaultsTests
 
     <Fact>
     Public Sub AHomeUnder75000TakesNoAdditionalChargeFromTheRecordBefore()
-        Insert("AccommodationRecords", "ClientID", 2, "TaxYear", 2013, "AnnualValue", 1000, "AccommodationCost", 200000)
+        Insert("AccommodationRecords", "ClientID", 2, "TaxYear", 2013, "AnnualValue", 1000, "AccommodationCost", 200000, "Expenses", 300)
         Insert("AccommodationRecords", "ClientID", 2, "TaxYear", 2013, "AnnualValue", 1000, "AccommodationCost", 50000)
         Assert.True(New cReports(2013).GenerateWS1(2, 2013))
-        ' 1,000 plus 4% of the 125,000 above 75,000; the cheaper home has no additional charge.
+        ' 1,000 plus 4% of the 125,000 above 75,000; the cheaper home has no additional charge,
+        ' and no expenses.
         Assert.Equal({6000D, 0D}, Rows("SELECT RCalc FROM WS1 ORDER BY CostAccom DESC").Cast(Of DataRow).Select(Function(r) CDec(r("RCalc"))).ToArray())
+        Assert.Equal({True, False}, Rows("SELECT bExpenses FROM WS1 ORDER BY CostAccom DESC").Cast(Of DataRow).Select(Function(r) CBool(r(0))).ToArray())
     End Sub
 
     <Fact>
@@ -131,6 +133,9 @@ Public Class FaultsTests
         Dim dates = Rows("SELECT DateFuelWithdrawn FROM WS2 ORDER BY ws2Id")
         Assert.Equal(#10/6/2005#, CDate(dates(0)(0)))
         Assert.Equal(Date.MinValue, CDate(dates(1)(0)))
+        ' The P11D keeps the first car's withdrawal, the latest in the year.
+        Assert.True(New cP11d(2006).GenerateP11d(2, 2006))
+        Assert.Equal(#10/6/2005#, CDate(Rows("SELECT DateFuelWithdrawn FROM P11d")(0)(0)))
     End Sub
 
     <Fact>
@@ -138,6 +143,14 @@ Public Class FaultsTests
         Car(2, "A1", False, Date.MinValue, Date.MinValue)
         Assert.True(New cP11d(2013).GenerateP46Cars(2, CInt(Rows("SELECT CarsId FROM Cars")(0)(0)), 2013, False))
         Assert.Equal("", CStr(Rows("SELECT DateMadeAvailable FROM P46Cars")(0)(0)).Trim())
+    End Sub
+
+    <Fact>
+    Public Sub ASharedVanUsedAllYearIsChargedInFull()
+        Insert("vans", "registration", "VAN1", "firstRegistered", #1/1/2005#)
+        Insert("clientsVans", "clientsId", 2, "vansId", 1, "dateUsedFrom", #1/1/2010#, "exclusiveUse", False, "contributionShared", 0)
+        Assert.True(New cReports(2013).GenerateWS3(2, 2013))
+        Assert.Equal(500D, CDec(Rows("SELECT CalcJ FROM WS3")(0)(0)))
     End Sub
 
     <Fact>
@@ -211,6 +224,28 @@ Public Class FaultsTests
         ' 5,000 paid for 8,000 miles allowed at 45p (3,600): 1,400 taxable, nothing to claim.
         Assert.Equal({5000D, 1400D}, {CDec(row("TotalEmployerPaid")), CDec(row("MileageAllowance"))})
         Assert.False(CBool(row("S232Claim")))
+    End Sub
+
+    <Fact>
+    Public Sub ANewMileageRecordThatFailsToSaveIsSavedOnceByTheNextOK()
+        Dim form As New MileageAllowance.frmMileageAllowance()
+        OnShown(form, Sub()
+                          CType(Ctl(form, "cboType"), ComboBox).SelectedIndex = 0
+                          Type(form, "txtMiles", "8000")
+                          ' The table refuses the row, as a locked table does, then takes it.
+                          Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=P11d.mdb"), cmd As New Mono.Data.Sqlite.SqliteCommand("CREATE TRIGGER Locked BEFORE INSERT ON Mileage BEGIN SELECT RAISE(ABORT, 'locked'); END", cn)
+                              cn.Open()
+                              cmd.ExecuteNonQuery()
+                              CType(Ctl(form, "btnOK"), Button).PerformClick()
+                              Assert.Single(messages)
+                              messages.Clear()
+                              cmd.CommandText = "DROP TRIGGER Locked"
+                              cmd.ExecuteNonQuery()
+                          End Using
+                          CType(Ctl(form, "btnOK"), Button).PerformClick()
+                      End Sub)
+        form.ShowForm(2005, -1, 2, False, 1)
+        Assert.Equal({8000D}, Rows("SELECT TotalMileage FROM Mileage").Cast(Of DataRow).Select(Function(r) CDec(r(0))).ToArray())
     End Sub
 
     <Fact>
