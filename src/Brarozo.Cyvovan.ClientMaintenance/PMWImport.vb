@@ -498,7 +498,7 @@ Public Class PMWImport
                     m_Business.Postcode = GetData(row, "Address5")
                     m_Business.Telephone = GetData(row, "IROSTelephone")
                     m_Business.Fax = ""
-                    m_Business.Email = GetData(row, "IROSEMail").padright(50).Substring(0, 50).TrimEnd
+                    m_Business.Email = Convert.ToString(GetData(row, "IROSEMail")).padright(50).Substring(0, 50).TrimEnd
                     m_Business.Contact = GetData(row, "IROSSender")
                     m_Business.Memo = ""
                     m_Business.PAYEReference = GetData(row, "TaxEmployerRef")

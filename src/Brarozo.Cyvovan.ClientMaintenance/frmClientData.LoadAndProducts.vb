@@ -128,8 +128,8 @@ Partial Public Class frmClientData
 	End Sub
 
 	''' <summary>
-	''' Only rows in the Added state are sent, but the AcceptChanges below marks every pending
-	''' change in DsClientData1 as saved, including edits and deletions that were not sent.
+	''' Only rows in the Added state are sent, and only those are marked as saved; edits and
+	''' deletions still pending stay for the next save.
 	''' </summary>
 	Private Sub AddNewClientToDatabase()
 		Dim dsTempData As New dsClientData
@@ -145,8 +145,14 @@ Partial Public Class frmClientData
 			Try
 				UpdateDataSource(dsTempData)
 				DsClientData1.Merge(dsTempData)
-				' Setting the new row, unless the update failed and left changes unsent
-				If Not dsTempData.HasChanges Then DsClientData1.AcceptChanges()
+				' Setting the new rows, unless the update failed and left changes unsent
+				If Not dsTempData.HasChanges Then
+					For Each table As DataTable In DsClientData1.Tables
+						For Each row As DataRow In table.Select("", "", DataViewRowState.Added)
+							row.AcceptChanges()
+						Next
+					Next
+				End If
 			Catch ex As Exception
 				Throw ex
 			End Try

@@ -605,6 +605,8 @@ Public Class cP11d
                     sfirstReg = " "
                     sFuelType = " "
                     sAvailFrom = " "
+                    ProvidedCarBool = False : ReplacedCarBool = False : Provided2ndCarBool = False : RateIncreasedBool = False : WithdrawnCarBool = False : Co2After98Bool = False : Co2Before98Bool = False
+                    PriceNew = 0 : AccPriceAmount = 0 : EngineSize = 0 : ApprovedCO2 = 0 : CashContribution = 0 : PrivateUseAmount = 0 : PrivateUse = False : FuelProvided = False : ReplacedEngineSize = 0 : WithdrawnEngineSize = 0
 
                     oCarsDetails = New ClientMaintenance.objClientMaintenance
                     oCarsDetails.GetClientDetails(_iClientId, sEmployerName, sPayeRef, sAccountRef, sEmployeeName, sWorksNo, sNINo, sDateOfBirth, sGender)

@@ -943,6 +943,7 @@ Public Class cReports
 
         clientdetails.GetClientDetails(_iClientId, sTempEmployerName, sTempPAYETaxRef, sTempAddress, sTempEmployeeName, sWorksNumber, sTempNINo, sTempFrequency, sTempOther, sTempEESurname, sTempEEForename)
 
+        Try
         'read in first record 
         drCarClone.Read()
         ' The clone has just been advanced one row, so each Read below keeps it one car ahead.
@@ -1145,7 +1146,8 @@ Public Class cReports
                 End If
 
                 ' priceNew and capitalContribution are read without a null check. A null in
-                ' either throws out of the method after ws2 has been emptied.
+                ' either throws out of the method after ws2 has been emptied; the readers are
+                ' closed on the way out.
                 dListPrice = drCar("priceNew")
                 If Not drCar("priceAccessories") Is System.DBNull.Value Then
                     dListPriceAcc = drCar("priceAccessories")
@@ -1875,9 +1877,12 @@ Public Class cReports
             End If
 
         Loop
+        Finally
+            ' A car that throws, e.g. on a null list price, still closes both readers.
+            drCar.Close()
+            drCarClone.Close()
+        End Try
         'write records to the mdb
-        drCar.Close()
-        drCarClone.Close()
 
         ' bOnlyCar is True when the client has at most one car in the year.
         If iSCount > 1 Then
@@ -2002,7 +2007,7 @@ Public Class cReports
                                     "clientsVans.contributionShared " & _
                                     "FROM clientsVans left join vans on clientsvans.vansId = vans.vansId " & _
                                     "WHERE clientsVans.clientsId = " & _iClientsId & " " & _
-                                    "AND (clientsVans.dateUsedto IS NULL OR clientsVans.dateUsedTo > " & dtTaxYearStart & ") ORDER BY clientsVans.exclusiveUse"
+                                    "AND (clientsVans.dateUsedto IS NULL OR clientsVans.dateUsedTo > #" & dtTaxYearStart.ToString("MM/dd/yyyy") & "#) ORDER BY clientsVans.exclusiveUse"
 
             ' Jet stores Yes as -1 and No as 0, so ordering by exclusiveUse ascending puts
             ' exclusive-use assignments before shared ones.
@@ -2097,10 +2102,10 @@ Public Class cReports
                         Dim sEESqlString As String = "SELECT dateUsedFrom, dateUsedTo FROM clientsVans " & _
                                                      "WHERE vansId = " & dsVans.Tables("vans").Rows(iRecordCount)("vansID") & " " & _
                                                      "AND clientsId <> " & _iClientsId & " " & _
-                                                     "AND dateUsedFrom <= " & dsVans.Tables("vans").Rows(iRecordCount)("dateUsedFrom") & " "
+                                                     "AND dateUsedFrom <= #" & CDate(dsVans.Tables("vans").Rows(iRecordCount)("dateUsedFrom")).ToString("MM/dd/yyyy") & "# "
 
                         If Not dsVans.Tables("vans").Rows(iRecordCount)("dateUsedTo") Is System.DBNull.Value Then
-                            sEESqlString = sEESqlString & "AND dateUsedTo >= " & dsVans.Tables("vans").Rows(iRecordCount)("dateUsedTo")
+                            sEESqlString = sEESqlString & "AND dateUsedTo >= #" & CDate(dsVans.Tables("vans").Rows(iRecordCount)("dateUsedTo")).ToString("MM/dd/yyyy") & "#"
                         End If
 
                         If cnP11d.State <> ConnectionState.Open Then cnP11d.Open()
@@ -2137,7 +2142,7 @@ Public Class cReports
 
                         sEESqlString = "SELECT unavailableFrom, unavailableTo " & _
                                        "FROM vansUnavailable " & _
-                                       "WHERE vansId = " & dsVans.Tables("vans").Rows(iRecordCount)("vansID") & " AND unavailableFrom <= #" & dtTaxYearEnd & "# AND unavailableTo >= #" & dtTaxYearStart & "#"
+                                       "WHERE vansId = " & dsVans.Tables("vans").Rows(iRecordCount)("vansID") & " AND unavailableFrom <= #" & dtTaxYearEnd.ToString("MM/dd/yyyy") & "# AND unavailableTo >= #" & dtTaxYearStart.ToString("MM/dd/yyyy") & "#"
 
                         'Data will be returned for any data where the from date is earlier than the end of the tax yr and the unavailable to is later than the start of the tax yr 
 
@@ -2239,8 +2244,8 @@ Public Class cReports
                                            "FROM clientsVans " & _
                                            "WHERE vansid = " & dsVans.Tables("vans").Rows(iRecordCount)("vansID") & " " & _
                                            "AND exclusiveUse = false " & _
-                                           "AND dateUsedFrom <= #" & dtTaxYearEnd & "# " & _
-                                           "AND dateUsedTo >= #" & dtTaxYearStart & "#"
+                                           "AND dateUsedFrom <= #" & dtTaxYearEnd.ToString("MM/dd/yyyy") & "# " & _
+                                           "AND dateUsedTo >= #" & dtTaxYearStart.ToString("MM/dd/yyyy") & "#"
 
                             'Result should be the min and max dates at which the van was used
                             cmdP11d.CommandText = sEESqlStringTwo
@@ -2267,7 +2272,7 @@ Public Class cReports
                                 'Get  - iTempSharedDays2 Max Date
 
                                 If Not drShared("maxDate") Is System.DBNull.Value Then
-                                    iReader = DateDiff(DateInterval.Day, CType(drShared("maxDate"), Date), dtTaxYearStart)
+                                    iReader = DateDiff(DateInterval.Day, CType(drShared("maxDate"), Date), dtTaxYearEnd)
                                     If iReader > 0 Then
                                         iTempSharedDays2 = iReader
                                     End If
@@ -2281,7 +2286,7 @@ Public Class cReports
 
                             sEESqlStringTwo = "SELECT unavailableFrom, unavailableTo " & _
                                               "FROM vansUnavailable " & _
-                                              "WHERE vansId = " & dsVans.Tables("vans").Rows(iRecordCount)("vansID") & " AND unavailableFrom <= #" & dtTaxYearEnd & "# AND unavailableTo >= #" & dtTaxYearStart & "#"
+                                              "WHERE vansId = " & dsVans.Tables("vans").Rows(iRecordCount)("vansID") & " AND unavailableFrom <= #" & dtTaxYearEnd.ToString("MM/dd/yyyy") & "# AND unavailableTo >= #" & dtTaxYearStart.ToString("MM/dd/yyyy") & "#"
 
                             cmdP11d.CommandText = sEESqlStringTwo
 
@@ -2318,8 +2323,8 @@ Public Class cReports
                                            "FROM clientsVans " & _
                                            "WHERE vansid = " & dsVans.Tables("vans").Rows(iRecordCount)("vansID") & " " & _
                                            "AND exclusiveUse = true " & _
-                                           "AND dateUsedFrom <= #" & dtTaxYearEnd & "# " & _
-                                           "AND dateUsedTo >= #" & dtTaxYearStart & "#"
+                                           "AND dateUsedFrom <= #" & dtTaxYearEnd.ToString("MM/dd/yyyy") & "# " & _
+                                           "AND dateUsedTo >= #" & dtTaxYearStart.ToString("MM/dd/yyyy") & "#"
 
                             cmdP11d.CommandText = sEESqlStringTwo
 
@@ -3090,6 +3095,8 @@ Public Class cReports
             End With
 
             'Populate data fields in data row
+            ' Each record's amounts start at 0, not as the record before left them.
+            dEmployerPaid = 0 : dTaxDeducted = 0 : dTotalMileage = 0
             If Not drWs6("TotalEmployerPaid") Is System.DBNull.Value Then
                 dEmployerPaid = drWs6("TotalEmployerPaid")
             End If
