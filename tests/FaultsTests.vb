@@ -146,11 +146,46 @@ Public Class FaultsTests
     End Sub
 
     <Fact>
+    Public Sub AProvidedThenWithdrawnCarWritesEachP46CarWithItsOwnType()
+        Car(2, "A1", False, Date.MinValue, Date.MinValue)
+        Insert("ClientCars", "ClientId", 2, "CarsId", 1, "RecordType", 5, "DateWithdrawn", #1/31/2013#)
+        Assert.True(New cP11d(2013).GenerateP46Cars(2, 1, 2013, False))
+        Dim p46 = Rows("SELECT providedCar, withdrawnCar, priceCar FROM P46Cars ORDER BY withdrawnCar DESC")
+        Assert.Equal({True, False, 20000D}, {CBool(p46(0)(0)), CBool(p46(0)(1)), CDec(p46(0)(2))})
+        Assert.Equal({False, True, 0D}, {CBool(p46(1)(0)), CBool(p46(1)(1)), CDec(p46(1)(2))})
+    End Sub
+
+    <Fact>
     Public Sub ASharedVanUsedAllYearIsChargedInFull()
         Insert("vans", "registration", "VAN1", "firstRegistered", #1/1/2005#)
         Insert("clientsVans", "clientsId", 2, "vansId", 1, "dateUsedFrom", #1/1/2010#, "exclusiveUse", False, "contributionShared", 0)
         Assert.True(New cReports(2013).GenerateWS3(2, 2013))
         Assert.Equal(500D, CDec(Rows("SELECT CalcJ FROM WS3")(0)(0)))
+    End Sub
+
+    ''' <summary>Under a UK culture: a shared van used until December and off the road for 51
+    ''' days in April and May, an exclusive van whose use another employee's covers, and a van
+    ''' given back before the year, which is left out.</summary>
+    <Fact>
+    Public Sub VanDaysCountSharingEndedInTheYearUnavailabilityAndAnotherEmployeesUse()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            Insert("vans", "registration", "VAN1", "firstRegistered", #1/1/2005#)
+            Insert("vans", "registration", "VAN2", "firstRegistered", #1/1/2005#)
+            Insert("clientsVans", "clientsId", 2, "vansId", 1, "dateUsedFrom", #1/1/2010#, "dateUsedTo", #12/31/2012#, "exclusiveUse", False, "contributionShared", 0)
+            Insert("vansUnavailable", "vansId", 1, "unavailableFrom", #4/10/2012#, "unavailableTo", #5/31/2012#)
+            Insert("clientsVans", "clientsId", 2, "vansId", 2, "dateUsedFrom", #6/1/2012#, "dateUsedTo", #12/1/2012#, "exclusiveUse", True, "contributionPrivate", 0)
+            Insert("clientsVans", "clientsId", 3, "vansId", 2, "dateUsedFrom", #4/1/2012#, "dateUsedTo", #12/31/2012#, "exclusiveUse", True, "contributionPrivate", 0)
+            Insert("clientsVans", "clientsId", 2, "vansId", 2, "dateUsedFrom", #1/1/2010#, "dateUsedTo", #1/1/2012#, "exclusiveUse", True, "contributionPrivate", 0)
+            Assert.True(New cReports(2013).GenerateWS3(2, 2013))
+            Dim ws3 = Rows("SELECT Days3, SharedDays2, SharedDays3 FROM WS3")
+            Assert.Equal(2, ws3.Count)
+            Assert.Equal(269, CInt(ws3(0)(0)))
+            Assert.Equal({95, 51}, {CInt(ws3(1)(1)), CInt(ws3(1)(2))})
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     <Fact>
@@ -246,6 +281,14 @@ Public Class FaultsTests
                       End Sub)
         form.ShowForm(2005, -1, 2, False, 1)
         Assert.Equal({8000D}, Rows("SELECT TotalMileage FROM Mileage").Cast(Of DataRow).Select(Function(r) CDec(r(0))).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub Worksheet6TakesNoAmountFromTheMileageRecordBefore()
+        Insert("Mileage", "ClientId", 2, "VehicleType", 0, "TotalMileage", 8000, "TotalEmployerPaid", 5000, "taxDeducted", 400, "TotalPassengerPaid", 0, "TotalPassengerMiles", 0, "TaxYear", 2013)
+        Insert("Mileage", "ClientId", 2, "VehicleType", 1, "TotalMileage", 1000, "TotalEmployerPaid", 240, "TaxYear", 2013)
+        Assert.True(New cReports(2013).GenerateWS6(2, 2013))
+        Assert.Equal({400D, 0D}, Rows("SELECT taxDeduct FROM WS6 ORDER BY typeOfVehicle").Cast(Of DataRow).Select(Function(r) CDec(r(0))).ToArray())
     End Sub
 
     <Fact>

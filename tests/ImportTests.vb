@@ -159,10 +159,12 @@ Public Class ImportTests
 
     ''' <summary>The payroll products' files (here BRAROZO Payroll Business) hold Company,
     ''' CompanyDepartments, Employees and EmployeePayments: an employee's department is the one of
-    ''' the latest payment, a woman is marked Female, and a leaver (ActiveStatus 3) stays out.</summary>
+    ''' the latest payment, a woman is marked Female, a leaver (ActiveStatus 3) stays out, and a
+    ''' company with no e-mail comes in.</summary>
     <Fact>
     Public Sub GetFromAPayrollFileTakesTheLatestPaymentsDepartmentAndTheGender()
         Dim mdb As String = PayrollFile()
+        Sql(mdb, "UPDATE Company SET IROSEMail = NULL")
         Run("btnGetPAYEdata", "RadioCurrent", "RadioIPB", mdb)
         Assert.Equal("Bob J Baker 1 Bakery;Sue  Till 2 Shop", Employees())
         Assert.Equal("True False;False True", Joined("SELECT Male || ' ' || Female FROM ClientData WHERE ClientType = '1' ORDER BY ClientId"))
